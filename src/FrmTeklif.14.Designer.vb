@@ -1,0 +1,55 @@
+Partial Class FrmTeklif
+    Inherits DevExpress.XtraBars.Ribbon.RibbonForm
+
+    Friend WithEvents RepositoryItemDateEdit2 As DevExpress.XtraEditors.Repository.RepositoryItemDateEdit
+    Friend WithEvents LabelControl23 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtDovTur As DevExpress.XtraEditors.ButtonEdit
+    Friend WithEvents LabelControl12 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtDovKod As DevExpress.XtraEditors.ButtonEdit
+    Friend WithEvents LabelControl6 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl41 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents btnServisTeklifOnay As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents colTEKHARKODTIP As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents txtCarOtoCikFiyNo As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtCarFiyList As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents grpFatAdr As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents grpSevkAdr As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents txtPostaKodu As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LabelControl53 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtAdres3 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LabelControl42 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtAdres2 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtNakliye As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents txtadres As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtSevkCarKod As DevExpress.XtraEditors.ButtonEdit
+    Friend WithEvents LabelControl40 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtUlke As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LabelControl36 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtIlce As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtadresyetkili As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LabelControl25 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtSevkCarUnvan As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtIl As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LabelControl35 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl29 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl33 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl34 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl30 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl38 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents BarHeaderItem3 As DevExpress.XtraBars.BarHeaderItem
+    Friend WithEvents btnKayitBilgisi As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents colTEKHARDEPOKOD As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents secDepo As DevExpress.XtraEditors.Repository.RepositoryItemButtonEdit
+    Friend WithEvents txtDovKur As DevExpress.XtraEditors.ButtonEdit
+    Friend WithEvents colTEKHARDOVNETFIYAT As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents LabelControl43 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl44 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl45 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtOnayAciklama As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtKontrolAciklama As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtHazAciklama As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtHazTar As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents txtKontrolTar As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents txtOnayTar As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents txtOnayKod As DevExpress.XtraEditors.ButtonEdit
+End Class
