@@ -1,0 +1,327 @@
+' Stand-in for DevExpress.XtraBars: bar managers, bars and bar items. Each bar is shown as a
+' ToolStrip in its dock control; each linked item is a button that raises ItemClick, and item
+' shortcuts work on the whole form.
+Imports DevExpress.Utils
+
+Namespace DevExpress.XtraBars
+
+    Public Enum BarDockStyle
+        None = 0
+        Left = 1
+        Top = 2
+        Right = 3
+        Bottom = 4
+        Standalone = 5
+    End Enum
+
+    Public Enum BarItemVisibility
+        Always = 0
+        Never = 1
+        OnlyInCustomizing = 2
+        OnlyInRuntime = 3
+    End Enum
+
+    Public Enum BarItemPaintStyle
+        Standard = 0
+        Caption = 1
+        CaptionInMenu = 2
+        CaptionGlyph = 3
+    End Enum
+
+    Public Enum BarLinkUserDefines
+        None = 0
+        Caption = 1
+        PaintStyle = 2
+        Width = 4
+    End Enum
+
+    Public Class BarShortcut
+        Public ReadOnly Property Key As Keys
+        Public Sub New(key As Keys)
+            Me.Key = key
+        End Sub
+    End Class
+
+    Public Class BarItemImageOptions
+        Public Property Image As Image
+        Public Property LargeImage As Image
+    End Class
+
+    Public Class ItemClickEventArgs
+        Inherits EventArgs
+        Public ReadOnly Property Item As BarItem
+        Public ReadOnly Property Link As Object
+        Public Sub New(item As BarItem, link As Object)
+            Me.Item = item
+            Me.Link = link
+        End Sub
+    End Class
+
+    Public Delegate Sub ItemClickEventHandler(sender As Object, e As ItemClickEventArgs)
+
+    ''' <summary>A command of a bar or ribbon. Its links are the buttons that show it.</summary>
+    Public Class BarItem
+        Inherits Component
+
+        Private _caption As String = ""
+        Private _visibility As BarItemVisibility = BarItemVisibility.Always
+        Private _enabled As Boolean = True
+        Friend ReadOnly Links As New List(Of ToolStripItem)
+
+        Public Property Id As Integer
+        Public Property Name As String = ""
+        Public Property Tag As Object
+        Public Property Hint As String = ""
+        Public Property ItemShortcut As BarShortcut
+        Public ReadOnly Property ImageOptions As New BarItemImageOptions
+        Public Property Manager As BarManager
+
+        Public Event ItemClick As ItemClickEventHandler
+
+        Public Property Caption As String
+            Get
+                Return _caption
+            End Get
+            Set(value As String)
+                _caption = value
+                For Each link In Links
+                    link.Text = value
+                Next
+            End Set
+        End Property
+
+        Public Property Visibility As BarItemVisibility
+            Get
+                Return _visibility
+            End Get
+            Set(value As BarItemVisibility)
+                _visibility = value
+                For Each link In Links
+                    link.Visible = value <> BarItemVisibility.Never
+                Next
+            End Set
+        End Property
+
+        Public Property Enabled As Boolean
+            Get
+                Return _enabled
+            End Get
+            Set(value As Boolean)
+                _enabled = value
+                For Each link In Links
+                    link.Enabled = value
+                Next
+            End Set
+        End Property
+
+        ''' <summary>Clicks the item as a person would: only when it is enabled.</summary>
+        Public Sub PerformClick()
+            If Not Enabled Then Return
+            Dim e As New ItemClickEventArgs(Me, Nothing)
+            RaiseEvent ItemClick(Me, e)
+            If Manager IsNot Nothing Then Manager.RaiseItemClick(e)
+        End Sub
+
+        Friend Overridable Function CreateLink() As ToolStripItem
+            Dim button As New ToolStripButton(Caption)
+            button.Visible = Visibility <> BarItemVisibility.Never
+            button.Enabled = Enabled
+            AddHandler button.Click, Sub() PerformClick()
+            Links.Add(button)
+            Return button
+        End Function
+    End Class
+
+    Public Class BarButtonItem
+        Inherits BarItem
+    End Class
+
+    ''' <summary>The link of an item on a bar, as the designer persists it.</summary>
+    Public Class LinkPersistInfo
+        Public ReadOnly Property Item As BarItem
+        Public ReadOnly Property BeginGroup As Boolean
+
+        Public Sub New(item As BarItem)
+            Me.Item = item
+        End Sub
+
+        Public Sub New(item As BarItem, beginGroup As Boolean)
+            Me.Item = item
+            Me.BeginGroup = beginGroup
+        End Sub
+
+        Public Sub New(userDefine As BarLinkUserDefines, item As BarItem, paintStyle As BarItemPaintStyle)
+            Me.Item = item
+        End Sub
+
+        Public Sub New(userDefine As BarLinkUserDefines, item As BarItem, caption As String, beginGroup As Boolean, visible As Boolean, mostRecentlyUsed As Boolean, width As Integer, image As Image, paintStyle As BarItemPaintStyle)
+            Me.Item = item
+            Me.BeginGroup = beginGroup
+        End Sub
+    End Class
+
+    Public Class LinksInfo
+        Inherits List(Of LinkPersistInfo)
+    End Class
+
+    Public Class BarOptions
+        Public Property AllowQuickCustomization As Boolean
+        Public Property DrawBorder As Boolean
+        Public Property DrawDragBorder As Boolean
+        Public Property MultiLine As Boolean
+        Public Property UseWholeRow As Boolean
+    End Class
+
+    ''' <summary>A toolbar: a ToolStrip of its linked items.</summary>
+    Public Class Bar
+        Public Property BarName As String = ""
+        Public Property DockCol As Integer
+        Public Property DockRow As Integer
+        Public Property DockStyle As BarDockStyle = BarDockStyle.Top
+        Public Property Text As String = ""
+        Public ReadOnly Property LinksPersistInfo As New LinksInfo
+        Public ReadOnly Property OptionsBar As New BarOptions
+        Friend Strip As ToolStrip
+
+        Private _visible As Boolean = True
+        Public Property Visible As Boolean
+            Get
+                Return _visible
+            End Get
+            Set(value As Boolean)
+                _visible = value
+                If Strip IsNot Nothing Then Strip.Visible = value
+            End Set
+        End Property
+
+        Friend Function CreateStrip() As ToolStrip
+            Strip = New ToolStrip With {.GripStyle = ToolStripGripStyle.Hidden, .Dock = System.Windows.Forms.DockStyle.Fill, .Visible = _visible}
+            For Each info In LinksPersistInfo
+                If info.BeginGroup AndAlso Strip.Items.Count > 0 Then Strip.Items.Add(New ToolStripSeparator)
+                Strip.Items.Add(info.Item.CreateLink())
+            Next
+            Return Strip
+        End Function
+    End Class
+
+    Public Class Bars
+        Inherits List(Of Bar)
+    End Class
+
+    Public Class BarManagerItems
+        Inherits List(Of BarItem)
+    End Class
+
+    ''' <summary>The area of a form's edge where bars dock.</summary>
+    Public Class BarDockControl
+        Inherits Panel
+        Public Property Manager As BarManager
+    End Class
+
+    Public Class BarDockControls
+        Inherits List(Of BarDockControl)
+    End Class
+
+    ''' <summary>Owns the bars and items of a form; shows them when initialisation ends.</summary>
+    Public Class BarManager
+        Inherits Component
+        Implements ISupportInitialize
+
+        Public Property MainMenu As Bar
+        Public Property StatusBar As Bar
+        Public Property MaxItemId As Integer
+        Public ReadOnly Property Bars As New Bars
+        Public ReadOnly Property Items As New BarManagerItems
+        Public ReadOnly Property DockControls As New BarDockControls
+        Private _form As Control
+        Private _built As Boolean
+
+        Public Event ItemClick As ItemClickEventHandler
+
+        Public Sub New()
+        End Sub
+
+        Public Sub New(container As IContainer)
+            container.Add(Me)
+        End Sub
+
+        Public Property Form As Control
+            Get
+                Return _form
+            End Get
+            Set(value As Control)
+                _form = value
+                Dim f = TryCast(value, System.Windows.Forms.Form)
+                If f IsNot Nothing Then
+                    f.KeyPreview = True
+                    AddHandler f.KeyDown, AddressOf FormKeyDown
+                End If
+            End Set
+        End Property
+
+        Friend Sub RaiseItemClick(e As ItemClickEventArgs)
+            RaiseEvent ItemClick(Me, e)
+        End Sub
+
+        Private Sub FormKeyDown(sender As Object, e As KeyEventArgs)
+            For Each item In Items
+                If item.ItemShortcut IsNot Nothing AndAlso item.ItemShortcut.Key = e.KeyData AndAlso item.Visibility <> BarItemVisibility.Never AndAlso item.Enabled Then
+                    e.Handled = True
+                    item.PerformClick()
+                    Return
+                End If
+            Next
+        End Sub
+
+        Public Sub BeginInit() Implements ISupportInitialize.BeginInit
+        End Sub
+
+        Public Sub EndInit() Implements ISupportInitialize.EndInit
+            If _built Then Return
+            _built = True
+            For Each item In Items
+                item.Manager = Me
+            Next
+            For Each bar In Bars
+                Dim dock = DockControls.Find(Function(d) d.Dock = ToDock(bar.DockStyle))
+                Dim strip = bar.CreateStrip()
+                If dock IsNot Nothing Then
+                    dock.Controls.Add(strip)
+                    If dock.Dock = DockStyle.Top OrElse dock.Dock = DockStyle.Bottom Then dock.Height = strip.PreferredSize.Height
+                ElseIf _form IsNot Nothing Then
+                    strip.Dock = ToDock(bar.DockStyle)
+                    _form.Controls.Add(strip)
+                End If
+            Next
+        End Sub
+
+        Private Shared Function ToDock(style As BarDockStyle) As DockStyle
+            Select Case style
+                Case BarDockStyle.Left : Return DockStyle.Left
+                Case BarDockStyle.Right : Return DockStyle.Right
+                Case BarDockStyle.Bottom : Return DockStyle.Bottom
+                Case Else : Return DockStyle.Top
+            End Select
+        End Function
+    End Class
+
+End Namespace
+
+Namespace DevExpress.XtraBars.Docking2010
+
+    Public Enum ButtonStyle
+        PushButton = 0
+        CheckButton = 1
+    End Enum
+
+    Public Class BaseButtonEventArgs
+        Inherits EventArgs
+        Public ReadOnly Property Button As DevExpress.XtraEditors.ButtonPanel.IBaseButton
+        Public Sub New(button As DevExpress.XtraEditors.ButtonPanel.IBaseButton)
+            Me.Button = button
+        End Sub
+    End Class
+
+    Public Delegate Sub BaseButtonEventHandler(sender As Object, e As BaseButtonEventArgs)
+
+End Namespace
