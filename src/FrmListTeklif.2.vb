@@ -30,7 +30,7 @@ Partial Public Class FrmListTeklif
     End Sub
 
 
-    Private Sub GridView1_CustomColumnDisplayText(sender As Object, e As CustomColumnDisplayTextEventArgs)
+    Private Sub GridView1_CustomColumnDisplayText(sender As Object, e As CustomColumnDisplayTextEventArgs) Handles ListTeklifGridView1.CustomColumnDisplayText
         Try
             ' Null dates and dates in year 1900 both show as blank. Conversion errors are
             ' swallowed, so a bad value keeps its default text.
@@ -132,7 +132,7 @@ Partial Public Class FrmListTeklif
         End Try
     End Sub
 
-    Private Sub GridView2_CustomColumnDisplayText(sender As Object, e As CustomColumnDisplayTextEventArgs)
+    Private Sub GridView2_CustomColumnDisplayText(sender As Object, e As CustomColumnDisplayTextEventArgs) Handles HarTeklifGridView1.CustomColumnDisplayText
         Try
             If e.Column.FieldName = "TEKHARTERMINTAR" Then e.DisplayText = If(IsDBNull(e.Value) Or e.Value Is Nothing, "", If(CDate(e.Value).Year = 1900, "", e.Value))
         Catch ex As Exception
