@@ -241,7 +241,7 @@ Partial Public Class FrmTeklif
             ' nothing.
             If Islemler.Config(0).MdlDisTicaret = True Then
                 Dim TEXTM = CInt(TeklifGridView1.GetFocusedRowCellValue("TEKHARID").ToString.Trim)
-                Dim ali_fiyat_listesi As New ObredexStokForms.FrmListSatFiyat(TEXTM, stkkod, True)
+                Dim ali_fiyat_listesi As New FrmListSatFiyat(TEXTM, stkkod, True)
                 If ali_fiyat_listesi.ShowDialog = DialogResult.OK Then
                     ' Only the first selected price is used. Its type, price, currency and
                     ' delivery date are written together to the focused row.

@@ -109,7 +109,7 @@ from  " & Islemler.SirketName & "..TTEKFIS WITH(NOLOCK) WHERE TEKFISID='" & Id &
                 End If
                 '========================= GENİŞ İSK. TUTAR DEN KALEM İSK.  TOPLAMI HESAPLAMA ==========================
 
-                If Params.Teklif.GPlasiyerBaskaPlasiyerKayitİzinVerme = 1 Then
+                If Params.ParamList.Teklif.GPlasiyerBaskaPlasiyerKayitİzinVerme = 1 Then
                     If txtSaticiKodu.Text <> "" Then
                         txtSaticiKodu.ReadOnly = True
                         txtSaticiKodu.Enabled = False
@@ -123,13 +123,13 @@ from  " & Islemler.SirketName & "..TTEKFIS WITH(NOLOCK) WHERE TEKFISID='" & Id &
                 End If
                 txtsipfisrefno.Text = Data("TEKFISSIPREFNO").ToString
                 If txtKaynak.EditValue = Enums.Moduller.Teklif Then
-                    If Not Yetki.Teklif(Yetki.Teklif.Goruntule, True) Then
+                    If Not Yetki.Teklif(ObredexCommon.Obredex.Yetki.Teklif.Goruntule, True) Then
                         Bekle = False
                         Exit Sub
                     End If
                 Else
                     txtKaynak.EditValue = Enums.Moduller.Servis
-                    If Not Yetki.Servis(Yetki.Servis.Eski_Teklif_Goruntule, True) Then
+                    If Not Yetki.Servis(ObredexCommon.Obredex.Yetki.Servis.Eski_Teklif_Goruntule, True) Then
                         Bekle = False
                         Exit Sub
                     End If

@@ -28,7 +28,7 @@ Partial Public Class FrmTeklif
 
             cmd.Connection = Baglan
             cmd.Parameters.AddWithValue("@Kod", Kod)
-            If Uygulama = Obredex.Enums.Uygulama.Logo Then
+            If Islemler.Uygulama = Obredex.Enums.Uygulama.Logo Then
                 If Tip = "Kayıtlı" Then
                     ' The constant columns give Logo cards the same names the field-filling code
                     ' reads. Because of them, the inactive and blacklist checks always pass here
@@ -394,7 +394,7 @@ Partial Public Class FrmTeklif
     Private Sub txtCarKod_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles txtCarKod.ButtonClick
         Try
             If txtMusteriTip.SelectedItem = "Kayıtlı" Then
-                If Uygulama = Obredex.Enums.Uygulama.Logo Then
+                If Islemler.Uygulama = Obredex.Enums.Uygulama.Logo Then
                     Dim frm As New ObredexCariForms.FrmListNCarKart(True)
                     If frm.ShowDialog = DialogResult.OK Then
                         ' Only the first selected row is used.

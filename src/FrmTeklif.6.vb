@@ -28,7 +28,7 @@ Partial Public Class FrmTeklif
                     Baglan.Open()
                     Dim Komut As New SqlClient.SqlCommand
                     Komut.Connection = Baglan
-                    If Uygulama = Enums.Uygulama.OneWare Then
+                    If Islemler.Uygulama = Enums.Uygulama.OneWare Then
                         ' In OneWare the search text is not upper-cased, and code and name are
                         ' joined with a space.
                         Komut.Parameters.AddWithValue("@Ara", Replace(txtCarKod.Text.Trim, "*", "%"))
@@ -248,7 +248,7 @@ order by a.CARKOD,a.[Tipi]"
             ' An empty TEKHARKODTIP falls back to 1. With no focused row the cell value is
             ' Nothing, and ToString throws into Msg.Hata.
             Dim tip As Eta.KodTipi = If(TeklifGridView1.GetFocusedRowCellValue("TEKHARKODTIP").ToString.Trim = "", 1, TeklifGridView1.GetFocusedRowCellValue("TEKHARKODTIP"))
-            If Uygulama = Enums.Uygulama.OneWare Then
+            If Islemler.Uygulama = Enums.Uygulama.OneWare Then
                 Exit Sub
             End If
 
@@ -286,7 +286,7 @@ order by a.CARKOD,a.[Tipi]"
             Baglan.Open() : Dim Komut As New SqlCommand : Dim Dr As SqlDataReader = Nothing : Komut.Connection = Baglan
             FiltreLeri.BaglantiAc()
             Dim tip As Eta.KodTipi = If(TeklifGridView1.GetFocusedRowCellValue("TEKHARKODTIP").ToString.Trim = "", 1, TeklifGridView1.GetFocusedRowCellValue("TEKHARKODTIP"))
-            If Uygulama = Enums.Uygulama.OneWare Then
+            If Islemler.Uygulama = Enums.Uygulama.OneWare Then
                 Komut.Parameters.Clear() : Komut.Parameters.AddWithValue("@Kod", Kod)
                 Komut.CommandText = ("SELECT top 1 STOK_KODU AS STKKOD, dbo.TRK(STOK_ADI) AS STKCINSI, dbo.TRK(OLCU_BR1) STKBIRIM, dbo.TRK(KDV_ORANI) as STKKDV    FROM TBLSTSABIT WITH (NOLOCK) WHERE STOK_KODU=@Kod")
             Else
@@ -339,7 +339,7 @@ FROM  " + SirketName + "..STKKART WITH (NOLOCK) WHERE STKKOD=@Kod")
                         UserStokBakiye1.Getir(Kod)
                     Else
                         Dr.Close()
-                        If Uygulama = Enums.Uygulama.OneWare Then
+                        If Islemler.Uygulama = Enums.Uygulama.OneWare Then
                         Else
                             Dr.Close()
                             Komut.Parameters.Clear() : Komut.Parameters.AddWithValue("@Kod", Kod)

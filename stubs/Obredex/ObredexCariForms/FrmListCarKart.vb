@@ -1,0 +1,26 @@
+' Stand-in for the maker's library (ObredexCariForms): FrmListCarKart, the customer card list. In
+' pick mode (formDialog) a double-click or Enter on a row adds it to Result and closes with OK.
+
+Namespace ObredexCariForms
+
+    Public Class FrmListCarKart
+        Inherits DevExpress.XtraEditors.XtraForm
+
+        ''' <summary>The search box; a caller may fill it before the list opens.</summary>
+        Public txtAra As New DevExpress.XtraEditors.TextEdit
+
+        ''' <summary>The rows chosen in pick mode (callers read the first).</summary>
+        Public Result As New List(Of IResult)
+
+        ''' <summary>Lists the customer cards (CARKART, within CariKisit).</summary>
+        Public Sub New(formDialog As Boolean)
+            Throw New NotImplementedException()
+        End Sub
+
+        Public Class IResult
+            Public Property CarKod As String
+        End Class
+
+    End Class
+
+End Namespace
