@@ -66,10 +66,29 @@ Public Module Ortam
         AddHandler Application.Idle, bekleyen
     End Sub
 
-    ''' <summary>Calls a form's own (private) event handler, as its control's event does.</summary>
-    Public Sub Tetikle(form As Object, isleyici As String, Optional e As EventArgs = Nothing)
-        Dim metot = form.GetType.GetMethod(isleyici, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public)
-        metot.Invoke(form, {form, If(e, EventArgs.Empty)})
+    ''' <summary>Makes a control raise one of its events (its protected On... method), as a click or a key does.</summary>
+    Public Sub Olay(kontrol As Object, olayAdi As String, e As EventArgs)
+        Dim metot = kontrol.GetType.GetMethod("On" & olayAdi, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public, Nothing, {e.GetType}, Nothing)
+        metot.Invoke(kontrol, {e})
     End Sub
+
+    ''' <summary>A code no other test uses.</summary>
+    Public Function YeniKod(onEk As String) As String
+        Return onEk & Guid.NewGuid.ToString("N").Substring(0, 8).ToUpperInvariant
+    End Function
+
+    ''' <summary>Runs SQL on the program's database; the values are @p0, @p1...</summary>
+    Public Function Sql(metin As String, ParamArray degerler As Object()) As DataTable
+        Using baglanti As New SqlConnection(ObredexCommon.Islemler.Command.Connection.ConnectionString)
+            baglanti.Open()
+            Dim komut As New SqlCommand(metin, baglanti)
+            For i = 0 To degerler.Length - 1
+                komut.Parameters.AddWithValue("@p" & i, If(degerler(i), DBNull.Value))
+            Next
+            Dim tablo As New DataTable
+            tablo.Load(komut.ExecuteReader)
+            Return tablo
+        End Using
+    End Function
 
 End Module
