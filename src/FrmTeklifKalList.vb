@@ -22,7 +22,7 @@ Public Class FrmTeklifKalList
         Dim Restore As New Editors.SaveRestore(LayoutPath, KulKod)
         Restore.EventObject(HarKalTeklifGridView1, Name)
         '---------------------------
-        Dim Grid As New Views.Grid(HarKalTeklifGridView1, BarManager1)
+        Dim Grid As New ObredexCommon.Obredex.Views.Grid(HarKalTeklifGridView1, BarManager1)
         Grid.ListeAyar(50, True)
         '---------------------------
         YetkiKontrol()

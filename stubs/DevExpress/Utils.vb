@@ -1,5 +1,7 @@
-' Stand-in for DevExpress.Utils and DevExpress.Data: appearance, format and shortcut settings that
-' the designers set. Appearance is kept as plain properties; formats are applied to displayed text.
+' Stand-in for DevExpress.Utils, DevExpress.Data and DevExpress.LookAndFeel: appearance, format,
+' tooltip and shortcut settings that the designers set, the numeric mask type, and the row
+' deletion event data. Appearance is kept as plain properties; formats are applied to displayed
+' text; a super tooltip becomes the plain tooltip text of what it is set on.
 Namespace DevExpress.Utils
 
     Public Enum DefaultBoolean
@@ -33,6 +35,21 @@ Namespace DevExpress.Utils
         [Default] = 0
         BeforeText = 1
         AfterText = 2
+    End Enum
+
+    Public Enum GroupStyle
+        [Default] = 0
+        Title = 1
+        Card = 2
+        Light = 3
+    End Enum
+
+    Public Enum Locations
+        [Default] = 0
+        Top = 1
+        Bottom = 2
+        Left = 3
+        Right = 4
     End Enum
 
     Public Enum FormatType
@@ -70,6 +87,38 @@ Namespace DevExpress.Utils
         Inherits AppearanceObject
     End Class
 
+    Public Class ToolTipItemImageOptions
+        Public Property Image As Image
+    End Class
+
+    ''' <summary>A line of a super tooltip.</summary>
+    Public Class BaseToolTipItem
+        Public Property Text As String = ""
+        Public ReadOnly Property ImageOptions As New ToolTipItemImageOptions
+    End Class
+
+    Public Class ToolTipItem
+        Inherits BaseToolTipItem
+        Public Property LeftIndent As Integer
+    End Class
+
+    Public Class ToolTipTitleItem
+        Inherits BaseToolTipItem
+    End Class
+
+    Public Class ToolTipSeparatorItem
+        Inherits BaseToolTipItem
+    End Class
+
+    ''' <summary>A tooltip of several lines; shown as its lines joined, one under the other.</summary>
+    Public Class SuperToolTip
+        Public ReadOnly Property Items As New List(Of BaseToolTipItem)
+
+        Friend Function GetText() As String
+            Return String.Join(Environment.NewLine, Items.Select(Function(i) If(TypeOf i Is ToolTipSeparatorItem, "", i.Text.Trim)))
+        End Function
+    End Class
+
     ''' <summary>A key combination that triggers an editor button or a bar item.</summary>
     Public Class KeyShortcut
         Public ReadOnly Property Key As Keys
@@ -97,6 +146,43 @@ Namespace DevExpress.Utils
 
 End Namespace
 
+Namespace DevExpress.Utils.Svg
+
+    ''' <summary>A vector image as its SVG document; the resources hold it as bytes.</summary>
+    <TypeConverter(GetType(SvgImageConverter))>
+    Public Class SvgImage
+        Friend ReadOnly Data As Byte()
+        Friend Sub New(data As Byte())
+            Me.Data = data
+        End Sub
+    End Class
+
+    ''' <summary>Reads an SvgImage from the bytes a .resx entry holds.</summary>
+    Public Class SvgImageConverter
+        Inherits TypeConverter
+        Public Overrides Function CanConvertFrom(context As ITypeDescriptorContext, sourceType As Type) As Boolean
+            Return sourceType Is GetType(Byte()) OrElse MyBase.CanConvertFrom(context, sourceType)
+        End Function
+        Public Overrides Function ConvertFrom(context As ITypeDescriptorContext, culture As Globalization.CultureInfo, value As Object) As Object
+            If TypeOf value Is Byte() Then Return New SvgImage(CType(value, Byte()))
+            Return MyBase.ConvertFrom(context, culture, value)
+        End Function
+    End Class
+
+End Namespace
+
+Namespace DevExpress.LookAndFeel
+
+    ''' <summary>Colours of the skin, by their use.</summary>
+    Public Class DXSkinColors
+        Public Class ForeColors
+            Public Shared ReadOnly Property ControlText As Color = SystemColors.ControlText
+            Public Shared ReadOnly Property Question As Color = Color.FromArgb(0, 102, 204)
+        End Class
+    End Class
+
+End Namespace
+
 Namespace DevExpress.Data
 
     Public Enum SummaryItemType
@@ -108,5 +194,44 @@ Namespace DevExpress.Data
         Custom = 5
         None = 6
     End Enum
+
+    Public Enum ColumnSortOrder
+        None = 0
+        Ascending = 1
+        Descending = 2
+    End Enum
+
+    Public Class RowDeletedEventArgs
+        Inherits EventArgs
+        Public ReadOnly Property RowHandle As Integer
+        Public ReadOnly Property ListSourceIndex As Integer
+        Public ReadOnly Property Row As Object
+        Public Sub New(rowHandle As Integer, listSourceIndex As Integer, row As Object)
+            Me.RowHandle = rowHandle
+            Me.ListSourceIndex = listSourceIndex
+            Me.Row = row
+        End Sub
+    End Class
+
+    Public Delegate Sub RowDeletedEventHandler(sender As Object, e As RowDeletedEventArgs)
+
+    ''' <summary>Raised before a row is deleted; Cancel keeps it.</summary>
+    Public Class RowDeletingEventArgs
+        Inherits RowDeletedEventArgs
+        Public Property Cancel As Boolean
+        Public Sub New(rowHandle As Integer, listSourceIndex As Integer, row As Object)
+            MyBase.New(rowHandle, listSourceIndex, row)
+        End Sub
+    End Class
+
+    Public Delegate Sub RowDeletingEventHandler(sender As Object, e As RowDeletingEventArgs)
+
+End Namespace
+
+Namespace DevExpress.Data.Mask
+
+    ''' <summary>Names the numeric mask in an editor's MaskSettings: the value is a Decimal.</summary>
+    Public MustInherit Class NumericMaskManager
+    End Class
 
 End Namespace

@@ -1,7 +1,10 @@
-' Stand-in for DevExpress.XtraBars: bar managers, bars and bar items. Each bar is shown as a
-' ToolStrip in its dock control; each linked item is a button that raises ItemClick, and item
-' shortcuts work on the whole form.
+' Stand-in for DevExpress.XtraBars (and .Docking, .Docking2010): bar managers, bars and bar items.
+' Each bar is shown as a ToolStrip in its dock control (or its standalone dock control); each
+' linked item is a button that raises ItemClick, a sub-item is a drop-down of its links, a header
+' is a label, an edit item hosts the editor its repository item makes; item shortcuts work on the
+' whole form.
 Imports DevExpress.Utils
+Imports DevExpress.XtraEditors.Repository
 
 Namespace DevExpress.XtraBars
 
@@ -26,6 +29,12 @@ Namespace DevExpress.XtraBars
         Caption = 1
         CaptionInMenu = 2
         CaptionGlyph = 3
+    End Enum
+
+    Public Enum BarItemLinkAlignment
+        [Default] = 0
+        Left = 1
+        Right = 2
     End Enum
 
     Public Enum BarLinkUserDefines
@@ -73,6 +82,11 @@ Namespace DevExpress.XtraBars
         Public Property Tag As Object
         Public Property Hint As String = ""
         Public Property ItemShortcut As BarShortcut
+        Public Property ShowItemShortcut As DefaultBoolean = DefaultBoolean.Default
+        Public Property Alignment As BarItemLinkAlignment
+        Public Property RibbonStyle As Ribbon.RibbonItemStyles = Ribbon.RibbonItemStyles.All
+        Public Property VisibleInSearchMenu As Boolean = True
+        Public Property SuperTip As SuperToolTip
         Public ReadOnly Property ImageOptions As New BarItemImageOptions
         Public Property Manager As BarManager
 
@@ -122,18 +136,72 @@ Namespace DevExpress.XtraBars
             If Manager IsNot Nothing Then Manager.RaiseItemClick(e)
         End Sub
 
-        Friend Overridable Function CreateLink() As ToolStripItem
-            Dim button As New ToolStripButton(Caption)
-            button.Visible = Visibility <> BarItemVisibility.Never
-            button.Enabled = Enabled
-            AddHandler button.Click, Sub() PerformClick()
-            Links.Add(button)
-            Return button
+        ''' <summary>A new link of the item: a button on a bar, a menu item in a drop-down.</summary>
+        Friend Overridable Function CreateLink(inMenu As Boolean) As ToolStripItem
+            Dim link As ToolStripItem = If(inMenu, New ToolStripMenuItem(Caption), CType(New ToolStripButton(Caption), ToolStripItem))
+            AddHandler link.Click, Sub() PerformClick()
+            Return AddLink(link)
+        End Function
+
+        ''' <summary>Gives a new link the item's state and keeps it in step from then on.</summary>
+        Friend Function AddLink(link As ToolStripItem) As ToolStripItem
+            link.Visible = Visibility <> BarItemVisibility.Never
+            link.Enabled = Enabled
+            If SuperTip IsNot Nothing Then link.ToolTipText = SuperTip.GetText
+            If Alignment = BarItemLinkAlignment.Right Then link.Alignment = ToolStripItemAlignment.Right
+            Links.Add(link)
+            Return link
         End Function
     End Class
 
     Public Class BarButtonItem
         Inherits BarItem
+    End Class
+
+    ''' <summary>A drop-down of its own links.</summary>
+    Public Class BarSubItem
+        Inherits BarItem
+
+        Public ReadOnly Property LinksPersistInfo As New LinksInfo
+        Public Property ShowNavigationHeader As DefaultBoolean = DefaultBoolean.Default
+
+        Friend Overrides Function CreateLink(inMenu As Boolean) As ToolStripItem
+            Dim link As ToolStripDropDownItem = If(inMenu, New ToolStripMenuItem(Caption), CType(New ToolStripDropDownButton(Caption), ToolStripDropDownItem))
+            For Each info In LinksPersistInfo
+                If info.BeginGroup AndAlso link.DropDownItems.Count > 0 Then link.DropDownItems.Add(New ToolStripSeparator)
+                link.DropDownItems.Add(info.Item.CreateLink(True))
+            Next
+            Return AddLink(link)
+        End Function
+    End Class
+
+    ''' <summary>A caption between links: a bold label.</summary>
+    Public Class BarHeaderItem
+        Inherits BarItem
+
+        Friend Overrides Function CreateLink(inMenu As Boolean) As ToolStripItem
+            Dim label As New ToolStripLabel(Caption)
+            label.Font = New Font(label.Font, FontStyle.Bold)
+            Return AddLink(label)
+        End Function
+    End Class
+
+    ''' <summary>An editor on a bar: the one its repository item (Edit) makes, with the item's caption.</summary>
+    Public Class BarEditItem
+        Inherits BarItem
+
+        Public Property Edit As RepositoryItem
+
+        Friend Overrides Function CreateLink(inMenu As Boolean) As ToolStripItem
+            If Edit Is Nothing Then Return MyBase.CreateLink(inMenu)
+            Dim editor = Edit.CreateEditor()
+            If TypeOf editor Is CheckBox Then
+                editor.Text = Caption
+                editor.BackColor = Color.Transparent
+                CType(editor, CheckBox).AutoSize = True
+            End If
+            Return AddLink(New ToolStripControlHost(editor) With {.Text = Caption, .AutoSize = True})
+        End Function
     End Class
 
     ''' <summary>The link of an item on a bar, as the designer persists it.</summary>
@@ -151,7 +219,7 @@ Namespace DevExpress.XtraBars
         End Sub
 
         Public Sub New(userDefine As BarLinkUserDefines, item As BarItem, paintStyle As BarItemPaintStyle)
-            Me.Item = item
+            Me.New(item)
         End Sub
 
         Public Sub New(userDefine As BarLinkUserDefines, item As BarItem, caption As String, beginGroup As Boolean, visible As Boolean, mostRecentlyUsed As Boolean, width As Integer, image As Image, paintStyle As BarItemPaintStyle)
@@ -170,6 +238,7 @@ Namespace DevExpress.XtraBars
         Public Property DrawDragBorder As Boolean
         Public Property MultiLine As Boolean
         Public Property UseWholeRow As Boolean
+        Public Property MinHeight As Integer
     End Class
 
     ''' <summary>A toolbar: a ToolStrip of its linked items.</summary>
@@ -179,6 +248,8 @@ Namespace DevExpress.XtraBars
         Public Property DockRow As Integer
         Public Property DockStyle As BarDockStyle = BarDockStyle.Top
         Public Property Text As String = ""
+        Public Property FloatLocation As Point
+        Public Property StandaloneBarDockControl As StandaloneBarDockControl
         Public ReadOnly Property LinksPersistInfo As New LinksInfo
         Public ReadOnly Property OptionsBar As New BarOptions
         Friend Strip As ToolStrip
@@ -198,8 +269,9 @@ Namespace DevExpress.XtraBars
             Strip = New ToolStrip With {.GripStyle = ToolStripGripStyle.Hidden, .Dock = System.Windows.Forms.DockStyle.Fill, .Visible = _visible}
             For Each info In LinksPersistInfo
                 If info.BeginGroup AndAlso Strip.Items.Count > 0 Then Strip.Items.Add(New ToolStripSeparator)
-                Strip.Items.Add(info.Item.CreateLink())
+                Strip.Items.Add(info.Item.CreateLink(False))
             Next
+            If OptionsBar.MinHeight > 0 Then Strip.MinimumSize = New Size(0, OptionsBar.MinHeight)
             Return Strip
         End Function
     End Class
@@ -218,6 +290,11 @@ Namespace DevExpress.XtraBars
         Public Property Manager As BarManager
     End Class
 
+    ''' <summary>A dock area placed anywhere on the form, for bars docked Standalone.</summary>
+    Public Class StandaloneBarDockControl
+        Inherits BarDockControl
+    End Class
+
     Public Class BarDockControls
         Inherits List(Of BarDockControl)
     End Class
@@ -230,6 +307,8 @@ Namespace DevExpress.XtraBars
         Public Property MainMenu As Bar
         Public Property StatusBar As Bar
         Public Property MaxItemId As Integer
+        Public Property DockManager As Docking.DockManager
+        Public ReadOnly Property RepositoryItems As New RepositoryItemCollection
         Public ReadOnly Property Bars As New Bars
         Public ReadOnly Property Items As New BarManagerItems
         Public ReadOnly Property DockControls As New BarDockControls
@@ -239,6 +318,7 @@ Namespace DevExpress.XtraBars
         Public Event ItemClick As ItemClickEventHandler
 
         Public Sub New()
+            MyBase.New()
         End Sub
 
         Public Sub New(container As IContainer)
@@ -254,6 +334,7 @@ Namespace DevExpress.XtraBars
                 Dim f = TryCast(value, System.Windows.Forms.Form)
                 If f IsNot Nothing Then
                     f.KeyPreview = True
+                    RemoveHandler f.KeyDown, AddressOf FormKeyDown
                     AddHandler f.KeyDown, AddressOf FormKeyDown
                 End If
             End Set
@@ -283,7 +364,8 @@ Namespace DevExpress.XtraBars
                 item.Manager = Me
             Next
             For Each bar In Bars
-                Dim dock = DockControls.Find(Function(d) d.Dock = ToDock(bar.DockStyle))
+                Dim dock = If(bar.StandaloneBarDockControl, DockControls.Find(Function(d) Not TypeOf d Is StandaloneBarDockControl AndAlso d.Dock = ToDock(bar.DockStyle)))
+                If dock Is Nothing AndAlso bar.DockStyle = BarDockStyle.Standalone Then dock = DockControls.Find(Function(d) TypeOf d Is StandaloneBarDockControl)
                 Dim strip = bar.CreateStrip()
                 If dock IsNot Nothing Then
                     dock.Controls.Add(strip)
@@ -307,6 +389,32 @@ Namespace DevExpress.XtraBars
 
 End Namespace
 
+Namespace DevExpress.XtraBars.Docking
+
+    ''' <summary>Owns a form's dock panels; the program's forms have none, so it keeps their settings.</summary>
+    Public Class DockManager
+        Inherits Component
+        Implements ISupportInitialize
+
+        Public Property Form As ContainerControl
+        Public Property MenuManager As Object
+        Public ReadOnly Property TopZIndexControls As New List(Of String)
+
+        Public Sub New(container As IContainer)
+            container.Add(Me)
+        End Sub
+
+        Public Sub BeginInit() Implements ISupportInitialize.BeginInit
+            TopZIndexControls.Clear()
+        End Sub
+
+        Public Sub EndInit() Implements ISupportInitialize.EndInit
+            If Form IsNot Nothing Then Form.PerformLayout()
+        End Sub
+    End Class
+
+End Namespace
+
 Namespace DevExpress.XtraBars.Docking2010
 
     Public Enum ButtonStyle
@@ -323,5 +431,14 @@ Namespace DevExpress.XtraBars.Docking2010
     End Class
 
     Public Delegate Sub BaseButtonEventHandler(sender As Object, e As BaseButtonEventArgs)
+
+    ''' <summary>A header button of a dock panel was pressed.</summary>
+    Public Class ButtonEventArgs
+        Inherits EventArgs
+        Public ReadOnly Property Button As DevExpress.XtraEditors.ButtonPanel.IBaseButton
+        Public Sub New(button As DevExpress.XtraEditors.ButtonPanel.IBaseButton)
+            Me.Button = button
+        End Sub
+    End Class
 
 End Namespace

@@ -1,52 +1,107 @@
 ' Stand-in for DevExpress.XtraEditors: forms, editors and containers, each on the nearest
 ' System.Windows.Forms control. An editor keeps its value in EditValue and raises the events that
-' the program handles; its settings live in Properties (a repository item).
+' the program handles; its settings live in Properties (a repository item, see Repository.vb).
+' Editors raise no events while their Properties are being initialised by the designer.
 Imports DevExpress.Utils
 Imports DevExpress.XtraEditors.Controls
 Imports DevExpress.XtraEditors.Repository
 
 Namespace DevExpress.XtraEditors
 
+    Public Enum ImageAlignToText
+        None = 0
+        LeftTop = 1
+        LeftCenter = 2
+        LeftBottom = 3
+        RightTop = 4
+        RightCenter = 5
+        RightBottom = 6
+        TopLeft = 7
+        TopCenter = 8
+        TopRight = 9
+        BottomLeft = 10
+        BottomCenter = 11
+        BottomRight = 12
+    End Enum
+
     Public Class FormIconOptions
         Public Property Image As Image
         Public Property Icon As Icon
+        Public Property SvgImage As Svg.SvgImage
     End Class
 
     Public Class XtraForm
         Inherits Form
         Public ReadOnly Property IconOptions As New FormIconOptions
         Public ReadOnly Property Appearance As New AppearanceObject
+
+        Protected Overrides Sub OnLoad(e As EventArgs)
+            If IconOptions.Icon IsNot Nothing Then Icon = IconOptions.Icon
+            MyBase.OnLoad(e)
+        End Sub
     End Class
 
     Public Class XtraUserControl
         Inherits UserControl
     End Class
 
+    ''' <summary>Applies the settings of an appearance to a control.</summary>
+    Friend Module AppearanceApply
+        Friend Sub Apply(a As AppearanceObject, control As Control)
+            If a.Options.UseFont AndAlso a.Font IsNot Nothing Then control.Font = a.Font
+            If a.Options.UseForeColor AndAlso Not a.ForeColor.IsEmpty Then control.ForeColor = a.ForeColor
+            If a.Options.UseBackColor AndAlso Not a.BackColor.IsEmpty Then control.BackColor = a.BackColor
+        End Sub
+
+        Friend Function ToTextAlign(h As HorzAlignment) As HorizontalAlignment
+            Select Case h
+                Case HorzAlignment.Far : Return HorizontalAlignment.Right
+                Case HorzAlignment.Center : Return HorizontalAlignment.Center
+                Case Else : Return HorizontalAlignment.Left
+            End Select
+        End Function
+    End Module
+
     Public Class LabelControl
         Inherits Label
         Public ReadOnly Property Appearance As New AppearanceObject
+
         Public Sub New()
             AutoSize = True
+        End Sub
+
+        Protected Overrides Sub OnCreateControl()
+            MyBase.OnCreateControl()
+            AppearanceApply.Apply(Appearance, Me)
         End Sub
     End Class
 
     ''' <summary>
-    ''' A text editor. EditValue follows the typed text; setting EditValue shows its text. Both
-    ''' raise EditValueChanged.
+    ''' A text editor. EditValue follows the typed text (a Decimal with a numeric mask); setting
+    ''' EditValue shows its text in the item's format. Both raise EditValueChanged and TextChanged.
+    ''' Text that stands for no value yet (a half-typed number or date) leaves EditValue as it
+    ''' was, and leaving the editor shows the value's text again.
     ''' </summary>
     Public Class TextEdit
         Inherits TextBox
         Implements ISupportInitialize
 
-        Protected ReadOnly _properties As RepositoryItem
+        Private _item As RepositoryItem
         Private _editValue As Object
         Private _syncing As Boolean
+        ''' <summary>Set when the value changes; the grid posts an in-place editor's value when set.</summary>
+        Friend EditModified As Boolean
+        ''' <summary>True when the editor edits a grid cell: Enter then belongs to the grid.</summary>
+        Friend InGrid As Boolean
+
+        Public Property EnterMoveNextControl As Boolean
+        Public Property MenuManager As Object
+        Public Property SuperTip As SuperToolTip
 
         Public Event EditValueChanged As EventHandler
 
         Public Sub New()
-            _properties = CreateRepositoryItem()
-            _properties.OwnerEdit = Me
+            UseItem(CreateRepositoryItem())
         End Sub
 
         Protected Overridable Function CreateRepositoryItem() As RepositoryItem
@@ -55,8 +110,35 @@ Namespace DevExpress.XtraEditors
 
         Public ReadOnly Property Properties As RepositoryItemTextEdit
             Get
-                Return CType(_properties, RepositoryItemTextEdit)
+                Return CType(_item, RepositoryItemTextEdit)
             End Get
+        End Property
+
+        Friend ReadOnly Property Item As RepositoryItem
+            Get
+                Return _item
+            End Get
+        End Property
+
+        ''' <summary>Makes the editor work with an item (its own, or a grid column's).</summary>
+        Friend Sub UseItem(item As RepositoryItem)
+            If _item IsNot Nothing Then RemoveHandler _item.Changed, AddressOf ItemChanged
+            _item = item
+            AddHandler _item.Changed, AddressOf ItemChanged
+            ApplyProperties()
+        End Sub
+
+        Private Sub ItemChanged(sender As Object, e As EventArgs)
+            ApplyProperties()
+        End Sub
+
+        Public Shadows Property [ReadOnly] As Boolean
+            Get
+                Return _item.ReadOnly
+            End Get
+            Set(value As Boolean)
+                _item.ReadOnly = value
+            End Set
         End Property
 
         Public Property EditValue As Object
@@ -64,56 +146,132 @@ Namespace DevExpress.XtraEditors
                 Return _editValue
             End Get
             Set(value As Object)
-                If Object.Equals(_editValue, value) Then Return
+                If SameValue(_editValue, value) Then Return
                 _editValue = value
-                _syncing = True
-                Try
-                    MyBase.Text = GetDisplayText(value)
-                Finally
-                    _syncing = False
-                End Try
+                EditModified = True
+                ShowValue()
                 OnEditValueChanged(EventArgs.Empty)
             End Set
         End Property
 
-        ''' <summary>The text shown for a value.</summary>
-        Protected Overridable Function GetDisplayText(value As Object) As String
-            Return _properties.DisplayFormat.GetDisplayText(value)
+        Private Shared Function SameValue(a As Object, b As Object) As Boolean
+            Return Object.Equals(a, b) AndAlso (a Is Nothing OrElse a.GetType Is b.GetType)
         End Function
 
-        ''' <summary>The value that typed text stands for.</summary>
-        Protected Overridable Function ParseText(text As String) As Object
-            Return text
-        End Function
+        ''' <summary>Sets the value without raising events (a grid cell loading into its editor).</summary>
+        Friend Sub LoadValue(value As Object)
+            _editValue = value
+            ShowValue()
+            EditModified = False
+        End Sub
+
+        ''' <summary>Shows the text of the value.</summary>
+        Friend Sub ShowValue()
+            Dim text = _item.GetDisplayText(_editValue)
+            If MyBase.Text = text Then Return
+            _syncing = True
+            Try
+                MyBase.Text = text
+            Finally
+                _syncing = False
+            End Try
+        End Sub
 
         Protected Overrides Sub OnTextChanged(e As EventArgs)
             If Not _syncing Then
-                _editValue = ParseText(MyBase.Text)
-                MyBase.OnTextChanged(e)
-                OnEditValueChanged(EventArgs.Empty)
-            Else
-                MyBase.OnTextChanged(e)
+                Dim value As Object = Nothing
+                If _item.TryParse(MyBase.Text, value) AndAlso Not SameValue(_editValue, value) Then
+                    _editValue = value
+                    EditModified = True
+                    If Not _item.IsLoading Then MyBase.OnTextChanged(e)
+                    OnEditValueChanged(EventArgs.Empty)
+                    Return
+                End If
             End If
+            If Not _item.IsLoading Then MyBase.OnTextChanged(e)
         End Sub
 
         Protected Overridable Sub OnEditValueChanged(e As EventArgs)
+            If _item.IsLoading Then Return
             RaiseEvent EditValueChanged(Me, e)
-            _properties.RaiseEditValueChanged(Me, e)
+            _item.RaiseEditValueChanged(Me, e)
         End Sub
+
+        Protected Overrides Sub OnLeave(e As EventArgs)
+            MyBase.OnLeave(e)
+            ShowValue()
+        End Sub
+
+        Protected Overrides Sub OnKeyPress(e As KeyPressEventArgs)
+            Dim item = TryCast(_item, RepositoryItemTextEdit)
+            If item IsNot Nothing AndAlso item.IsNumeric AndAlso Not Char.IsControl(e.KeyChar) AndAlso Not Char.IsDigit(e.KeyChar) Then
+                Dim f = Globalization.NumberFormatInfo.CurrentInfo
+                If Not (e.KeyChar = "-"c OrElse e.KeyChar = "%"c OrElse f.NumberDecimalSeparator.Contains(e.KeyChar) OrElse f.NumberGroupSeparator.Contains(e.KeyChar)) Then e.Handled = True
+            End If
+            MyBase.OnKeyPress(e)
+        End Sub
+
+        Protected Overrides Sub OnKeyDown(e As KeyEventArgs)
+            MyBase.OnKeyDown(e)
+            If Not e.Handled AndAlso Not InGrid AndAlso EnterMoveNextControl AndAlso e.KeyData = Keys.Enter Then
+                e.Handled = True
+                e.SuppressKeyPress = True
+                Dim container As Control = FindForm()
+                If container IsNot Nothing Then container.SelectNextControl(Me, True, True, True, True)
+            End If
+        End Sub
+
+        ''' <summary>Whether text can be typed (ButtonEdit's TextEditStyle can forbid it).</summary>
+        Protected Overridable ReadOnly Property TextEditable As Boolean
+            Get
+                Return True
+            End Get
+        End Property
 
         ''' <summary>Applies the repository item's settings to the control.</summary>
         Friend Overridable Sub ApplyProperties()
-            Dim item = TryCast(_properties, RepositoryItemTextEdit)
-            MyBase.ReadOnly = _properties.ReadOnly
-            If item IsNot Nothing AndAlso item.MaxLength > 0 Then MaxLength = item.MaxLength
+            Dim item = TryCast(_item, RepositoryItemTextEdit)
+            MyBase.ReadOnly = _item.ReadOnly OrElse Not TextEditable
+            MaxLength = If(item IsNot Nothing AndAlso item.MaxLength > 0, item.MaxLength, 32767)
+            Dim a = _item.Appearance, ro = _item.AppearanceReadOnly
+            TextAlign = If(a.Options.UseTextOptions, ToTextAlign(a.TextOptions.HAlignment), HorizontalAlignment.Left)
+            BackColor = If(_item.ReadOnly AndAlso ro.Options.UseBackColor, ro.BackColor, If(a.Options.UseBackColor, a.BackColor, SystemColors.Window))
+            ForeColor = If(_item.ReadOnly AndAlso ro.Options.UseForeColor, ro.ForeColor, If(a.Options.UseForeColor, a.ForeColor, SystemColors.WindowText))
+            If _item.ReadOnly AndAlso ro.Options.UseFont AndAlso ro.Font IsNot Nothing Then
+                Font = ro.Font
+            ElseIf a.Options.UseFont AndAlso a.Font IsNot Nothing Then
+                Font = a.Font
+            End If
+            ShowValue()
         End Sub
 
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
+            _item.BeginInit()
         End Sub
 
         Public Sub EndInit() Implements ISupportInitialize.EndInit
-            ApplyProperties()
+            _item.EndInit()
         End Sub
+    End Class
+
+    Public Class MemoEdit
+        Inherits TextEdit
+
+        Public Sub New()
+            Multiline = True
+            AcceptsReturn = True
+            ScrollBars = ScrollBars.Vertical
+        End Sub
+
+        Protected Overrides Function CreateRepositoryItem() As RepositoryItem
+            Return New RepositoryItemMemoEdit
+        End Function
+
+        Public Shadows ReadOnly Property Properties As RepositoryItemMemoEdit
+            Get
+                Return CType(Item, RepositoryItemMemoEdit)
+            End Get
+        End Property
     End Class
 
     ''' <summary>A text editor with buttons at its right edge; a click raises ButtonClick.</summary>
@@ -124,8 +282,7 @@ Namespace DevExpress.XtraEditors
 
         Public Sub New()
             Controls.Add(_buttonPanel)
-            AddHandler Properties.Buttons.Changed, AddressOf BuildButtons
-            BuildButtons(Me, EventArgs.Empty)
+            BuildButtons()
         End Sub
 
         Protected Overrides Function CreateRepositoryItem() As RepositoryItem
@@ -134,7 +291,7 @@ Namespace DevExpress.XtraEditors
 
         Public Shadows ReadOnly Property Properties As RepositoryItemButtonEdit
             Get
-                Return CType(_properties, RepositoryItemButtonEdit)
+                Return CType(Item, RepositoryItemButtonEdit)
             End Get
         End Property
 
@@ -152,26 +309,50 @@ Namespace DevExpress.XtraEditors
 
         ''' <summary>Presses one of the editor's buttons, as a click on it does.</summary>
         Public Sub PerformClick(button As EditorButton)
+            If button.Enabled Then OnButtonPressed(button)
+        End Sub
+
+        ''' <summary>A button was pressed: raises ButtonClick with this editor as sender.</summary>
+        Protected Overridable Sub OnButtonPressed(button As EditorButton)
             Properties.RaiseButtonClick(Me, New ButtonPressedEventArgs(button))
         End Sub
 
-        Private Sub BuildButtons(sender As Object, e As EventArgs)
-            _buttonPanel.Controls.Clear()
-            For Each b In Properties.Buttons.Reverse
-                Dim editorButton = b
-                Dim control As New EditorButtonBox With {.Text = If(editorButton.Caption <> "", editorButton.Caption, "…"), .Width = If(editorButton.Width > 0, editorButton.Width, 22), .Dock = DockStyle.Left, .Visible = editorButton.Visible, .Enabled = editorButton.Enabled}
-                AddHandler control.Click, Sub() PerformClick(editorButton)
-                _buttonPanel.Controls.Add(control)
-            Next
-            _buttonPanel.Width = Properties.Buttons.Where(Function(b) b.Visible).Sum(Function(b) If(b.Width > 0, b.Width, 22))
+        Protected Overrides ReadOnly Property TextEditable As Boolean
+            Get
+                Return Properties.TextEditStyle = TextEditStyles.Standard
+            End Get
+        End Property
+
+        Friend Overrides Sub ApplyProperties()
+            MyBase.ApplyProperties()
+            If _buttonPanel IsNot Nothing Then BuildButtons()
         End Sub
 
-        ''' <summary>A drawn button inside the text box (real buttons are not drawn there).</summary>
+        Private Sub BuildButtons()
+            _buttonPanel.Controls.Clear()
+            Dim width = 0
+            For Each b In Properties.Buttons.Reverse
+                If Not b.Visible Then Continue For
+                Dim editorButton = b
+                Dim w = If(editorButton.Width > 0, editorButton.Width, 20)
+                Dim control As New EditorButtonBox With {.Text = editorButton.DisplayText, .Width = w, .Dock = DockStyle.Left, .Enabled = editorButton.Enabled, .Cursor = Cursors.Default}
+                AddHandler control.Click, Sub() PerformClick(editorButton)
+                _buttonPanel.Controls.Add(control)
+                width += w
+            Next
+            _buttonPanel.Width = width
+        End Sub
+
+        ''' <summary>A drawn button inside the text box; it takes no focus from the text.</summary>
         Private Class EditorButtonBox
             Inherits Control
+            Public Sub New()
+                SetStyle(ControlStyles.Selectable, False)
+                SetStyle(ControlStyles.ResizeRedraw, True)
+            End Sub
             Protected Overrides Sub OnPaint(e As PaintEventArgs)
                 ControlPaint.DrawButton(e.Graphics, ClientRectangle, If(Enabled, ButtonState.Normal, ButtonState.Inactive))
-                TextRenderer.DrawText(e.Graphics, Text, Font, ClientRectangle, ForeColor, TextFormatFlags.HorizontalCenter Or TextFormatFlags.VerticalCenter)
+                TextRenderer.DrawText(e.Graphics, Text, Font, ClientRectangle, If(Enabled, ForeColor, SystemColors.GrayText), TextFormatFlags.HorizontalCenter Or TextFormatFlags.VerticalCenter)
             End Sub
         End Class
 
@@ -179,12 +360,386 @@ Namespace DevExpress.XtraEditors
             MyBase.OnKeyDown(e)
             If e.Handled Then Return
             For Each b In Properties.Buttons
-                If b.Shortcut IsNot Nothing AndAlso b.Shortcut.Key <> Keys.None AndAlso b.Shortcut.Key = e.KeyData Then
+                If b.Visible AndAlso b.Shortcut IsNot Nothing AndAlso b.Shortcut.Key <> Keys.None AndAlso b.Shortcut.Key = e.KeyData Then
                     e.Handled = True
+                    e.SuppressKeyPress = True
                     PerformClick(b)
                     Return
                 End If
             Next
+        End Sub
+    End Class
+
+    ''' <summary>A check box; Checked and EditValue (a Boolean) go together.</summary>
+    Public Class CheckEdit
+        Inherits CheckBox
+        Implements ISupportInitialize
+
+        Private _item As RepositoryItemCheckEdit
+        Public Property EnterMoveNextControl As Boolean
+        Public Property MenuManager As Object
+
+        Public Event EditValueChanged As EventHandler
+
+        Public Sub New()
+            UseItem(New RepositoryItemCheckEdit)
+        End Sub
+
+        Public ReadOnly Property Properties As RepositoryItemCheckEdit
+            Get
+                Return _item
+            End Get
+        End Property
+
+        Friend Sub UseItem(item As RepositoryItemCheckEdit)
+            If _item IsNot Nothing Then RemoveHandler _item.Changed, AddressOf ItemChanged
+            _item = item
+            AddHandler _item.Changed, AddressOf ItemChanged
+            ItemChanged(item, EventArgs.Empty)
+        End Sub
+
+        Private Sub ItemChanged(sender As Object, e As EventArgs)
+            Text = _item.Caption
+            AutoCheck = Not _item.ReadOnly
+        End Sub
+
+        Public Property EditValue As Object
+            Get
+                Return Checked
+            End Get
+            Set(value As Object)
+                Checked = RepositoryItemCheckEdit.ToBoolean(value)
+            End Set
+        End Property
+
+        Protected Overrides Sub OnCheckedChanged(e As EventArgs)
+            If _item.IsLoading Then Return
+            MyBase.OnCheckedChanged(e)
+            _item.RaiseCheckedChanged(Me, e)
+            RaiseEvent EditValueChanged(Me, e)
+            _item.RaiseEditValueChanged(Me, e)
+        End Sub
+
+        Protected Overrides Sub OnKeyDown(e As KeyEventArgs)
+            MyBase.OnKeyDown(e)
+            If Not e.Handled AndAlso EnterMoveNextControl AndAlso e.KeyData = Keys.Enter AndAlso FindForm() IsNot Nothing Then
+                e.Handled = True
+                FindForm.SelectNextControl(Me, True, True, True, True)
+            End If
+        End Sub
+
+        Public Sub BeginInit() Implements ISupportInitialize.BeginInit
+            _item.BeginInit()
+        End Sub
+
+        Public Sub EndInit() Implements ISupportInitialize.EndInit
+            _item.EndInit()
+        End Sub
+    End Class
+
+    ''' <summary>Options as radio buttons; EditValue is the Value of the chosen item.</summary>
+    Public Class RadioGroup
+        Inherits Panel
+        Implements ISupportInitialize
+
+        Private _item As RepositoryItemRadioGroup
+        Private _editValue As Object
+        Private _building As Boolean
+        Public Property EnterMoveNextControl As Boolean
+        Public Property SuperTip As SuperToolTip
+
+        Public Event SelectedIndexChanged As EventHandler
+        Public Event EditValueChanged As EventHandler
+
+        Public Sub New()
+            UseItem(New RepositoryItemRadioGroup)
+        End Sub
+
+        Public ReadOnly Property Properties As RepositoryItemRadioGroup
+            Get
+                Return _item
+            End Get
+        End Property
+
+        Friend Sub UseItem(item As RepositoryItemRadioGroup)
+            If _item IsNot Nothing Then RemoveHandler _item.Changed, AddressOf ItemChanged
+            _item = item
+            AddHandler _item.Changed, AddressOf ItemChanged
+            ItemChanged(item, EventArgs.Empty)
+        End Sub
+
+        Public Property EditValue As Object
+            Get
+                Return _editValue
+            End Get
+            Set(value As Object)
+                If Object.Equals(_editValue, value) Then Return
+                _editValue = value
+                ShowSelection()
+                If _item.IsLoading Then Return
+                RaiseEvent SelectedIndexChanged(Me, EventArgs.Empty)
+                RaiseEvent EditValueChanged(Me, EventArgs.Empty)
+                _item.RaiseEditValueChanged(Me, EventArgs.Empty)
+            End Set
+        End Property
+
+        ''' <summary>The index of the item whose Value is EditValue (compared as text when the types differ).</summary>
+        Public Property SelectedIndex As Integer
+            Get
+                For i = 0 To _item.Items.Count - 1
+                    If Object.Equals(_item.Items(i).Value, _editValue) Then Return i
+                Next
+                For i = 0 To _item.Items.Count - 1
+                    If _editValue IsNot Nothing AndAlso _item.Items(i).Value IsNot Nothing AndAlso _item.Items(i).Value.ToString = _editValue.ToString Then Return i
+                Next
+                Return -1
+            End Get
+            Set(value As Integer)
+                EditValue = If(value >= 0 AndAlso value < _item.Items.Count, _item.Items(value).Value, Nothing)
+            End Set
+        End Property
+
+        Private Sub ItemChanged(sender As Object, e As EventArgs)
+            _building = True
+            Try
+                Controls.Clear()
+                For i = 0 To _item.Items.Count - 1
+                    Dim index = i
+                    Dim button As New RadioButton With {.Text = _item.Items(i).Description, .Enabled = _item.Items(i).Enabled AndAlso Not _item.ReadOnly, .AutoSize = False}
+                    AddHandler button.CheckedChanged, Sub()
+                                                          If button.Checked AndAlso Not _building Then SelectedIndex = index
+                                                      End Sub
+                    Controls.Add(button)
+                Next
+                BorderStyle = If(_item.BorderStyle = BorderStyles.NoBorder, Windows.Forms.BorderStyle.None, Windows.Forms.BorderStyle.FixedSingle)
+                If _item.Appearance.Options.UseBackColor Then BackColor = _item.Appearance.BackColor
+                LayoutButtons()
+            Finally
+                _building = False
+            End Try
+            ShowSelection()
+        End Sub
+
+        Private Sub ShowSelection()
+            Dim index = SelectedIndex
+            _building = True
+            Try
+                For i = 0 To Controls.Count - 1
+                    CType(Controls(i), RadioButton).Checked = (i = index)
+                Next
+            Finally
+                _building = False
+            End Try
+        End Sub
+
+        ''' <summary>Items side by side when they fit, else one under another.</summary>
+        Private Sub LayoutButtons()
+            Dim n = Controls.Count
+            If n = 0 Then Return
+            Dim area = ClientRectangle
+            Dim sideBySide = area.Width \ n >= 60 AndAlso area.Height < 24 * n
+            For i = 0 To n - 1
+                Controls(i).Bounds = If(sideBySide, New Rectangle(area.Left + i * area.Width \ n, area.Top, area.Width \ n, area.Height), New Rectangle(area.Left, area.Top + i * area.Height \ n, area.Width, Math.Max(area.Height \ n, 18)))
+            Next
+        End Sub
+
+        Protected Overrides Sub OnResize(e As EventArgs)
+            MyBase.OnResize(e)
+            LayoutButtons()
+        End Sub
+
+        Public Sub BeginInit() Implements ISupportInitialize.BeginInit
+            _item.BeginInit()
+        End Sub
+
+        Public Sub EndInit() Implements ISupportInitialize.EndInit
+            _item.EndInit()
+        End Sub
+    End Class
+
+    ''' <summary>An image box; EditValue is the Image (bytes are read as an image).</summary>
+    Public Class PictureEdit
+        Inherits PictureBox
+        Implements ISupportInitialize
+
+        Private _item As RepositoryItemPictureEdit
+        Private _editValue As Object
+        Public Property EnterMoveNextControl As Boolean
+        Public Property MenuManager As Object
+
+        Public Event EditValueChanged As EventHandler
+
+        Public Sub New()
+            UseItem(New RepositoryItemPictureEdit)
+        End Sub
+
+        Public ReadOnly Property Properties As RepositoryItemPictureEdit
+            Get
+                Return _item
+            End Get
+        End Property
+
+        Friend Sub UseItem(item As RepositoryItemPictureEdit)
+            If _item IsNot Nothing Then RemoveHandler _item.Changed, AddressOf ItemChanged
+            _item = item
+            AddHandler _item.Changed, AddressOf ItemChanged
+            ItemChanged(item, EventArgs.Empty)
+        End Sub
+
+        Private Sub ItemChanged(sender As Object, e As EventArgs)
+            Select Case _item.SizeMode
+                Case PictureSizeMode.Stretch, PictureSizeMode.StretchHorizontal, PictureSizeMode.StretchVertical : SizeMode = PictureBoxSizeMode.StretchImage
+                Case PictureSizeMode.Zoom, PictureSizeMode.Squeeze : SizeMode = PictureBoxSizeMode.Zoom
+                Case Else : SizeMode = PictureBoxSizeMode.Normal
+            End Select
+            BorderStyle = If(_item.BorderStyle = BorderStyles.NoBorder, Windows.Forms.BorderStyle.None, Windows.Forms.BorderStyle.FixedSingle)
+            If _item.Appearance.Options.UseBackColor Then BackColor = _item.Appearance.BackColor
+        End Sub
+
+        Public Shadows Property Image As Image
+            Get
+                Return MyBase.Image
+            End Get
+            Set(value As Image)
+                EditValue = value
+            End Set
+        End Property
+
+        Public Property EditValue As Object
+            Get
+                Return _editValue
+            End Get
+            Set(value As Object)
+                _editValue = value
+                If TypeOf value Is Image Then
+                    MyBase.Image = CType(value, Image)
+                ElseIf TypeOf value Is Byte() AndAlso CType(value, Byte()).Length > 0 Then
+                    MyBase.Image = Drawing.Image.FromStream(New IO.MemoryStream(CType(value, Byte())))
+                Else
+                    MyBase.Image = Nothing
+                End If
+                If _item.IsLoading Then Return
+                RaiseEvent EditValueChanged(Me, EventArgs.Empty)
+                _item.RaiseEditValueChanged(Me, EventArgs.Empty)
+            End Set
+        End Property
+
+        Public Sub BeginInit() Implements ISupportInitialize.BeginInit
+            _item.BeginInit()
+        End Sub
+
+        Public Sub EndInit() Implements ISupportInitialize.EndInit
+            _item.EndInit()
+        End Sub
+    End Class
+
+    Public Class SimpleButtonImageOptions
+        Private ReadOnly _owner As SimpleButton
+        Private _alignment As ImageAlignToText
+
+        Friend Sub New(owner As SimpleButton)
+            _owner = owner
+        End Sub
+
+        Public Property Image As Image
+            Get
+                Return _owner.ShownImage
+            End Get
+            Set(value As Image)
+                _owner.ShownImage = value
+            End Set
+        End Property
+
+        Public Property ImageToTextAlignment As ImageAlignToText
+            Get
+                Return _alignment
+            End Get
+            Set(value As ImageAlignToText)
+                _alignment = value
+                Select Case value
+                    Case ImageAlignToText.TopLeft, ImageAlignToText.TopCenter, ImageAlignToText.TopRight : _owner.TextImageRelation = TextImageRelation.ImageAboveText
+                    Case ImageAlignToText.BottomLeft, ImageAlignToText.BottomCenter, ImageAlignToText.BottomRight : _owner.TextImageRelation = TextImageRelation.TextAboveImage
+                    Case ImageAlignToText.RightTop, ImageAlignToText.RightCenter, ImageAlignToText.RightBottom : _owner.TextImageRelation = TextImageRelation.TextBeforeImage
+                    Case ImageAlignToText.None : _owner.TextImageRelation = TextImageRelation.Overlay
+                    Case Else : _owner.TextImageRelation = TextImageRelation.ImageBeforeText
+                End Select
+            End Set
+        End Property
+    End Class
+
+    Public Class SimpleButton
+        Inherits Button
+        Public ReadOnly Property ImageOptions As SimpleButtonImageOptions
+
+        Public Sub New()
+            ImageOptions = New SimpleButtonImageOptions(Me)
+            TextImageRelation = TextImageRelation.ImageBeforeText
+        End Sub
+
+        Friend Property ShownImage As Image
+            Get
+                Return Image
+            End Get
+            Set(value As Image)
+                Image = value
+            End Set
+        End Property
+    End Class
+
+    ''' <summary>A panel with a border unless BorderStyle is NoBorder.</summary>
+    Public Class PanelControl
+        Inherits Panel
+        Implements ISupportInitialize
+
+        Private _borderStyle As BorderStyles
+
+        Public Sub New()
+            MyBase.BorderStyle = Windows.Forms.BorderStyle.FixedSingle
+        End Sub
+
+        Public Shadows Property BorderStyle As BorderStyles
+            Get
+                Return _borderStyle
+            End Get
+            Set(value As BorderStyles)
+                _borderStyle = value
+                MyBase.BorderStyle = If(value = BorderStyles.NoBorder, Windows.Forms.BorderStyle.None, Windows.Forms.BorderStyle.FixedSingle)
+            End Set
+        End Property
+
+        Public Sub BeginInit() Implements ISupportInitialize.BeginInit
+            SuspendLayout()
+        End Sub
+
+        Public Sub EndInit() Implements ISupportInitialize.EndInit
+            ResumeLayout()
+        End Sub
+    End Class
+
+    ''' <summary>A horizontal line across the middle of its area, inside its Padding.</summary>
+    Public Class SeparatorControl
+        Inherits Control
+        Implements ISupportInitialize
+
+        Public Sub New()
+            SetStyle(ControlStyles.ResizeRedraw, True)
+            SetStyle(ControlStyles.Selectable, False)
+            TabStop = False
+        End Sub
+
+        Protected Overrides Sub OnPaint(e As PaintEventArgs)
+            MyBase.OnPaint(e)
+            Dim area = New Rectangle(Padding.Left, Padding.Top, Math.Max(0, Width - Padding.Horizontal), Math.Max(0, Height - Padding.Vertical))
+            Dim y = area.Top + area.Height \ 2
+            e.Graphics.DrawLine(SystemPens.ControlDark, area.Left, y, area.Right, y)
+        End Sub
+
+        Public Sub BeginInit() Implements ISupportInitialize.BeginInit
+            SuspendLayout()
+        End Sub
+
+        Public Sub EndInit() Implements ISupportInitialize.EndInit
+            ResumeLayout()
         End Sub
     End Class
 
@@ -193,10 +748,13 @@ Namespace DevExpress.XtraEditors
         Inherits GroupBox
         Implements ISupportInitialize
 
+        Public ReadOnly Property Appearance As New AppearanceObject
         Public ReadOnly Property AppearanceCaption As New AppearanceObject
         Public ReadOnly Property CaptionImageOptions As New GroupCaptionImageOptions
         Public ReadOnly Property CustomHeaderButtons As New ButtonsPanelControl.BaseButtonCollection
         Public Property CustomHeaderButtonsLocation As GroupElementLocation
+        Public Property CaptionLocation As Locations
+        Public Property GroupStyle As GroupStyle
         Public Property ShowCaption As Boolean = True
 
         Public Event CustomButtonClick As XtraBars.Docking2010.BaseButtonEventHandler
@@ -236,10 +794,18 @@ Namespace DevExpress.XtraEditors
             If _headerButtons.Count > 0 Then BuildButtons(Me, e)
         End Sub
 
+        Protected Overrides Sub OnCreateControl()
+            MyBase.OnCreateControl()
+            If Appearance.Options.UseBackColor Then BackColor = Appearance.BackColor
+            If Not ShowCaption Then Text = ""
+        End Sub
+
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
+            SuspendLayout()
         End Sub
 
         Public Sub EndInit() Implements ISupportInitialize.EndInit
+            ResumeLayout()
         End Sub
     End Class
 
@@ -253,9 +819,11 @@ Namespace DevExpress.XtraEditors
         Implements ISupportInitialize
 
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
+            SuspendLayout()
         End Sub
 
         Public Sub EndInit() Implements ISupportInitialize.EndInit
+            ResumeLayout()
         End Sub
     End Class
 
@@ -303,10 +871,12 @@ Namespace DevExpress.XtraEditors
             ApplyPosition()
         End Sub
 
-        Public Sub BeginInit() Implements ISupportInitialize.BeginInit
+        Public Shadows Sub BeginInit() Implements ISupportInitialize.BeginInit
+            MyBase.BeginInit()
         End Sub
 
-        Public Sub EndInit() Implements ISupportInitialize.EndInit
+        Public Shadows Sub EndInit() Implements ISupportInitialize.EndInit
+            MyBase.EndInit()
             ApplyPosition()
         End Sub
     End Class
@@ -337,7 +907,7 @@ Namespace DevExpress.XtraEditors.ButtonsPanelControl
         Public ReadOnly Property Tag As Object
         Public ReadOnly Property ImageOptions As ButtonImageOptions
 
-        Public Sub New(caption As String, visible As Boolean, imageOptions As ButtonImageOptions, style As XtraBars.Docking2010.ButtonStyle, toolTip As String, groupIndex As Integer, enabled As Boolean, superTip As Object, useCaption As Boolean, isChecked As Boolean, visibleInHeader As Boolean, tag As Object, imageIndex As Integer)
+        Public Sub New(caption As String, visible As Boolean, imageOptions As ButtonImageOptions, style As XtraBars.Docking2010.ButtonStyle, toolTip As String, groupIndex As Integer, enabled As Boolean, superTip As SuperToolTip, useCaption As Boolean, isChecked As Boolean, visibleInHeader As Boolean, tag As Object, imageIndex As Integer)
             Me.Caption = caption
             Me.Visible = visible
             Me.ImageOptions = imageOptions
@@ -364,183 +934,6 @@ Namespace DevExpress.XtraEditors.ButtonsPanelControl
         Protected Overrides Sub RemoveItem(index As Integer)
             MyBase.RemoveItem(index)
             RaiseEvent Changed(Me, EventArgs.Empty)
-        End Sub
-    End Class
-
-End Namespace
-
-Namespace DevExpress.XtraEditors.Controls
-
-    Public Enum ButtonPredefines
-        Glyph = 0
-        Close = 1
-        Right = 2
-        Left = 3
-        Up = 4
-        Down = 5
-        OK = 6
-        Plus = 7
-        Minus = 8
-        Undo = 9
-        Redo = 10
-        Delete = 11
-        Search = 12
-        Clear = 13
-        SpinUp = 14
-        SpinDown = 15
-        SpinRight = 16
-        SpinLeft = 17
-        Ellipsis = 18
-        Combo = 19
-        DropDown = 20
-    End Enum
-
-    Public Class EditorButtonImageOptions
-        Public Property Image As Image
-    End Class
-
-    ''' <summary>A button of a ButtonEdit; Tag and Kind tell the handler which one was pressed.</summary>
-    Public Class EditorButton
-        Public Property Kind As ButtonPredefines = ButtonPredefines.Ellipsis
-        Public Property Caption As String = ""
-        Public Property Width As Integer = -1
-        Public Property Enabled As Boolean = True
-        Public Property Visible As Boolean = True
-        Public Property IsLeft As Boolean
-        Public Property Shortcut As KeyShortcut
-        Public Property ToolTip As String = ""
-        Public Property Tag As Object
-        Public ReadOnly Property ImageOptions As EditorButtonImageOptions
-
-        Public Sub New()
-            ImageOptions = New EditorButtonImageOptions
-        End Sub
-
-        Public Sub New(kind As ButtonPredefines)
-            Me.New()
-            Me.Kind = kind
-        End Sub
-
-        Public Sub New(kind As ButtonPredefines, caption As String, width As Integer, enabled As Boolean, visible As Boolean, isLeft As Boolean, imageOptions As EditorButtonImageOptions, shortcut As KeyShortcut, appearance As SerializableAppearanceObject, appearanceHovered As SerializableAppearanceObject, appearancePressed As SerializableAppearanceObject, appearanceDisabled As SerializableAppearanceObject, toolTip As String, tag As Object, superTip As Object, toolTipAnchor As ToolTipAnchor)
-            Me.Kind = kind
-            Me.Caption = caption
-            Me.Width = width
-            Me.Enabled = enabled
-            Me.Visible = visible
-            Me.IsLeft = isLeft
-            Me.ImageOptions = If(imageOptions, New EditorButtonImageOptions)
-            Me.Shortcut = shortcut
-            Me.ToolTip = toolTip
-            Me.Tag = tag
-        End Sub
-    End Class
-
-    Public Class EditorButtonCollection
-        Inherits System.Collections.ObjectModel.Collection(Of EditorButton)
-
-        Public Event Changed As EventHandler
-
-        Public Sub AddRange(buttons As EditorButton())
-            For Each b In buttons
-                Add(b)
-            Next
-        End Sub
-
-        Protected Overrides Sub InsertItem(index As Integer, item As EditorButton)
-            MyBase.InsertItem(index, item)
-            RaiseEvent Changed(Me, EventArgs.Empty)
-        End Sub
-
-        Protected Overrides Sub RemoveItem(index As Integer)
-            MyBase.RemoveItem(index)
-            RaiseEvent Changed(Me, EventArgs.Empty)
-        End Sub
-
-        Protected Overrides Sub ClearItems()
-            MyBase.ClearItems()
-            RaiseEvent Changed(Me, EventArgs.Empty)
-        End Sub
-    End Class
-
-    Public Class ButtonPressedEventArgs
-        Inherits EventArgs
-        Public ReadOnly Property Button As EditorButton
-        Public Sub New(button As EditorButton)
-            Me.Button = button
-        End Sub
-    End Class
-
-    Public Delegate Sub ButtonPressedEventHandler(sender As Object, e As ButtonPressedEventArgs)
-
-End Namespace
-
-Namespace DevExpress.XtraEditors.Repository
-
-    ''' <summary>
-    ''' An editor's settings and events. A standalone editor owns one; a grid column shares one
-    ''' among the cells it edits, and the events carry the editor as sender.
-    ''' </summary>
-    Public Class RepositoryItem
-        Inherits Component
-        Implements ISupportInitialize
-
-        Private _readOnly As Boolean
-        Friend OwnerEdit As TextEdit
-
-        Public Property Name As String = ""
-        Public Property AutoHeight As Boolean = True
-        Public ReadOnly Property Appearance As New AppearanceObject
-        Public ReadOnly Property DisplayFormat As New FormatInfo
-        Public ReadOnly Property EditFormat As New FormatInfo
-
-        Public Event EditValueChanged As EventHandler
-
-        Public Property [ReadOnly] As Boolean
-            Get
-                Return _readOnly
-            End Get
-            Set(value As Boolean)
-                _readOnly = value
-                If OwnerEdit IsNot Nothing Then OwnerEdit.ApplyProperties()
-            End Set
-        End Property
-
-        Friend Sub RaiseEditValueChanged(sender As Object, e As EventArgs)
-            RaiseEvent EditValueChanged(sender, e)
-        End Sub
-
-        Public Sub BeginInit() Implements ISupportInitialize.BeginInit
-        End Sub
-
-        Public Sub EndInit() Implements ISupportInitialize.EndInit
-            If OwnerEdit IsNot Nothing Then OwnerEdit.ApplyProperties()
-        End Sub
-    End Class
-
-    Public Class RepositoryItemTextEdit
-        Inherits RepositoryItem
-
-        Private _maxLength As Integer
-        Public Property MaxLength As Integer
-            Get
-                Return _maxLength
-            End Get
-            Set(value As Integer)
-                _maxLength = value
-                If OwnerEdit IsNot Nothing Then OwnerEdit.ApplyProperties()
-            End Set
-        End Property
-    End Class
-
-    Public Class RepositoryItemButtonEdit
-        Inherits RepositoryItemTextEdit
-
-        Public ReadOnly Property Buttons As New EditorButtonCollection
-
-        Public Event ButtonClick As ButtonPressedEventHandler
-
-        Friend Sub RaiseButtonClick(sender As Object, e As ButtonPressedEventArgs)
-            RaiseEvent ButtonClick(sender, e)
         End Sub
     End Class
 
