@@ -51,11 +51,9 @@ Namespace DevExpress.XtraGrid.Views.Base
 
         Friend MustOverride Sub SetDataSource(value As Object)
 
-        Public Overridable Sub BeginInit() Implements ISupportInitialize.BeginInit
-        End Sub
+        Public MustOverride Sub BeginInit() Implements ISupportInitialize.BeginInit
 
-        Public Overridable Sub EndInit() Implements ISupportInitialize.EndInit
-        End Sub
+        Public MustOverride Sub EndInit() Implements ISupportInitialize.EndInit
     End Class
 
     Public Class CellValueChangedEventArgs
@@ -138,6 +136,7 @@ Namespace DevExpress.XtraGrid.Views.Base
         Private _focusedColumn As GridColumn
         Private _initializing As Boolean
         Private ReadOnly _defaultItems As New Dictionary(Of GridColumn, RepositoryItem)
+        Private _changingRows As Boolean
         Friend DataView As DataView
 
         Public ReadOnly Property Columns As GridColumnCollection
@@ -149,7 +148,6 @@ Namespace DevExpress.XtraGrid.Views.Base
         Public Event RowDeleting As DevExpress.Data.RowDeletingEventHandler
         Public Event RowDeleted As DevExpress.Data.RowDeletedEventHandler
         Public Event InitNewRow As InitNewRowEventHandler
-        Public Event ShowingEditor As CancelEventHandler
 
         Public Sub New()
             Columns = New GridColumnCollection(Me)
@@ -184,8 +182,13 @@ Namespace DevExpress.XtraGrid.Views.Base
             RaiseFocusChanged(previous)
         End Sub
 
+        ''' <summary>Rows came or went in the data source: the footer follows, and focus stays on a row that exists.</summary>
         Private Sub DataChanged(sender As Object, e As ListChangedEventArgs)
             If IsShown Then GridControl.UpdateFooter()
+            If _changingRows OrElse _focusedRowHandle < RowCount OrElse _focusedRowHandle < 0 Then Return
+            Dim previous = _focusedRowHandle
+            _focusedRowHandle = If(RowCount > 0, RowCount - 1, GridControl.InvalidRowHandle)
+            RaiseFocusChanged(previous)
         End Sub
 
         Public Function IsValidRowHandle(rowHandle As Integer) As Boolean
@@ -425,7 +428,12 @@ Namespace DevExpress.XtraGrid.Views.Base
             If DataView Is Nothing Then Return
             If IsShown AndAlso Not GridControl.CloseEditor(True) Then Return
             Dim row = DataView.Table.NewRow()
-            DataView.Table.Rows.Add(row)
+            _changingRows = True
+            Try
+                DataView.Table.Rows.Add(row)
+            Finally
+                _changingRows = False
+            End Try
             Dim handle = -1
             For i = DataView.Count - 1 To 0 Step -1
                 If DataView(i).Row Is row Then
@@ -448,8 +456,13 @@ Namespace DevExpress.XtraGrid.Views.Base
             RaiseEvent RowDeleting(Me, deleting)
             If deleting.Cancel Then Return
             Dim row = rowView.Row
-            row.Delete()
-            RaiseEvent RowDeleted(Me, New DevExpress.Data.RowDeletedEventArgs(rowHandle, listIndex, row))
+            _changingRows = True
+            Try
+                row.Delete()
+            Finally
+                _changingRows = False
+            End Try
+            RaiseEvent RowDeleted(Me, New DevExpress.Data.RowDeletedEventArgs(rowHandle, listIndex, rowView))
             Dim previous = _focusedRowHandle
             If _focusedRowHandle >= RowCount Then _focusedRowHandle = If(RowCount > 0, RowCount - 1, GridControl.InvalidRowHandle)
             ShowFocusedRow()
@@ -491,12 +504,6 @@ Namespace DevExpress.XtraGrid.Views.Base
             End Get
         End Property
 
-        Public ReadOnly Property IsEditing As Boolean
-            Get
-                Return ActiveEditor IsNot Nothing
-            End Get
-        End Property
-
         ''' <summary>Ends the pending edit of the focused row's data (the grid writes each cell at once).</summary>
         Public Function UpdateCurrentRow() As Boolean
             CloseEditor()
@@ -531,12 +538,6 @@ Namespace DevExpress.XtraGrid.Views.Base
 
         Friend Function CanEditCell(rowHandle As Integer, column As GridColumn) As Boolean
             Return Editable AndAlso column IsNot Nothing AndAlso column.OptionsColumn.AllowEdit AndAlso column.OptionsColumn.AllowFocus AndAlso Not column.OptionsColumn.ReadOnly AndAlso IsValidRowHandle(rowHandle) AndAlso Not GetCellItem(rowHandle, column, True).ReadOnly
-        End Function
-
-        Friend Function RaiseShowingEditor() As Boolean
-            Dim e As New CancelEventArgs
-            RaiseEvent ShowingEditor(Me, e)
-            Return Not e.Cancel
         End Function
 
         ''' <summary>The repository item of a cell: ColumnEdit, or one after the column's type.</summary>

@@ -1,6 +1,6 @@
 ' Stand-in for the drop-down editors of DevExpress.XtraEditors: ComboBoxEdit, LookUpEdit, DateEdit
 ' and CalcEdit. Each is a ButtonEdit whose first button (or F4, Alt+Down) opens its drop-down: a
-' list, a month calendar or a calculator, shown on the editor's form just below the editor. The
+' list, a month calendar or a calculator (all drawn here, none takes the focus from the text), shown on the editor's form just below the editor. The
 ' keys Up, Down, Enter and Escape work the open list while the text keeps the focus.
 Imports System.Globalization
 Imports DevExpress.Utils
@@ -22,7 +22,7 @@ Namespace DevExpress.XtraEditors
             Return New RepositoryItemPopupBase
         End Function
 
-        Public ReadOnly Property IsPopupOpen As Boolean
+        Friend ReadOnly Property IsPopupOpen As Boolean
             Get
                 Return _popup IsNot Nothing
             End Get
@@ -40,7 +40,7 @@ Namespace DevExpress.XtraEditors
             End If
         End Sub
 
-        Public Sub ShowPopup()
+        Friend Sub ShowPopup()
             If IsPopupOpen Then Return
             Dim allowed = CType(Item, RepositoryItemPopupBase).AllowDropDownWhenReadOnly = DefaultBoolean.True
             If Item.ReadOnly AndAlso Not allowed Then Return
@@ -59,7 +59,7 @@ Namespace DevExpress.XtraEditors
             content.BringToFront()
         End Sub
 
-        Public Sub ClosePopup()
+        Friend Sub ClosePopup()
             Dim content = _popup
             If content Is Nothing Then Return
             _popup = Nothing
@@ -445,41 +445,108 @@ Namespace DevExpress.XtraEditors
             End Get
         End Property
 
-        ''' <summary>EditValue as a Date (Date.MinValue when it is none).</summary>
-        Public Property DateTime As Date
-            Get
-                Return If(TypeOf EditValue Is Date, CDate(EditValue), Date.MinValue)
-            End Get
-            Set(value As Date)
-                EditValue = value
-            End Set
-        End Property
-
         Protected Overrides Function CreatePopupControl() As Control
-            Dim calendar As New MonthCalendar With {.MaxSelectionCount = 1}
-            If TypeOf EditValue Is Date Then calendar.SetDate(CDate(EditValue))
-            AddHandler calendar.DateSelected, Sub(s, e)
-                                                  EditValue = e.Start.Date.Add(If(TypeOf EditValue Is Date, CDate(EditValue).TimeOfDay, TimeSpan.Zero))
-                                                  EndPopup()
-                                              End Sub
+            Dim calendar As New CalendarBox(If(TypeOf EditValue Is Date, CDate(EditValue), Date.Today)) With {.Font = Font}
+            AddHandler calendar.Picked, Sub() Pick(calendar.Selected)
             Return calendar
         End Function
 
+        Private Sub Pick(day As Date)
+            EditValue = day.Date.Add(If(TypeOf EditValue Is Date, CDate(EditValue).TimeOfDay, TimeSpan.Zero))
+            EndPopup()
+        End Sub
+
         Protected Overrides Function PopupKey(keyData As Keys) As Boolean
-            Dim calendar = CType(Popup, MonthCalendar)
-            Dim day = calendar.SelectionStart
+            Dim calendar = CType(Popup, CalendarBox)
             Select Case keyData
-                Case Keys.Left : calendar.SetDate(day.AddDays(-1))
-                Case Keys.Right : calendar.SetDate(day.AddDays(1))
-                Case Keys.Up : calendar.SetDate(day.AddDays(-7))
-                Case Keys.Down : calendar.SetDate(day.AddDays(7))
-                Case Keys.Enter
-                    EditValue = day.Date
-                    EndPopup()
+                Case Keys.Left : calendar.Selected = calendar.Selected.AddDays(-1)
+                Case Keys.Right : calendar.Selected = calendar.Selected.AddDays(1)
+                Case Keys.Up : calendar.Selected = calendar.Selected.AddDays(-7)
+                Case Keys.Down : calendar.Selected = calendar.Selected.AddDays(7)
+                Case Keys.PageUp : calendar.Selected = calendar.Selected.AddMonths(-1)
+                Case Keys.PageDown : calendar.Selected = calendar.Selected.AddMonths(1)
+                Case Keys.Enter : Pick(calendar.Selected)
                 Case Else : Return False
             End Select
             Return True
         End Function
+    End Class
+
+    ''' <summary>A drawn month calendar for DateEdit: arrows change the month, a click picks a day. It never takes the focus.</summary>
+    Friend Class CalendarBox
+        Inherits Control
+
+        Private _selected As Date
+        Friend Event Picked As EventHandler
+
+        Friend Sub New(day As Date)
+            _selected = day.Date
+            SetStyle(ControlStyles.Selectable, False)
+            SetStyle(ControlStyles.OptimizedDoubleBuffer Or ControlStyles.AllPaintingInWmPaint Or ControlStyles.UserPaint Or ControlStyles.ResizeRedraw, True)
+            BackColor = SystemColors.Window
+            Size = New Size(7 * 28 + 2, 8 * 20 + 4)
+        End Sub
+
+        Friend Property Selected As Date
+            Get
+                Return _selected
+            End Get
+            Set(value As Date)
+                _selected = value.Date
+                Invalidate()
+            End Set
+        End Property
+
+        Private ReadOnly Property FirstShown As Date
+            Get
+                Dim first = New Date(_selected.Year, _selected.Month, 1)
+                Dim offset = (CInt(first.DayOfWeek) - CInt(Globalization.CultureInfo.CurrentCulture.DateTimeFormat.FirstDayOfWeek) + 7) Mod 7
+                Return first.AddDays(-offset)
+            End Get
+        End Property
+
+        Private Function CellOf(i As Integer) As Rectangle
+            Return New Rectangle(1 + (i Mod 7) * 28, 2 + (2 + i \ 7) * 20, 28, 20)
+        End Function
+
+        Protected Overrides Sub OnPaint(e As PaintEventArgs)
+            Dim g = e.Graphics
+            Dim f = Globalization.CultureInfo.CurrentCulture.DateTimeFormat
+            g.DrawRectangle(SystemPens.ControlDark, 0, 0, Width - 1, Height - 1)
+            g.FillRectangle(SystemBrushes.Control, 1, 1, Width - 2, 20)
+            TextRenderer.DrawText(g, "‹", Font, New Rectangle(1, 2, 28, 20), SystemColors.ControlText)
+            TextRenderer.DrawText(g, "›", Font, New Rectangle(Width - 29, 2, 28, 20), SystemColors.ControlText)
+            TextRenderer.DrawText(g, _selected.ToString("MMMM yyyy"), Font, New Rectangle(29, 2, Width - 58, 20), SystemColors.ControlText)
+            For i = 0 To 6
+                Dim name = f.AbbreviatedDayNames((i + CInt(f.FirstDayOfWeek)) Mod 7)
+                TextRenderer.DrawText(g, name, Font, New Rectangle(1 + i * 28, 22, 28, 20), SystemColors.GrayText)
+            Next
+            Dim day = FirstShown
+            For i = 0 To 41
+                Dim cell = CellOf(i)
+                If day = _selected Then g.FillRectangle(SystemBrushes.Highlight, cell)
+                If day = Date.Today Then g.DrawRectangle(Pens.Red, cell.X, cell.Y, cell.Width - 1, cell.Height - 1)
+                Dim color = If(day = _selected, SystemColors.HighlightText, If(day.Month = _selected.Month, SystemColors.WindowText, SystemColors.GrayText))
+                TextRenderer.DrawText(g, day.Day.ToString, Font, cell, color)
+                day = day.AddDays(1)
+            Next
+        End Sub
+
+        Protected Overrides Sub OnMouseDown(e As MouseEventArgs)
+            MyBase.OnMouseDown(e)
+            If e.Y < 22 Then
+                If e.X < 29 Then Selected = _selected.AddMonths(-1)
+                If e.X > Width - 29 Then Selected = _selected.AddMonths(1)
+                Return
+            End If
+            For i = 0 To 41
+                If CellOf(i).Contains(e.Location) Then
+                    Selected = FirstShown.AddDays(i)
+                    RaiseEvent Picked(Me, EventArgs.Empty)
+                    Return
+                End If
+            Next
+        End Sub
     End Class
 
     ''' <summary>A number editor (EditValue a Decimal) with a calculator drop-down.</summary>

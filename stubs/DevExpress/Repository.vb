@@ -386,7 +386,7 @@ Namespace DevExpress.XtraEditors.Repository
     ''' An editor's settings and events. Changes that matter to the editors that use the item
     ''' (read-only, length, buttons, list) raise Changed once initialisation has ended.
     ''' </summary>
-    Public MustInherit Class RepositoryItem
+    Public Class RepositoryItem
         Inherits Component
         Implements ISupportInitialize
 
@@ -442,8 +442,12 @@ Namespace DevExpress.XtraEditors.Repository
             Return True
         End Function
 
-        ''' <summary>A new editor that works with this item (in a grid cell or on a bar).</summary>
-        Friend MustOverride Function CreateEditor() As Control
+        ''' <summary>A new editor that works with this item (in a grid cell or on a bar): a text editor unless the item is one with its own.</summary>
+        Friend Overridable Function CreateEditor() As Control
+            Dim editor As New TextEdit
+            editor.UseItem(Me)
+            Return editor
+        End Function
 
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
             _loading += 1
@@ -507,12 +511,6 @@ Namespace DevExpress.XtraEditors.Repository
             If Not Decimal.TryParse(plain, NumberStyles.Number Or NumberStyles.AllowCurrencySymbol, CultureInfo.CurrentCulture, number) Then Return False
             value = number
             Return True
-        End Function
-
-        Friend Overrides Function CreateEditor() As Control
-            Dim editor As New TextEdit
-            editor.UseItem(Me)
-            Return editor
         End Function
 
         Friend Shared Function IsNumber(value As Object) As Boolean
@@ -815,7 +813,6 @@ Namespace DevExpress.XtraEditors.Repository
 
         Private _caption As String = ""
         Public Property NullStyle As StyleIndeterminate = StyleIndeterminate.Grayed
-        Public Property GlyphAlignment As HorzAlignment
 
         Public Event CheckedChanged As EventHandler
 

@@ -186,7 +186,11 @@ Namespace DevExpress.XtraBars
         End Function
     End Class
 
-    ''' <summary>An editor on a bar: the one its repository item (Edit) makes, with the item's caption.</summary>
+    ''' <summary>
+    ''' An editor on a bar: the one its repository item (Edit) makes, with the item's caption. A
+    ''' check editor is a checkable menu item (or toggle button) whose changes go through its
+    ''' CheckEdit, so CheckedChanged comes with that editor as sender.
+    ''' </summary>
     Public Class BarEditItem
         Inherits BarItem
 
@@ -195,12 +199,19 @@ Namespace DevExpress.XtraBars
         Friend Overrides Function CreateLink(inMenu As Boolean) As ToolStripItem
             If Edit Is Nothing Then Return MyBase.CreateLink(inMenu)
             Dim editor = Edit.CreateEditor()
-            If TypeOf editor Is CheckBox Then
-                editor.Text = Caption
-                editor.BackColor = Color.Transparent
-                CType(editor, CheckBox).AutoSize = True
+            Dim check = TryCast(editor, DevExpress.XtraEditors.CheckEdit)
+            If check Is Nothing Then Return AddLink(New ToolStripControlHost(editor) With {.Text = Caption})
+            Dim link As ToolStripItem
+            If inMenu Then
+                Dim menuItem As New ToolStripMenuItem(Caption) With {.CheckOnClick = True}
+                AddHandler menuItem.CheckedChanged, Sub() check.Checked = menuItem.Checked
+                link = menuItem
+            Else
+                Dim button As New ToolStripButton(Caption) With {.CheckOnClick = True}
+                AddHandler button.CheckedChanged, Sub() check.Checked = button.Checked
+                link = button
             End If
-            Return AddLink(New ToolStripControlHost(editor) With {.Text = Caption, .AutoSize = True})
+            Return AddLink(link)
         End Function
     End Class
 

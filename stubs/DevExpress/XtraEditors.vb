@@ -323,9 +323,12 @@ Namespace DevExpress.XtraEditors
             End Get
         End Property
 
+        ''' <summary>Also rebuilds the buttons. Text cannot flow around them, so it keeps to the left of them.</summary>
         Friend Overrides Sub ApplyProperties()
             MyBase.ApplyProperties()
-            If _buttonPanel IsNot Nothing Then BuildButtons()
+            If _buttonPanel Is Nothing Then Return
+            BuildButtons()
+            If _buttonPanel.Width > 0 Then TextAlign = HorizontalAlignment.Left
         End Sub
 
         Private Sub BuildButtons()
@@ -336,7 +339,10 @@ Namespace DevExpress.XtraEditors
                 Dim editorButton = b
                 Dim w = If(editorButton.Width > 0, editorButton.Width, 20)
                 Dim control As New EditorButtonBox With {.Text = editorButton.DisplayText, .Width = w, .Dock = DockStyle.Left, .Enabled = editorButton.Enabled, .Cursor = Cursors.Default}
-                AddHandler control.Click, Sub() PerformClick(editorButton)
+                AddHandler control.Click, Sub()
+                                              If CanFocus AndAlso Not Focused Then Focus()
+                                              PerformClick(editorButton)
+                                          End Sub
                 _buttonPanel.Controls.Add(control)
                 width += w
             Next

@@ -215,7 +215,6 @@ Namespace DevExpress.XtraGrid
             If shown < 0 OrElse Not view.IsValidRowHandle(handle) OrElse handle >= Rows.Count OrElse Not view.CanEditCell(handle, column) Then Return False
             Dim item = view.GetCellItem(handle, column, True)
             If TypeOf item Is RepositoryItemCheckEdit Then Return False
-            If Not view.RaiseShowingEditor() Then Return False
             Dim editor As Control = Nothing
             If Not _editors.TryGetValue(item, editor) Then
                 editor = item.CreateEditor()

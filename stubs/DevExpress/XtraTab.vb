@@ -51,13 +51,19 @@ Namespace DevExpress.XtraTab
         Private _initializing As Boolean
         Private _showing As Boolean
         Private _headerLocation As TabHeaderLocation
+        Private _pendingSelection As XtraTabPage
 
         Public Property SelectedTabPage As XtraTabPage
             Get
                 Return TryCast(SelectedTab, XtraTabPage)
             End Get
             Set(value As XtraTabPage)
-                If value IsNot Nothing AndAlso TabPages.Contains(value) Then SelectedTab = value
+                _pendingSelection = Nothing
+                If value Is Nothing OrElse TabPages.Contains(value) Then
+                    SelectedTab = value
+                Else
+                    _pendingSelection = value
+                End If
             End Set
         End Property
 
@@ -78,6 +84,7 @@ Namespace DevExpress.XtraTab
             page.Owner = Me
             If Not _pages.Contains(page) Then _pages.Add(page)
             If Not _initializing AndAlso Not page.PageVisible Then ShowPages()
+            If page Is _pendingSelection Then SelectedTabPage = page
         End Sub
 
         ''' <summary>Puts exactly the visible pages in the tab row, in their first order.</summary>
