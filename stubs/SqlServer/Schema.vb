@@ -1,6 +1,6 @@
-' Stand-in for Microsoft SQL Server: makes the databases. Each src/Database/NAME.sql file (SQL
-' Server DDL, batches split by GO lines) becomes the PostgreSQL schema lower(NAME) when that
-' schema does not exist yet. Also installs the tsql helper functions the translation calls.
+' Stand-in for Microsoft SQL Server: makes the databases. The src/Database/NAME.sql and
+' NAME.PART.sql files (SQL Server DDL, batches split by GO lines) become the PostgreSQL schema
+' lower(NAME), in file name order, when that schema does not exist yet. Also installs the tsql helper functions the translation calls.
 Imports System.IO
 Imports System.Text.RegularExpressions
 Imports Npgsql
@@ -39,38 +39,40 @@ Public Module Ddl
                 Log.Write($"No schema folder ({folder}); databases are left as they are.")
                 Return
             End If
-            For Each file In Directory.GetFiles(folder, "*.sql").OrderBy(Function(f) f, StringComparer.Ordinal)
-                Dim database = Path.GetFileNameWithoutExtension(file)
+            For Each files In Directory.GetFiles(folder, "*.sql").OrderBy(Function(f) f, StringComparer.Ordinal).GroupBy(Function(f) Path.GetFileName(f).Split("."c)(0))
+                Dim database = files.Key
                 If Catalog.SchemaExists(SchemaOf(database)) Then
                     Log.Write($"Database {database} exists (schema {SchemaOf(database)}).")
                     Continue For
                 End If
-                LoadFile(ex, file, database)
+                LoadFiles(ex, files.ToList, database)
             Next
         Finally
             ex.Close()
         End Try
     End Sub
 
-    Private Sub LoadFile(ex As Executor, file As String, database As String)
-        Log.Write($"Creating database {database} from {file}")
+    Private Sub LoadFiles(ex As Executor, files As List(Of String), database As String)
+        Log.Write($"Creating database {database} from {String.Join(", ", files)}")
         ex.Tx = ex.Pg.BeginTransaction()
         ex.State.CurrentDb = database
         Using cmd As New NpgsqlCommand("CREATE SCHEMA " & Q(SchemaOf(database)) & "; SET LOCAL search_path TO " & Q(SchemaOf(database)) & ", dbo", ex.Pg, ex.Tx)
             cmd.ExecuteNonQuery()
         End Using
         Catalog.Load(ex.Pg)
-        Dim batches = Regex.Split(System.IO.File.ReadAllText(file), "^[ \t]*GO[ \t]*\r?$", RegexOptions.Multiline Or RegexOptions.IgnoreCase)
-        For Each batch In batches
-            If batch.Trim() = "" Then Continue For
-            Try
-                For Each s In New Parser(batch).ParseBatch()
-                    ex.Run(s, New Dictionary(Of String, Variable)(StringComparer.OrdinalIgnoreCase))
-                Next
-            Catch e As Exception
-                ex.Rollback()
-                Throw New Exception($"{file}: {e.Message}{vbLf}in batch:{vbLf}{batch.Trim()}{vbLf}PostgreSQL: {ex.LastSql}", e)
-            End Try
+        For Each file In files
+            Dim batches = Regex.Split(System.IO.File.ReadAllText(file), "^[ \t]*GO[ \t]*\r?$", RegexOptions.Multiline Or RegexOptions.IgnoreCase)
+            For Each batch In batches
+                If batch.Trim() = "" Then Continue For
+                Try
+                    For Each s In New Parser(batch).ParseBatch()
+                        ex.Run(s, New Dictionary(Of String, Variable)(StringComparer.OrdinalIgnoreCase))
+                    Next
+                Catch e As Exception
+                    ex.Rollback()
+                    Throw New Exception($"{file}: {e.Message}{vbLf}in batch:{vbLf}{batch.Trim()}{vbLf}PostgreSQL: {ex.LastSql}", e)
+                End Try
+            Next
         Next
         ' Identity columns continue after any explicit ids in the reference rows.
         Catalog.Load(ex.Pg)
