@@ -218,9 +218,10 @@ Partial Public Class FrmListTeklif
             ' Enter acts like a double click on the row, and Escape closes the form.
             If e.KeyCode = Keys.Enter Then GridControl1_DoubleClick(sender, e)
             If e.KeyCode = Keys.Escape Then Me.Close()
-            ' Up on the first row removes focus. Down on the last data row wraps to the first row.
-            If e.KeyCode = Keys.Up And ListTeklifGridView1.FocusedRowHandle = 0 Then ListTeklifGridView1.FocusedRowHandle = -1
-            If e.KeyCode = Keys.Down And ListTeklifGridView1.FocusedRowHandle = ListTeklifGridView1.DataRowCount - 1 Then ListTeklifGridView1.FocusedRowHandle = 0
+            ' Up on the first row removes focus. Down on the last data row wraps to the first row;
+            ' the key is handled, so the grid does not move the focus on from there.
+            If e.KeyCode = Keys.Up And ListTeklifGridView1.FocusedRowHandle = 0 Then ListTeklifGridView1.FocusedRowHandle = -1 : e.Handled = True
+            If e.KeyCode = Keys.Down And ListTeklifGridView1.FocusedRowHandle = ListTeklifGridView1.DataRowCount - 1 Then ListTeklifGridView1.FocusedRowHandle = 0 : e.Handled = True
         Catch ex As Exception
 
         End Try

@@ -1,7 +1,6 @@
 Imports DevExpress.XtraPrinting
 Imports DevExpress.XtraGrid.Columns
 Imports System.Data.SqlClient
-Imports ObredexCommon
 Imports ObredexCommon.Obredex.Enums
 Imports ObredexCrmForms.Modules.Teklif
 Imports ObredexCariForms
@@ -86,7 +85,6 @@ Partial Public Class FrmListTeklif
         secKullanici.DataSource = Islemler.DtKullanicilar
         secKullanici.ValueMember = "KULKOD"
         secKullanici.DisplayMember = "KULADI"
-        Text = If(Modul = Moduller.Teklif, "Teklif Listesi (Satış)", "Teklif Listesi (Servis)")
         BaslikGetir()
         YetkiKontrol()
     End Sub

@@ -16,7 +16,7 @@ Public Module Program
         Application.Run(Ekran(If(args.Length > 0, args(0), "FrmListTeklif"), args.Length > 1 AndAlso args(1) = "Servis"))
     End Sub
 
-    ''' <summary>Sets up Islemler from the settings.</summary>
+    ''' <summary>Sets up Islemler from the settings, then the signed-in user and the user and salesperson lists.</summary>
     Public Sub Oturum()
         Islemler.ApplicationName = My.Application.Info.ProductName
         Islemler.Command = New SqlCommand With {.Connection = New SqlConnection(My.Settings.Baglanti)}
@@ -25,7 +25,30 @@ Public Module Program
         Islemler.KulKod = My.Settings.KulKod
         Islemler.Uygulama = CType([Enum].Parse(GetType(Uygulama), My.Settings.Uygulama, True), Uygulama)
         Islemler.LayoutPath = If(My.Settings.LayoutPath <> "", My.Settings.LayoutPath, IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData), "IxbeTix"))
+        ' The signed-in user (an unknown code has no name, level or rights) and the lookup lists.
+        Dim kullanici = Oku("SELECT KULADI, KULSEVNO, KULDEPARTMAN, KULYETKIKOD, KULYONETICI FROM " & Islemler.MasterName & "..TKULDETAY WHERE KULKOD=@p0", Islemler.KulKod)
+        Dim satir = If(kullanici.Rows.Count > 0, kullanici.Rows(0), kullanici.NewRow)
+        Islemler.KulAdi = satir("KULADI").ToString.Trim
+        Islemler.KulSevNo = If(IsDBNull(satir("KULSEVNO")), 0, CInt(satir("KULSEVNO")))
+        Islemler.KulDepartman = satir("KULDEPARTMAN").ToString.Trim
+        Islemler.KulInfo.KULYETKIKOD = satir("KULYETKIKOD").ToString.Trim
+        Islemler.KulInfo.KULYONETICI = If(IsDBNull(satir("KULYONETICI")), 0, CInt(satir("KULYONETICI")))
+        Islemler.DtKullanicilar = Oku("SELECT KULKOD, KULADI FROM " & Islemler.MasterName & "..TKULDETAY ORDER BY KULKOD")
+        Islemler.DtPlasiyerler = Oku("SELECT SATPLSKOD, SATPLSUNVAN FROM " & Islemler.SirketName & "..SATPLASIYER ORDER BY SATPLSKOD")
     End Sub
+
+    ''' <summary>The rows of a query on the session's database; the values are @p0, @p1...</summary>
+    Private Function Oku(sql As String, ParamArray degerler As Object()) As DataTable
+        Using baglanti As New SqlConnection(Islemler.ConnectionString)
+            Dim komut As New SqlCommand(sql, baglanti)
+            For i = 0 To degerler.Length - 1
+                komut.Parameters.AddWithValue("@p" & i, degerler(i))
+            Next
+            Dim dt As New DataTable
+            Call New SqlDataAdapter(komut).Fill(dt)
+            Return dt
+        End Using
+    End Function
 
     ''' <summary>The top-level screen with this name, for sales quotations or (servis) service quotations.</summary>
     Public Function Ekran(ad As String, servis As Boolean) As Form

@@ -73,10 +73,41 @@ Namespace DevExpress.Utils
         Public Property VAlignment As VertAlignment
     End Class
 
+    ''' <summary>Colours and font; as in DevExpress, setting one also turns its Use... option on.</summary>
     Public Class AppearanceObject
+        Private _font As Font
+        Private _foreColor, _backColor As Color
+
         Public Property Font As Font
+            Get
+                Return _font
+            End Get
+            Set(value As Font)
+                _font = value
+                Options.UseFont = True
+            End Set
+        End Property
+
         Public Property ForeColor As Color
+            Get
+                Return _foreColor
+            End Get
+            Set(value As Color)
+                _foreColor = value
+                Options.UseForeColor = True
+            End Set
+        End Property
+
         Public Property BackColor As Color
+            Get
+                Return _backColor
+            End Get
+            Set(value As Color)
+                _backColor = value
+                Options.UseBackColor = True
+            End Set
+        End Property
+
         Public Property BackColor2 As Color
         Public Property BorderColor As Color
         Public ReadOnly Property Options As New AppearanceOptions

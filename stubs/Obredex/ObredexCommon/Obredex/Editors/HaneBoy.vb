@@ -14,11 +14,18 @@ Namespace ObredexCommon.Obredex.Editors
             Calc
         End Enum
 
-        ''' <summary>Shows the column's numbers with this many decimals.</summary>
+        ''' <summary>
+        ''' Shows the column's numbers with this many decimals; Calc edits them with a
+        ''' calculator (the column's own calculator editor, when it has one).
+        ''' </summary>
         Public Shared Sub Column(kolon As GridColumn, hane As Integer, buton As ButtonType)
-            If buton = ButtonType.Calc Then Throw New NotImplementedException()
             kolon.DisplayFormat.FormatType = FormatType.Numeric
             kolon.DisplayFormat.FormatString = "n" & hane
+            If buton = ButtonType.Calc Then
+                Dim hesap = If(TryCast(kolon.ColumnEdit, RepositoryItemCalcEdit), New RepositoryItemCalcEdit)
+                Column(hesap, hane)
+                kolon.ColumnEdit = hesap
+            End If
         End Sub
 
         ''' <summary>Shows and edits the editor's numbers with this many decimals.</summary>

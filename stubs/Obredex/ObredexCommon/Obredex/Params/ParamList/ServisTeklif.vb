@@ -1,5 +1,5 @@
 ' Stand-in for the maker's library (ObredexCommon.Obredex.Params.ParamList): the parameters of
-' service quotations, read from the company's parameter table.
+' service quotations, read from the company's parameter table (TPARAMETRE, group ServisTeklif) on each access; 0 or "" when unset.
 Namespace ObredexCommon.Obredex.Params.ParamList
 
     Public Class ServisTeklif
@@ -7,7 +7,7 @@ Namespace ObredexCommon.Obredex.Params.ParamList
         ''' <summary>1 = only the quotation's own salesperson may change it.</summary>
         Public Shared ReadOnly Property GPlasiyerBaskaPlasiyerKayitİzinVerme As Integer
             Get
-                Throw New NotImplementedException()
+                Return Parametre.Sayi("ServisTeklif", "GPlasiyerBaskaPlasiyerKayitİzinVerme")
             End Get
         End Property
 
