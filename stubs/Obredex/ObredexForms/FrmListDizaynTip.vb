@@ -1,7 +1,7 @@
 ' Stand-in for the maker's library (ObredexForms): FrmListDizaynTip, the report design picker: lists
-' the designs of a design type (TDIZAYN) for a record; "Yazdır" (or a double-click) prints the
-' record with the focused design and closes with OK. The report engine is not part of the stand-in:
-' choosing a design stands for printing with it.
+' the designs of a design type (TDIZAYN) for a record; "Yazdır", a double-click or Enter prints the
+' record with the focused design and closes with OK. The report engine is not part of the
+' stand-in: choosing a design stands for printing with it.
 Imports DevExpress.XtraGrid
 Imports DevExpress.XtraGrid.Columns
 Imports DevExpress.XtraGrid.Views.Grid
@@ -14,8 +14,8 @@ Namespace ObredexForms
 
         Public ReadOnly GridControl1 As New GridControl With {.Dock = DockStyle.Fill}
         Public ReadOnly GridView1 As New GridView
-        Public ReadOnly btnYazdir As New Button With {.Text = "Yazdır", .Anchor = AnchorStyles.Right Or AnchorStyles.Top, .Location = New Point(252, 8), .Width = 75}
-        Public ReadOnly btnKapat As New Button With {.Text = "Kapat", .Anchor = AnchorStyles.Right Or AnchorStyles.Top, .Location = New Point(333, 8), .Width = 75, .DialogResult = DialogResult.Cancel}
+        Public ReadOnly btnYazdir As New Button With {.Text = "Yazdır", .Location = New Point(252, 8), .Width = 75}
+        Public ReadOnly btnKapat As New Button With {.Text = "Kapat", .Location = New Point(333, 8), .Width = 75, .DialogResult = DialogResult.Cancel}
 
         ''' <summary>Lists the designs of dizaynTip (module number followed by 01) for record refNo (ek1, ek2: further keys of the record).</summary>
         Public Sub New(dizaynTip As Integer, refNo As String, ek1 As String, ek2 As String)
@@ -35,6 +35,7 @@ Namespace ObredexForms
             GridControl1.DataSource = Vt.Tablo(Islemler.Command, "SELECT DIZID, DIZADI FROM " & Islemler.SirketName & "..TDIZAYN WHERE DIZTIP=@p0 ORDER BY DIZID", dizaynTip)
             AddHandler btnYazdir.Click, AddressOf Yazdir
             AddHandler GridControl1.DoubleClick, AddressOf Yazdir
+            AddHandler GridView1.KeyDown, Sub(sender, e) If e.KeyCode = Keys.Enter Then e.Handled = True : Yazdir(sender, e)
         End Sub
 
         ''' <summary>Prints with the focused design: closes with OK; without a design it tells so.</summary>
