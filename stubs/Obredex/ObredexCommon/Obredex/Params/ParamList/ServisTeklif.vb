@@ -1,5 +1,6 @@
 ' Stand-in for the maker's library (ObredexCommon.Obredex.Params.ParamList): the parameters of
-' service quotations, read from the company's parameter table (TPARAMETRE, group ServisTeklif) on each access; 0 or "" when unset.
+' service quotations, read from the company's parameter table (TPARAMETRE, group ServisTeklif) on
+' each access; 0 or "" when unset.
 Namespace ObredexCommon.Obredex.Params.ParamList
 
     Public Class ServisTeklif

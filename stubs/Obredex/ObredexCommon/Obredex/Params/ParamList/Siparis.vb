@@ -1,5 +1,6 @@
 ' Stand-in for the maker's library (ObredexCommon.Obredex.Params.ParamList): the sales order
-' parameters, read from the company's parameter table (TPARAMETRE, group Siparis) on each access; 0 or "" when unset.
+' parameters, read from the company's parameter table (TPARAMETRE, group Siparis) on each access; 0
+' or "" when unset.
 Namespace ObredexCommon.Obredex.Params.ParamList
 
     Public Class Siparis

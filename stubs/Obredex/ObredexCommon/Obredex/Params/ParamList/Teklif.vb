@@ -1,5 +1,6 @@
-' Stand-in for the maker's library (ObredexCommon.Obredex.Params.ParamList): the parameters of
-' sales quotations (G* rules, K* defaults), read from the company's parameter table (TPARAMETRE, group Teklif) on each access; 0 or "" when unset.
+' Stand-in for the maker's library (ObredexCommon.Obredex.Params.ParamList): the parameters of sales
+' quotations (G* rules, K* defaults), read from the company's parameter table (TPARAMETRE, group
+' Teklif) on each access; 0 or "" when unset.
 Namespace ObredexCommon.Obredex.Params.ParamList
 
     Public Class Teklif
