@@ -1,6 +1,6 @@
 -- IXBSIRKET, definitions kept by the maker's library (the Obredex stand-in reads them): rights,
 -- parameters, fiscal periods, captions, lookups and exchange rates. Same DDL subset as
--- IXBSIRKET.sql; run after it.
+-- IXBSIRKET.sql.
 
 -- Rights: a row grants the right YETKIHAK (a member name of Yetki.Teklif, Yetki.Servis or
 -- Yetki.Satinalma, YETKIALAN) to the permission profile YETKIKOD (TKULDETAY.KULYETKIKOD).
