@@ -625,7 +625,7 @@ SELECT ISNULL(@ONTAKI + REPLICATE('0',(@HANE- LEN(@NO)))+CAST(@NO AS VARCHAR),''
                         ' The counter is stored as the number to hand out next. The update runs
                         ' inside the save transaction, so any later rollback restores the counter
                         ' together with everything else.
-                        Komut.CommandText = "UPDATE  " & SirketName & "..EVRAKNO SET EVRNO='" & evrNo & "' WHERE EVRNOMODUL=" & txtKaynak.EditValue & ""
+                        Komut.CommandText = "UPDATE  " & SirketName & "..EVRAKNO SET EVRNO='" & evrNo & "' WHERE EVRNOMODUL=" & txtKaynak.EditValue & " AND EVRSIRANO=1"
                         Komut.ExecuteNonQuery()
                     Else
                         Okuyucu.Close()

@@ -263,9 +263,9 @@ and TEKAKTMODUL=@MODUL AND TEKAKTDURUMU IN ('Kazanıldı','Kaybedildi')"
             kmt.Parameters.AddWithValue("@MODUL", txtKaynak.EditValue & "")
 
 
-            ' With no matching activity row the scalar is Nothing, which converts to 0 and lets
-            ' deletion continue. Only a value of 1 stops it here.
-            Dim IKICI As Integer = kmt.ExecuteScalar
+            ' With no matching activity row the scalar is Nothing and deletion continues. Any
+            ' matching row, whatever its first column holds, stops it here.
+            Dim IKICI As Integer = If(kmt.ExecuteScalar Is Nothing, 0, 1)
 
             If IKICI = 1 Then
                 Msg.Mesaj("Kazanılan veya Kaybedilen Teklif Silinemez ...", True)

@@ -754,12 +754,15 @@ GO
 -- STKHARREFNO is the row id (tie-break of the last price). STKHARGCFLAG 1 = in (purchase),
 -- 2 = out (sale). STKHARDOVKOD is the empty string for TL (compared with an empty parameter).
 -- STKHARCARKOD (the customer or supplier of the movement) is for FrmStkSonFiyat, which lists
--- the last prices of a stock for a customer.
+-- the last prices of a stock for a customer. STKHARDEPOKOD and STKHARMIKTAR (the depot and
+-- quantity moved) give the stock's balance per depot (userStokBakiye): in minus out.
 CREATE TABLE STKHAR (
     STKHARREFNO int IDENTITY(1,1) NOT NULL PRIMARY KEY,
     STKHARSTKKOD varchar(40) NOT NULL DEFAULT '',
     STKHARCARKOD varchar(40) NOT NULL DEFAULT '',
     STKHARGCFLAG int NOT NULL DEFAULT 0,
+    STKHARDEPOKOD varchar(40) NOT NULL DEFAULT '',
+    STKHARMIKTAR numeric(28,9) NOT NULL DEFAULT 0,
     STKHARTAR datetime NOT NULL DEFAULT '19000101',
     STKHARFIYAT numeric(28,9) NOT NULL DEFAULT 0,
     STKHARDOVFIYAT numeric(28,9) NOT NULL DEFAULT 0,

@@ -11,8 +11,13 @@ Namespace ObredexCommon.Obredex.Calculate
             KareMetre
         End Enum
 
-        ''' <summary>The quantity in all three units, from the stock card's conversion factors.</summary>
+        ''' <summary>
+        ''' The quantity in all three units, from the stock card's conversion factors. The stock
+        ''' cards here (STKKART) have one unit and no factors: a quantity in the main unit stays as
+        ''' it is and has none in the other two. (From square metres: the line entry's issue.)
+        ''' </summary>
         Public Function MiktarConvert(tip As MiktarType, miktar As Decimal, stkKod As String, command As SqlCommand) As Miktars
+            If tip = MiktarType.Mal Then Return New Miktars With {.Miktar = miktar}
             Throw New NotImplementedException()
         End Function
 

@@ -11,11 +11,14 @@ Namespace ObredexCommon.Obredex.Data.Eta
         End Sub
 
         ''' <summary>
-        ''' True when the stock may go on the document (its serial, lot and date tracking is
-        ''' satisfied); otherwise tells the user why and returns False.
+        ''' True when the stock may go on the document: it guards the serial, lot and date tracking
+        ''' of the stock card, and no stock card here (STKKART) carries such tracking, so an existing
+        ''' stock passes; an unknown one is refused with a message.
         ''' </summary>
         Public Function Stok(stkKod As String) As Boolean
-            Throw New NotImplementedException()
+            If CInt(Vt.Deger(_command, "SELECT COUNT(*) FROM " & Islemler.SirketName & "..STKKART WHERE STKKOD=@p0", If(stkKod, "").Trim)) > 0 Then Return True
+            Call New Editors.Messages(Islemler.ApplicationName).Mesaj("Stok Listede Bulunamadı ...", True)
+            Return False
         End Function
 
     End Class

@@ -16,9 +16,9 @@ Namespace ObredexCommon.Obredex.Data.PrileZo.Manage
             _kulKod = kulKod
         End Sub
 
-        ''' <summary>True when kod is one of the special codes defined for the module's slot (1-3).</summary>
+        ''' <summary>True when kod is one of the special codes defined for the module's slot (1-3) in TOZELKOD.</summary>
         Public Function OzelKodKontrol(modul As Moduller, sira As Integer, kod As String) As Boolean
-            Throw New NotImplementedException()
+            Return CInt(Vt.Deger(_command, "SELECT COUNT(*) FROM " & Islemler.SirketName & "..TOZELKOD WHERE OZKMODUL=@p0 AND OZKSAHA=@p1 AND OZKKOD=@p2", CInt(modul), sira, If(kod, "").Trim)) > 0
         End Function
 
     End Class

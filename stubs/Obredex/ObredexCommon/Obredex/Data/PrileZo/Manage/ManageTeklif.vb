@@ -18,22 +18,28 @@ Namespace ObredexCommon.Obredex.Data.PrileZo.Manage
 
         ''' <summary>Writes the header rows of quotation fis (TFTREFNO = fis.TEKFISID), one per TFTKONU.</summary>
         Public Sub CreateToplam(satirlar As List(Of TTEKFISTOPLAM), fis As TTEKFIS)
-            Throw New NotImplementedException()
+            For Each s In satirlar
+                Vt.Calistir(_command, "INSERT INTO " & Islemler.SirketName & "..TTEKFISTOPLAM (TFTREFNO, TFTKONU, TFTBASLIK, TFTACIKLAMA1, TFTTAMSAYI1, TFTTUTAR) VALUES (@p0, @p1, @p2, @p3, @p4, @p5)",
+                            fis.TEKFISID, s.TFTKONU, If(s.TFTBASLIK, ""), If(s.TFTACIKLAMA1, ""), s.TFTTAMSAYI1, s.TFTTUTAR)
+            Next
         End Sub
 
         ''' <summary>Deletes the header rows of quotation refNo (TFTREFNO).</summary>
         Public Sub DeleteToplam(refNo As Integer)
-            Throw New NotImplementedException()
+            Vt.Calistir(_command, "DELETE FROM " & Islemler.SirketName & "..TTEKFISTOPLAM WHERE TFTREFNO=@p0", refNo)
         End Sub
 
         ''' <summary>Inserts line rows.</summary>
         Public Sub CreateHarToplam(satirlar As List(Of TTEKHARTOPLAM))
-            Throw New NotImplementedException()
+            For Each s In satirlar
+                Vt.Calistir(_command, "INSERT INTO " & Islemler.SirketName & "..TTEKHARTOPLAM (THTREFNO, THTTIPI, THTTAR, THTKONU, THTBASLIK, THTACIKLAMA1, THTSAYI1) VALUES (@p0, @p1, @p2, @p3, @p4, @p5, @p6)",
+                            s.THTREFNO, s.THTTIPI, If(s.THTTAR = Date.MinValue, New Date(1900, 1, 1), s.THTTAR), s.THTKONU, If(s.THTBASLIK, ""), If(s.THTACIKLAMA1, ""), s.THTSAYI1)
+            Next
         End Sub
 
         ''' <summary>Deletes the line rows of quotation refNo (THTTIPI).</summary>
         Public Sub DeleteHarToplam(refNo As Integer)
-            Throw New NotImplementedException()
+            Vt.Calistir(_command, "DELETE FROM " & Islemler.SirketName & "..TTEKHARTOPLAM WHERE THTTIPI=@p0", refNo)
         End Sub
 
     End Class
