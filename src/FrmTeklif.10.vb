@@ -1037,7 +1037,7 @@ TEKFISKONTTAR,TEKFISHAZTAR,TEKFISONAYTAR,TEKFISTALEPNO,TEKFISBASFLAG,TEKFISSIPRE
                             TEKSATFIYAT3 = If(TeklifGridView1.GetRowCellValue(ii, "TEKSATFIYAT3").ToString.Trim = "", 0, TeklifGridView1.GetRowCellValue(ii, "TEKSATFIYAT3").ToString.Trim)
                             TEKSATDOVKOD3 = TeklifGridView1.GetRowCellValue(ii, "TEKSATDOVKOD3").ToString.Trim
                             TEKSATCARKOD3 = TeklifGridView1.GetRowCellValue(ii, "TEKSATCARKOD3").ToString.Trim
-                            TEKSATCARUNVAN = TeklifGridView1.GetRowCellValue(ii, "TEKSATCARUNVAN").ToString.Trim
+                            TEKSATCARUNVAN3 = TeklifGridView1.GetRowCellValue(ii, "TEKSATCARUNVAN3").ToString.Trim
                             TEKSATTERMINTAR2 = If(TeklifGridView1.GetRowCellValue(ii, "TEKSATTERMINTAR2").ToString = "", "", CType(TeklifGridView1.GetRowCellValue(ii, "TEKSATTERMINTAR2"), DateTime).ToString("yyyyMMdd HH:mm"))
                             TEKSATTERMINTAR3 = If(TeklifGridView1.GetRowCellValue(ii, "TEKSATTERMINTAR3").ToString = "", "", CType(TeklifGridView1.GetRowCellValue(ii, "TEKSATTERMINTAR3"), DateTime).ToString("yyyyMMdd HH:mm"))
                             TEKSATEURUSD = If(TeklifGridView1.GetRowCellValue(ii, "TEKSATEURUSD").ToString.Trim = "", 0, TeklifGridView1.GetRowCellValue(ii, "TEKSATEURUSD").ToString.Trim)

@@ -782,4 +782,181 @@ Public Class FrmTeklifTests
            End Sub)
     End Sub
 
+    <Fact>
+    Public Sub KaydetParametreKurallariniUygular()
+        Ui(Sub()
+               Dim cari = CariKart("Parametre Müşterisi")
+               Dim kod = YeniKod("OZ")
+               Sql("INSERT INTO TOZELKOD (OZKMODUL, OZKSAHA, OZKKOD) VALUES (101, 3, @p0)", kod)
+               Parametreli(Sub()
+                               Reddedilir(cari, {
+                                   (Sub(f) f.txtSaticiKodu.Text = "", "Lütfen Plasiyer Kodu Giriniz ..."),
+                                   (Sub(f) f.rbgIhracKayitli.SelectedIndex = -1, "Lütfen Teklif Tipi Seçiniz ..."),
+                                   (Sub(f) f.txtOzkod2.Text = "", "Lütfen Özel Kod 2 Giriniz ..."),
+                                   (Sub(f) f.txtOzkod3.Text = "TANIMSIZ", "Girmiş Olduğunuz Özel Kod 3 Listede Bulunamadı ..."),
+                                   (Sub(f) f.txtSaticiKodu.Text = "BASKA", "Teklifi Sadece Oluşturan Plasiyer Değiştirebilir ..."),
+                                   (Sub(f) f.UserOdemePlan1.Doldur(Moduller.Teklif, 0), "Ödeme Planı Girişi Zorunludur.")})
+
+                               ' What the same rules let through: a defined code, a plan, no quantity or
+                               ' price, no depot.
+                               Dim frm = Hazir(cari)
+                               frm.txtOzkod3.Text = kod
+                               frm.TeklifGridView1.SetRowCellValue(0, "TEKHARMIKTAR", 0D)
+                               frm.TeklifGridView1.SetRowCellValue(0, "TEKHARFIYAT", 0D)
+                               frm.txtDepo.Text = ""
+                               PlanSatiri(frm, "Peşin", Today, 18, "Tamamı")
+                               frm.btnKaydet.PerformClick()
+                               Assert.Equal("Kayıt Başarıyla Tamamlandı ...", Messages.Gecmis.Last)
+                               Assert.Equal(kod, Teklifler(cari).Rows(0)("TEKFISOZKOD3"))
+                           End Sub, "Teklif.GPlasiyerKoduZorunlu=1", "Teklif.GIhracKayitliZorunlu=1", "Teklif.GFisOzelKodZorunlu2=1", "Teklif.GFisOzelKodGiriseIzinVerme3=1",
+                           "Teklif.GPlasiyerBaskaPlasiyerKayitİzinVerme=1", "Teklif.KPlasiyerKodu=ADMIN", "Teklif.KFisOzelKodOnDegerOzelKod2=B2", "Teklif.GSatisTeklifOdemePlaniZorunlu=1",
+                           "Teklif.GSatisTeklifMiktarsizGiriseIzinVer=1", "Teklif.GSatisTeklifBedelsizGiriseIzinVer=1", "Depo.KAnaDepoKoduBosOlabilir=1")
+
+               ' With the salesperson restriction the level is not checked.
+               Parametreli(Sub()
+                               Dim frm = Hazir(cari)
+                               frm.txtSeviyeNo.EditValue = 0
+                               frm.btnKaydet.PerformClick()
+                               Assert.Equal("Kayıt Başarıyla Tamamlandı ...", Messages.Gecmis.Last)
+                           End Sub, "Teklif.GPlasiyerErisimKisitlama=1")
+           End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub AyniEvrakNoKuralaGoreReddedilirSorulurYaDaKabulEdilir()
+        Ui(Sub()
+               Dim cari = CariKart("Evrak Müşterisi")
+               Dim evrak = Kaydedilen(Moduller.Teklif, CariKart("Numara Sahibi")).txtevrakno.Text
+               Dim no = EvrNo(Moduller.Teklif, 1)
+               Dim ayniNumarayla = Function() As FrmTeklif
+                                       Dim f = Hazir(cari)
+                                       f.txtevrakno.Text = evrak
+                                       Messages.Gecmis.Clear()
+                                       f.btnKaydet.PerformClick()
+                                       Return f
+                                   End Function
+               Parametreli(Sub()
+                               ayniNumarayla()
+                               Assert.Equal("Belirttiğiniz Evrak No Listede Bulunmaktadır ... " & vbCrLf & "Kayıt İşlemine Devam Edilemez. ", Messages.Gecmis.Last)
+                               Assert.Equal(0, Teklifler(cari).Rows.Count)
+                           End Sub, "Teklif.GEvrakNoKontrolu=0")
+               Parametreli(Sub()
+                               Messages.Cevap = Function(m) If(m.StartsWith("Aynı Evrak No"), DialogResult.Cancel, DialogResult.OK)
+                               ayniNumarayla()
+                               Assert.StartsWith("Aynı Evrak No Bulunmaktadır", Messages.Gecmis.Last)
+                               Assert.Equal(0, Teklifler(cari).Rows.Count)
+                               Messages.Cevap = Function(m) DialogResult.OK
+                               ayniNumarayla()
+                               Assert.Equal(1, Teklifler(cari).Rows.Count)
+                           End Sub, "Teklif.GEvrakNoKontrolu=2")
+               Parametreli(Sub()
+                               ayniNumarayla()
+                               Assert.DoesNotContain(Messages.Gecmis, Function(m) m.StartsWith("Aynı Evrak No"))
+                               Assert.Equal({evrak, evrak}, Teklifler(cari).Rows.Cast(Of DataRow).Select(Function(r) r("TEKFISEVRAKNO").ToString))
+                           End Sub, "Teklif.GEvrakNoKontrolu=1")
+               ' A typed number leaves the counter alone.
+               Assert.Equal(no, EvrNo(Moduller.Teklif, 1))
+           End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub YetkisizKazanilanOnaylananYaDaSatinalmadakiTeklifKaydedilmez()
+        Ui(Sub()
+               Dim cari = CariKart("Durum Müşterisi")
+               Dim id = CInt(Kaydedilen(Moduller.Teklif, cari).txtrefno.Text)
+               Dim degistir = Sub(beklenen As String)
+                                  Dim f = EskiForm(id)
+                                  f.txtNot.Text = "Değiştirilmek istendi"
+                                  f.btnKaydet.PerformClick()
+                                  Assert.StartsWith(beklenen, Messages.Gecmis.Last)
+                                  Assert.Equal("", Teklifler(cari).Rows(0)("TEKFISACIKLAMA"))
+                                  Assert.Equal(0, Sayi("SELECT COUNT(*) FROM TEKAKT WHERE TEKAKTMODUL=101 AND TEKAKTREFNO=@p0 AND TEKAKTDURUMU='Güncellendi'", id))
+                              End Sub
+               For Each durum In {"Kazanıldı", "Kaybedildi"}
+                   Sql("INSERT INTO TEKAKT (TEKAKTREFNO, TEKAKTMODUL, TEKAKTDURUMU, TEKAKTTAR) VALUES (@p0, 101, @p1, @p2)", id, durum, Now)
+                   degistir(If(durum = "Kazanıldı", "Kazanılmış", "Kaybedilmiş") & " Teklif Üzerinde Değişiklik Yapılamaz ...")
+                   Sql("DELETE FROM TEKAKT WHERE TEKAKTREFNO=@p0 AND TEKAKTDURUMU=@p1", id, durum)
+               Next
+               Try
+                   Islemler.Config(0).MdlTeklifOnay = True
+                   Sql("INSERT INTO TTEKFISONAY (TEKFISONAYREFNO, TEKFISONAYFLAG, TEKFISONAYTAR) VALUES (@p0, 2, @p1)", id, Now)
+                   degistir("Onaylanmış / Red Edilmiş Teklif Üzerinde Değişiklik Yapılamaz ...")
+                   Sql("DELETE FROM TTEKFISONAY WHERE TEKFISONAYREFNO=@p0", id)
+                   Islemler.Config(0).MdlTeklifOnay = False
+                   Islemler.Config(0).MdlDisTicaret = True
+                   Sql("INSERT INTO TEKAKT (TEKAKTREFNO, TEKAKTMODUL, TEKAKTDURUMU, TEKAKTTAR) VALUES (@p0, 101, 'Satınalma Fiyat Bekliyor', @p1)", id, Now.AddMinutes(1))
+                   degistir("Teklif Üzerinde Değişiklik Yapılamaz..." & vbCrLf & "Teklif Durumu:Satınalma Fiyat Bekliyor.")
+               Finally
+                   Islemler.Config(0).MdlTeklifOnay = False
+                   Islemler.Config(0).MdlDisTicaret = False
+               End Try
+
+               ' Rights: changing needs DegisikligeIzinVer, a new quotation KayitEklemeyeİzinVerme.
+               Dim profil = YeniKod("P")
+               Sql("INSERT INTO TYETKI (YETKIKOD, YETKIALAN, YETKIHAK) SELECT @p0, YETKIALAN, YETKIHAK FROM TYETKI WHERE YETKIKOD='ADMIN' AND YETKIHAK NOT IN ('DegisikligeIzinVer', 'KayitEklemeyeİzinVerme')", profil)
+               Islemler.KulInfo.KULYETKIKOD = profil
+               degistir("Bu İşlem İçin Yetkiniz Bulunmamaktadır ..." & vbNewLine & "(Teklif / DegisikligeIzinVer)")
+               Dim yeni = Hazir(cari)
+               yeni.btnKaydet.PerformClick()
+               Assert.Equal("Bu İşlem İçin Yetkiniz Bulunmamaktadır ..." & vbNewLine & "(Teklif / KayitEklemeyeİzinVerme)", Messages.Gecmis.Last)
+               Assert.Equal(1, Teklifler(cari).Rows.Count)
+           End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub YazmaHatasindaHicbirSeyKaydedilmez()
+        Ui(Sub()
+               Dim cari = CariKart("Hata Müşterisi")
+               Dim no = EvrNo(Moduller.Teklif, 1)
+               Dim uzun = New String("X"c, 60)
+               ' A new quotation whose payment plan cannot be written.
+               Dim frm = Hazir(cari)
+               PlanSatiri(frm, "Peşin", Today, 10, "", uzun)
+               frm.btnKaydet.PerformClick()
+               Assert.NotEqual("Kayıt Başarıyla Tamamlandı ...", Messages.Gecmis.Last)
+               Assert.Equal(0, Teklifler(cari).Rows.Count)
+               Assert.Equal(no, EvrNo(Moduller.Teklif, 1))
+               Assert.Equal("", frm.txtrefno.Text)
+               Assert.Equal(0, Sayi("SELECT COUNT(*) FROM TTEKHAR WHERE TEKHARTEKFISID NOT IN (SELECT TEKFISID FROM TTEKFIS)"))
+
+               ' An opened quotation: header, lines and activities stay as they were.
+               Dim id = CInt(Kaydedilen(Moduller.Teklif, cari).txtrefno.Text)
+               Dim satirlar = Sql("SELECT TEKHARID, TEKHARMIKTAR FROM TTEKHAR WHERE TEKHARTEKFISID=@p0", id)
+               Dim acilan = EskiForm(id)
+               acilan.txtNot.Text = "Kaydedilemeyecek"
+               acilan.TeklifGridView1.FocusedRowHandle = 0
+               acilan.TeklifGridView1.SetRowCellValue(0, "TEKHARMIKTAR", 99D)
+               PlanSatiri(acilan, "Peşin", Today, 10, "", uzun)
+               acilan.btnKaydet.PerformClick()
+               Assert.NotEqual("Kayıt Başarıyla Tamamlandı ...", Messages.Gecmis.Last)
+               Assert.Equal("", Teklifler(cari).Rows(0)("TEKFISACIKLAMA"))
+               Dim sonra = Sql("SELECT TEKHARID, TEKHARMIKTAR FROM TTEKHAR WHERE TEKHARTEKFISID=@p0", id)
+               Assert.Equal(satirlar.Rows(0).ItemArray, sonra.Rows(0).ItemArray)
+               Assert.Equal(1, Sayi("SELECT COUNT(*) FROM TEKAKT WHERE TEKAKTMODUL=101 AND TEKAKTREFNO=@p0", id))
+           End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub DisTicaretModuluyleSatinalmaBilgileriKalemleKaydedilir()
+        Ui(Sub()
+               Try
+                   Islemler.Config(0).MdlDisTicaret = True
+                   Dim cari = CariKart("Dış Ticaret Müşterisi")
+                   Dim frm = Hazir(cari)
+                   Dim v = frm.TeklifGridView1
+                   For Each hucre In {("TEKSATSTKKOD", "ALIS-1"), ("TEKSATCARUNVAN", "Birinci Tedarikçi"), ("TEKSATCARUNVAN2", "İkinci Tedarikçi"), ("TEKSATCARUNVAN3", "Üçüncü Tedarikçi")}
+                       v.SetRowCellValue(0, hucre.Item1, hucre.Item2)
+                   Next
+                   frm.btnKaydet.PerformClick()
+                   Dim id = CInt(frm.txtrefno.Text)
+                   Dim sat = Sql("SELECT * FROM TTEKSAT WHERE TEKSATTEKFISID=@p0", id)
+                   Assert.Equal({"ALIS-1", "Birinci Tedarikçi", "İkinci Tedarikçi", "Üçüncü Tedarikçi"}, {"TEKSATSTKKOD", "TEKSATCARUNVAN", "TEKSATCARUNVAN2", "TEKSATCARUNVAN3"}.Select(Function(a) sat.Rows(0)(a).ToString))
+                   Assert.Equal(Sql("SELECT TEKHARID FROM TTEKHAR WHERE TEKHARTEKFISID=@p0", id).Rows(0)(0), sat.Rows(0)("TEKSATHARID"))
+                   Assert.Equal("Üçüncü Tedarikçi", EskiForm(id).TeklifGridView1.GetRowCellValue(0, "TEKSATCARUNVAN3"))
+               Finally
+                   Islemler.Config(0).MdlDisTicaret = False
+               End Try
+           End Sub)
+    End Sub
+
 End Class
