@@ -25,8 +25,8 @@ Public Class FrmTeklifKalList
         Dim Grid As New ObredexCommon.Obredex.Views.Grid(HarKalTeklifGridView1, BarManager1)
         Grid.ListeAyar(50, True)
         '---------------------------
-        YetkiKontrol()
         Modul = _Modul
+        YetkiKontrol()
         Liste()
         BaslikGetir()
         PlasiyerGetir()

@@ -11,6 +11,8 @@ Public Module Ortam
 
     Private ReadOnly Isler As New BlockingCollection(Of Action)
     Private _uiThread As Thread
+    ''' <summary>Grid layouts of this run, apart from the user's own.</summary>
+    Private ReadOnly Duzenler As String = IO.Path.Combine(IO.Path.GetTempPath, "ixbetix-duzen-" & Guid.NewGuid.ToString("N"))
 
     ''' <summary>Runs a test's body on the UI thread, with the session started and every box answered yes.</summary>
     Public Sub Ui(govde As Action)
@@ -30,6 +32,8 @@ Public Module Ortam
             Isler.Add(Sub()
                           Try
                               Program.Oturum()
+                              ObredexCommon.Islemler.Config(0) = New ObredexCommon.Oturum.ModulLisans
+                              ObredexCommon.Islemler.LayoutPath = Duzenler
                               Messages.Cevap = Function(metin) DialogResult.OK
                               Messages.Gecmis.Clear()
                               govde()
