@@ -55,9 +55,9 @@ WHERE TEKHARTEKFISID='" & TeklifId & "'"
             If CrDr.Read Then
                 Durum = CrDr("TEKAKTDURUMU").ToString
                 CrDr.Close()
-                ' A latest state of "Kaybedildi", "Bekliyor" or "Oluşturuldu", or no matching
-                ' activity at all, ends the call with 0. Nothing is written in that case.
-                If Durum = "Kaybedildi" Or Durum = "Bekliyor" Or Durum = "Oluşturuldu" Then
+                ' A latest state of "Kaybedildi", "Satınalma Bekliyor" or "Oluşturuldu", or no
+                ' matching activity at all, ends the call with 0. Nothing is written in that case.
+                If Durum = "Kaybedildi" Or Durum = "Satınalma Bekliyor" Or Durum = "Oluşturuldu" Then
                     Return 0
                 End If
             Else

@@ -71,8 +71,9 @@ WHERE TEKHARTEKFISID='" & TeklifId & "'"
 
             For i As Integer = 0 To Tbl.Rows.Count - 1
                 ' Each value goes through ToString before CDec, so a NULL TEKHARKDVTUTAR or
-                ' TEKHARNETFIYAT becomes "" and CDec throws. SIPHARTOPLAMTUT is VAT plus net: 18 +
-                ' 100 gives 118.
+                ' TEKHARNETFIYAT becomes "" and CDec throws. SIPHARNETTUTAR is the net unit price
+                ' times the quantity and SIPHARTOPLAMTUT adds the VAT: 5 x 100 + 90 gives 590. A
+                ' quotation carries no special consumption tax (OTV), so its base and amount are 0.
                 SipHar.Add(New ModelSiparisGrup.SIPHAR With {
                     .SIPHARSIRANO = Tbl.Rows(i).Item("TEKHARSIRANO").ToString(),
                     .SIPHARACIKLAMA1 = Tbl.Rows(i).Item("TEKHARACIKLAMA").ToString(),
@@ -120,10 +121,10 @@ WHERE TEKHARTEKFISID='" & TeklifId & "'"
                     .SIPHAROZKOD = Tbl.Rows(i).Item("TEKHAROZKOD").ToString.Trim(),
                     .SIPHARDEPOKOD = Tbl.Rows(i).Item("TEKHARDEPOKOD").ToString.Trim(),
                     .SIPHARFIYTIP = Tbl.Rows(i).Item("TEKHARFIYTIP").ToString(),
-                    .SIPHARTOPLAMTUT = CDec(Tbl.Rows(i).Item("TEKHARKDVTUTAR").ToString()) + CDec(Tbl.Rows(i).Item("TEKHARNETFIYAT").ToString()),
-                    .SIPHARNETTUTAR = CDec(Tbl.Rows(i).Item("TEKHARNETFIYAT").ToString()),
-                    .SIPHAROTVMATRAH = CDec(Tbl.Rows(i).Item("TEKHARNETFIYAT").ToString()),
-                    .SIPHAROTVTUTAR = CDec(Tbl.Rows(i).Item("TEKHARNETFIYAT").ToString()),
+                    .SIPHARTOPLAMTUT = CDec(Tbl.Rows(i).Item("TEKHARKDVTUTAR").ToString()) + CDec(Tbl.Rows(i).Item("TEKHARNETFIYAT").ToString()) * CDec(Tbl.Rows(i).Item("TEKHARMIKTAR").ToString()),
+                    .SIPHARNETTUTAR = CDec(Tbl.Rows(i).Item("TEKHARNETFIYAT").ToString()) * CDec(Tbl.Rows(i).Item("TEKHARMIKTAR").ToString()),
+                    .SIPHAROTVMATRAH = 0,
+                    .SIPHAROTVTUTAR = 0,
                     .SIPHARAMBALAJ = Tbl.Rows(i).Item("TEKHARAMBALAJ").ToString(),
                     .SIPHARAMBALAJMIK = Tbl.Rows(i).Item("TEKHARAMBALAJMIK").ToString(),
                     .SIPHARPARTINO = Tbl.Rows(i).Item("TEKHARPARTINO").ToString.Trim(),
@@ -169,13 +170,15 @@ WHERE TEKHARTEKFISID='" & TeklifId & "'"
                 ' connection. Calling Close again on a closed reader does nothing.
                 SipReader.Close()
             Else
+                ' No quotation header: no order is created.
                 SipReader.Close()
+                Return 0
             End If
             SipReader.Close()
 
             ' A registered ("Kayıtlı") customer keeps its code. Any other code is looked up as
             ' CAROZELKARTNO to find the account it was converted into. If no account matches, the
-            ' code is kept unchanged.
+            ' prospect has not been converted yet and the conversion stops with that message.
             If CarTip = "Kayıtlı" Then
             Else
                 Command.CommandText = "SELECT TOP 1 * FROM " & SirketName & "..CARKART WITH(NOLOCK) WHERE CAROZELKARTNO=@carozelkartno"
@@ -197,6 +200,7 @@ WHERE TEKHARTEKFISID='" & TeklifId & "'"
                     SipReader.Close()
                 Else
                     SipReader.Close()
+                    Throw New Exception("Lütfen Potansiyel Kartı Cari Karta Dönüştürünüz ...")
                 End If
             End If
 
@@ -215,7 +219,7 @@ WHERE TEKHARTEKFISID='" & TeklifId & "'"
             Dim SrcAd As String = ""
             Dim SrcSoyad As String = ""
             Dim SrcTCNo As String = ""
-            Dim Kaporadeger As Integer = 0
+            Dim Kaporadeger As Decimal = 0
             Dim KaporaDvz As String = ""
             Dim Plaka As String = ""
 
@@ -251,9 +255,6 @@ WHERE TEKHARTEKFISID='" & TeklifId & "'"
                         Plaka = ThtAciklama
                     Case AciklamaKonu.Kaparo
                         KaporaDvz = ThtAciklama
-                        ' The deposit is held as an Integer, so the decimal amount is rounded to a
-                        ' whole number, with halves going to even: 12.5 becomes 12 and 13.5
-                        ' becomes 14.
                         Kaporadeger = ThtTutar
                 End Select
             Next

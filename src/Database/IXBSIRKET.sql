@@ -422,10 +422,11 @@ GO
 -- SIPFIS: sales order header, written by ManageSiparis.CreateSiparis from the model
 -- ModelSiparisGrup.SIPFIS (every scalar property), read by FrmSecAdres.vb.
 -- SIPFISREFNO is the order id (identity, CreateSiparis returns it as RefNo).
--- SIPFISEVRAKNO is the order document number of its own (the model fills SIPFISEVRAKNO2 with
--- the quotation number and SIPFISEVRAKNO3 with the request number).
+-- SIPFISEVRAKNO is the order document number of its own, from the EVRAKNO counter of module 17
+-- (the model fills SIPFISEVRAKNO2 with the quotation number and SIPFISEVRAKNO3 with the request
+-- number).
 -- SIPFISKAYNAK 17 (orders). SIPFISKARSILAFLAG and SIPFISKESINFLAG are int flags (1).
--- SIPFISKAPORA is the deposit amount: numeric like every amount (the model carries Integer).
+-- SIPFISKAPORA is the deposit amount: numeric like every amount.
 CREATE TABLE SIPFIS (
     SIPFISREFNO int IDENTITY(1,1) NOT NULL PRIMARY KEY,
     SIPFISTAR datetime NOT NULL DEFAULT '19000101',
@@ -936,11 +937,13 @@ GO
 -- Reference rows the program needs to start
 -- =============================================================================================
 
--- Document counters: sales quotations (101) and service quotations (125), series 1.
+-- Document counters: sales quotations (101), service quotations (125) and the sales orders
+-- made from them (17), series 1.
 -- With prefix TKL, number 1 and 6 digits the first sales quotation is TKL000001.
 INSERT INTO EVRAKNO (EVRNOMODUL, EVRSIRANO, EVRONTAKI, EVRNO, EVRHANEBOY) VALUES
     (101, 1, 'TKL', 1, 6),
-    (125, 1, 'SRV', 1, 6)
+    (125, 1, 'SRV', 1, 6),
+    (17, 1, 'SIP', 1, 6)
 GO
 
 -- Address headings (invoice address lookup): BASMODUL 2, BASKONU 41.

@@ -81,7 +81,7 @@ Namespace ObredexCommon.Obredex.Data.Eta.Models.ModelSiparisGrup
         Public Property SIPFISSURUCUADI As String
         Public Property SIPFISSURUCUSOYADI As String
         Public Property SIPFISSURUCUTCNO As String
-        Public Property SIPFISKAPORA As Integer
+        Public Property SIPFISKAPORA As Decimal
         Public Property SIPFISKAPORADOVKOD As String
         Public Property SIPFISARACPLAKA As String
         Public Property SIPHAROZELLIK As New List(Of TSTKHAROZELLIK)
