@@ -250,12 +250,12 @@ Public Class FrmListSatinalmaTeklif
             Dim komut2 As New SqlCommand
             komut2.Connection = Baglan
 
-            ' The inner query works out SONDURUM, the latest activity status for module 101 that
-            ' is neither 'Oluşturuldu' nor 'Güncellendi', and falls back to 'Bekliyor'. The outer
-            ' query keeps only the three purchasing statuses. This filter sits outside the derived
-            ' table because SQL Server cannot use a SELECT alias in the WHERE clause of that same
-            ' SELECT. A quotation with no qualifying activity becomes 'Bekliyor' and is never
-            ' listed.
+            ' The inner query works out SONDURUM, the latest activity status under the list's module
+            ' (the quotation's source, where FrmTeklif writes it) that is neither 'Oluşturuldu' nor
+            ' 'Güncellendi', and falls back to 'Bekliyor'. The outer query keeps only the three
+            ' purchasing statuses. This filter sits outside the derived table because SQL Server
+            ' cannot use a SELECT alias in the WHERE clause of that same SELECT. A quotation with no
+            ' qualifying activity becomes 'Bekliyor' and is never listed.
             komut2.CommandText = "
 SELECT *
 FROM (
@@ -264,7 +264,7 @@ ISNULL(T2.SIRLOGILKKULKOD,'') AS EKLEYEN,
 ISNULL(T2.SIRLOGILKTAR,'') AS EKLEMETARIHI,
 ISNULL(T2.SIRLOGSONKULKOD,'') AS GUNCELLEYEN,
 ISNULL(T2.SIRLOGSONTAR,'') AS GUNCELLEMETARIHI,
-ISNULL((SELECT top 1  TEKAKTDURUMU FROM TEKAKT WHERE TEKAKTMODUL=" & CType(101, Integer) & " And TEKAKTREFNO=TEKFISID  And TEKAKTDURUMU Not in ('Oluşturuldu','Güncellendi') order by TEKAKTTAR DESC),'Bekliyor') SONDURUM,
+ISNULL((SELECT top 1  TEKAKTDURUMU FROM TEKAKT WHERE TEKAKTMODUL=" & CType(Modul, Integer) & " And TEKAKTREFNO=TEKFISID  And TEKAKTDURUMU Not in ('Oluşturuldu','Güncellendi') order by TEKAKTTAR DESC),'Bekliyor') SONDURUM,
 " & If(Islemler.Config(0).MdlTeklifOnay Or Islemler.Config(0).MdlSatisSonrasiDestekTeklifOnay, "ISNULL((select top 1 TEKFISONAYFLAG  from TTEKFISONAY with(nolock) where TEKFISONAYREFNO=TEKFISID ORDER BY TEKFISONAYTAR DESC),0)", "0") & " SONDURUM2,
 " & If(Islemler.Config(0).MdlTeklifOnay Or Islemler.Config(0).MdlSatisSonrasiDestekTeklifOnay, "ISNULL((select top 1 TEKFISONAYMESAJ  from TTEKFISONAY with(nolock) where TEKFISONAYREFNO=TEKFISID ORDER BY TEKFISONAYTAR DESC),' ')", "0") & " TEKFISONAYMESAJ,
 CAST(TTEKFIS.TEKFISBASFLAG As BIT) As TEKFISBASFLAG2
@@ -331,7 +331,7 @@ WHERE TEKFISKAYNAK ='" & CType(Modul, Obredex.Enums.Moduller) & "') AS SatınAlm
                 Dim ID As Integer
                 ' An empty TEKFISID is passed on as 0.
                 ID = If(ListTeklifSatGridView1.GetFocusedRowCellValue("TEKFISID").ToString = "", 0, ListTeklifSatGridView1.GetFocusedRowCellValue("TEKFISID").ToString())
-                Dim Frm As New ObredexCrmForms.FrmAktivite(ID, "", Moduller.Teklif)
+                Dim Frm As New ObredexCrmForms.FrmAktivite(ID, "", Modul)
                 Frm.Yeni_teklifduz_activite()
                 Frm.ShowDialog()
             End If
@@ -404,7 +404,7 @@ WHERE TEKFISKAYNAK ='" & CType(Modul, Obredex.Enums.Moduller) & "') AS SatınAlm
         End Try
     End Sub
 
-    Private Sub GridView1_CustomColumnDisplayText(sender As Object, e As DevExpress.XtraGrid.Views.Base.CustomColumnDisplayTextEventArgs)
+    Private Sub GridView1_CustomColumnDisplayText(sender As Object, e As DevExpress.XtraGrid.Views.Base.CustomColumnDisplayTextEventArgs) Handles ListTeklifSatGridView1.CustomColumnDisplayText
         Try
             If e.Column.FieldName = "TEKFISVADETAR" Then
                 ' Nulls and dates in year 1900 are shown blank, not as a date.
@@ -483,7 +483,7 @@ WHERE TEKFISKAYNAK ='" & CType(Modul, Obredex.Enums.Moduller) & "') AS SatınAlm
             Msg.Hata(ex)
         End Try
     End Sub
-    Private Sub GridView2_CustomColumnDisplayText(sender As Object, e As DevExpress.XtraGrid.Views.Base.CustomColumnDisplayTextEventArgs)
+    Private Sub GridView2_CustomColumnDisplayText(sender As Object, e As DevExpress.XtraGrid.Views.Base.CustomColumnDisplayTextEventArgs) Handles HarTeklifSatGridView1.CustomColumnDisplayText
         Try
             If e.Column.FieldName = "TEKHARTERMINTAR" Then
                 ' As in the header grid, a null or year-1900 delivery date is shown blank.
@@ -495,8 +495,8 @@ WHERE TEKFISKAYNAK ='" & CType(Modul, Obredex.Enums.Moduller) & "') AS SatınAlm
     End Sub
 
     ''' <summary>
-    ''' This reads the latest activity status for module 101 without excluding 'Oluşturuldu', unlike
-    ''' the list query. 'Satınalma Fiyat Bekliyor' opens the pricing form directly. 'Oluşturuldu'
+    ''' This reads the latest activity status under the list's module without excluding
+    ''' 'Oluşturuldu', unlike the list query. 'Satınalma Fiyat Bekliyor' opens the pricing form directly. 'Oluşturuldu'
     ''' only shows a message. Any other status calls Frm.Gizle before opening the form. If there is
     ''' no activity row, nothing happens.
     ''' </summary>
@@ -507,7 +507,7 @@ WHERE TEKFISKAYNAK ='" & CType(Modul, Obredex.Enums.Moduller) & "') AS SatınAlm
                 Baglan.Open()
                 Dim komut As New SqlCommand
                 komut.Connection = Baglan
-                komut.CommandText = "select TOP 1 TEKAKTDURUMU from  " & Islemler.SirketName & "..TEKAKT  WHERE TEKAKTMODUL='" & CType(101, Integer) & "'
+                komut.CommandText = "select TOP 1 TEKAKTDURUMU from  " & Islemler.SirketName & "..TEKAKT  WHERE TEKAKTMODUL='" & CType(Modul, Integer) & "'
         AND TEKAKTREFNO=@TEKAKTREFNO ORDER BY TEKAKTTAR DESC"
                 ' The quotation ID is sent as a parameter. Only the company name and the module
                 ' number are built into the text.

@@ -149,7 +149,7 @@ Partial Public Class FrmListTeklif
                 Komut.Connection = Baglan
                 ' Only the latest activity row for the quote, by TEKAKTTAR descending, decides
                 ' which purchase-price path is taken.
-                Komut.CommandText = "select TOP 1 TEKAKTDURUMU from  " & Islemler.SirketName & "..TEKAKT  WHERE TEKAKTMODUL='" & Obredex.Enums.Moduller.Teklif & "' AND TEKAKTREFNO=@RefNo ORDER BY TEKAKTTAR DESC"
+                Komut.CommandText = "select TOP 1 TEKAKTDURUMU from  " & Islemler.SirketName & "..TEKAKT  WHERE TEKAKTMODUL='" & CInt(Modul) & "' AND TEKAKTREFNO=@RefNo ORDER BY TEKAKTTAR DESC"
                 Komut.Parameters.AddWithValue("@RefNo", ListTeklifGridView1.GetFocusedRowCellValue("TEKFISID").ToString.Trim)
                 Dim Dr As SqlClient.SqlDataReader = Komut.ExecuteReader
                 ' A quote with no activity rows opens nothing.

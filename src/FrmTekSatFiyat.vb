@@ -451,7 +451,7 @@ Public Class FrmTekSatFiyat
     End Sub
 
     ''' <summary>
-    ''' Logs a "researched" activity for this quotation under the AlisTeklif module. It does not
+    ''' Logs a "researched" activity for this quotation under its source module. It does not
     ''' save the grid's prices; that is done only by btnKaydet.
     ''' </summary>
     Public Sub ArastirmaKaydet()
@@ -475,7 +475,8 @@ Public Class FrmTekSatFiyat
             mdl.TEKAKTREFNO = TeklifId
             mdl.TEKAKTSIRANO = 0
             mdl.TEKAKTKOD = ""
-            mdl.TEKAKTMODUL = ObredexCommon.Obredex.Enums.Moduller.AlisTeklif
+            ' The quotation's source (sales or service), where the lists and SatinalmaManage read it.
+            mdl.TEKAKTMODUL = BandedGridViewSatinAlma.GetRowCellValue(0, "TEKFISKAYNAK")
             mdl.TEKAKTDURUMU = "Satınalma Fiyat Araştırıldı"
             mdl.TEKAKTTAR = Now
             mdl.TEKAKTEKLEMETAR = Now
