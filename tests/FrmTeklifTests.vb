@@ -17,20 +17,20 @@ Public Class FrmTeklifTests
         "TEKHARBARKOD", "TEKHAROZDESKOD", "TEKHARBENZERKOD", "TEKHARALISFIYAT", "TEKHARALISDOVKOD", "TEKHARALISFIYNO", "TEKHARKARYUZ", "TEKHARGENINDYUZ", "TEKHARGENINDTOP", "TEKHARKDVMATRAH",
         "TEKHARDOVNETFIYAT", "TEKHARPARTINO", "TEKHAROZKOD", "TEKHARAMBALAJ", "TEKHARAMBALAJMIK"}
 
-    Private Shared Function StokKart(cinsi As String, Optional kdvNo As Integer = 4) As String
+    Friend Shared Function StokKart(cinsi As String, Optional kdvNo As Integer = 4) As String
         Dim kod = YeniKod("S")
         Sql("INSERT INTO STKKART (STKKOD, STKCINSI, STKBIRIM, STKGENKDVNO) VALUES (@p0, @p1, 'ADET', @p2)", kod, cinsi, kdvNo)
         Return kod
     End Function
 
-    Private Shared Function CariKart(unvan As String, Optional calisiyor As Integer = 1) As String
+    Friend Shared Function CariKart(unvan As String, Optional calisiyor As Integer = 1) As String
         Dim kod = YeniKod("C")
         Sql("INSERT INTO CARKART (CARKOD, CARUNVAN, CARCALFLAG) VALUES (@p0, @p1, @p2)", kod, unvan, calisiyor)
         Return kod
     End Function
 
     ''' <summary>Sets parameters ("Grup.Ad=Değer") for the body, then puts every parameter back as it was.</summary>
-    Private Shared Sub Parametreli(govde As Action, ParamArray ayarlar As String())
+    Friend Shared Sub Parametreli(govde As Action, ParamArray ayarlar As String())
         Dim onceki = Sql("SELECT PRMGRUP, PRMAD, PRMDEGER FROM TPARAMETRE")
         Try
             For Each ayar In ayarlar
@@ -48,21 +48,21 @@ Public Class FrmTeklifTests
     End Sub
 
     ''' <summary>A new quotation form of the module, as the list opens it.</summary>
-    Private Shared Function YeniForm(kaynak As Moduller) As FrmTeklif
+    Friend Shared Function YeniForm(kaynak As Moduller) As FrmTeklif
         Dim frm As New FrmTeklif
         frm.Yeni(kaynak)
         Return Ac(frm)
     End Function
 
     ''' <summary>An opened quotation, as the list opens it.</summary>
-    Private Shared Function EskiForm(id As Integer) As FrmTeklif
+    Friend Shared Function EskiForm(id As Integer) As FrmTeklif
         Dim frm As New FrmTeklif
         frm.Eski(id)
         Return Ac(frm)
     End Function
 
     ''' <summary>The customer typed and found with Enter, a due date and a delivery type.</summary>
-    Private Shared Sub Musteri(frm As FrmTeklif, kod As String)
+    Friend Shared Sub Musteri(frm As FrmTeklif, kod As String)
         frm.txtCarKod.Text = kod
         Olay(frm.txtCarKod, "KeyDown", New KeyEventArgs(Keys.Enter))
         frm.txttermintarihi.EditValue = Today.AddDays(10)
@@ -70,7 +70,7 @@ Public Class FrmTeklifTests
     End Sub
 
     ''' <summary>Types a line into grid row satir: code, quantity, price.</summary>
-    Private Shared Sub Satir(frm As FrmTeklif, satir As Integer, kod As String, miktar As Decimal, fiyat As Decimal)
+    Friend Shared Sub Satir(frm As FrmTeklif, satir As Integer, kod As String, miktar As Decimal, fiyat As Decimal)
         Dim v = frm.TeklifGridView1
         v.FocusedRowHandle = satir
         v.SetRowCellValue(satir, "TEKHARSTKKOD", kod)
@@ -79,7 +79,7 @@ Public Class FrmTeklifTests
     End Sub
 
     ''' <summary>A quotation with one line, filled in and saved through the form; the form.</summary>
-    Private Shared Function Kaydedilen(kaynak As Moduller, cari As String, Optional stk As String = Nothing) As FrmTeklif
+    Friend Shared Function Kaydedilen(kaynak As Moduller, cari As String, Optional stk As String = Nothing) As FrmTeklif
         Dim frm = YeniForm(kaynak)
         Musteri(frm, cari)
         Satir(frm, 0, If(stk, StokKart("Somun")), 4, 7.5D)
@@ -88,16 +88,16 @@ Public Class FrmTeklifTests
         Return frm
     End Function
 
-    Private Shared Function Teklifler(cari As String) As DataTable
+    Friend Shared Function Teklifler(cari As String) As DataTable
         Return Sql("SELECT * FROM TTEKFIS WHERE TEKFISCARKOD=@p0 ORDER BY TEKFISID", cari)
     End Function
 
-    Private Shared Function Sayi(sorgu As String, ParamArray degerler As Object()) As Integer
+    Friend Shared Function Sayi(sorgu As String, ParamArray degerler As Object()) As Integer
         Return CInt(Sql(sorgu, degerler).Rows(0)(0))
     End Function
 
     ''' <summary>A value as the comparisons see it: numbers rounded to 6 places, dates to the minute, empty for null.</summary>
-    Private Shared Function Yaz(deger As Object) As String
+    Friend Shared Function Yaz(deger As Object) As String
         If deger Is Nothing OrElse IsDBNull(deger) Then Return ""
         If TypeOf deger Is Date Then Return CDate(deger).ToString("yyyyMMdd HH:mm")
         If TypeOf deger Is Decimal OrElse TypeOf deger Is Double OrElse TypeOf deger Is Integer OrElse TypeOf deger Is Short Then Return Math.Round(CDec(deger), 6).ToString("0.######", CultureInfo.InvariantCulture)
@@ -108,7 +108,7 @@ Public Class FrmTeklifTests
     End Function
 
     ''' <summary>What an editor shows, as the comparisons see it.</summary>
-    Private Shared Function Gorunen(kontrol As Control) As String
+    Friend Shared Function Gorunen(kontrol As Control) As String
         If TypeOf kontrol Is DateEdit Then Return If(TypeOf CType(kontrol, DateEdit).EditValue Is Date, CDate(CType(kontrol, DateEdit).EditValue).ToString("yyyyMMdd"), "")
         If TypeOf kontrol Is RadioGroup Then Return CType(kontrol, RadioGroup).SelectedIndex.ToString
         If TypeOf kontrol Is CheckEdit Then Return CType(kontrol, CheckEdit).Checked.ToString
@@ -117,7 +117,7 @@ Public Class FrmTeklifTests
     End Function
 
     ''' <summary>The saved lines of the grid (rows with a code), each as its saved cells (a blank number is saved as 0).</summary>
-    Private Shared Function Kalemler(frm As FrmTeklif) As List(Of String)
+    Friend Shared Function Kalemler(frm As FrmTeklif) As List(Of String)
         Dim v = frm.TeklifGridView1
         Return Enumerable.Range(0, v.DataRowCount).Where(Function(i) Yaz(v.GetRowCellValue(i, "TEKHARSTKKOD")) <> "").
             Select(Function(i) String.Join("|", KalemAlanlari.Select(Function(a) a & "=" & If(Yaz(v.GetRowCellValue(i, a)) = "", "0", Yaz(v.GetRowCellValue(i, a)))))).ToList
@@ -688,7 +688,7 @@ Public Class FrmTeklifTests
     End Sub
 
     ''' <summary>A quotation of the customer filled in and ready to save; the form.</summary>
-    Private Shared Function Hazir(cari As String, Optional kaynak As Moduller = Moduller.Teklif) As FrmTeklif
+    Friend Shared Function Hazir(cari As String, Optional kaynak As Moduller = Moduller.Teklif) As FrmTeklif
         Dim frm = YeniForm(kaynak)
         Musteri(frm, cari)
         Satir(frm, 0, StokKart("Menteşe"), 2, 9)
