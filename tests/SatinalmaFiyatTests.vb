@@ -502,4 +502,75 @@ TEKSATFIYAT3=80, TEKSATDOVKOD3='EURO', TEKSATCARKOD3='T3', TEKSATCARUNVAN3='Üç
            End Sub)
     End Sub
 
+    ' ---- FrmTeklif: sending to purchasing and picking an offer ----
+
+    <Fact>
+    Public Sub SatinalmaFiyatArastirKalemleriGonderirTeklifKilitlenir()
+        Ui(Sub()
+               Islemler.Config(0).MdlDisTicaret = True
+               Try
+                   Dim frm = FrmTeklifTests.YeniForm(Moduller.Teklif)
+                   FrmTeklifTests.Musteri(frm, FrmTeklifTests.CariKart("Araştırma Müşterisi"))
+                   FrmTeklifTests.Satir(frm, 0, FrmTeklifTests.StokKart("Rulman"), 3, 12)
+                   FrmTeklifTests.Satir(frm, 1, FrmTeklifTests.StokKart("Kayış"), 6, 4)
+                   frm.btnKaydet.PerformClick()
+                   Dim id = CInt(frm.txtrefno.Text)
+                   frm.txtEposta.Text = "satis@ornek.com"
+                   frm.btnDisTicaret.PerformClick()
+                   Assert.Equal("Ekrandaki Bilgi Kayıt Edilmemiş." & vbNewLine & "Lütfen Önce Kayıt Yapınız ...", Messages.Gecmis.Last)
+                   Assert.Equal(0, FrmTeklifTests.Sayi("SELECT COUNT(*) FROM TTEKSAT WHERE TEKSATTEKFISID=@p0", id))
+
+                   frm = FrmTeklifTests.EskiForm(id)
+                   frm.btnDisTicaret.PerformClick()
+                   Assert.Equal("İşlem Başarıyla Tamamlandı ...", Messages.Gecmis.Last)
+                   Dim sat = Sql("SELECT TEKSATHARID, TEKSATHARSIRANO, TEKSATSTKCINS, TEKSATMIKTAR FROM TTEKSAT WHERE TEKSATTEKFISID=@p0 ORDER BY TEKSATHARSIRANO", id)
+                   Assert.Equal({"Rulman 3", "Kayış 6"}, sat.Rows.Cast(Of DataRow).Select(Function(r) r(2) & " " & CDec(r(3)).ToString("0")))
+                   Assert.Equal(Sql("SELECT TEKHARID FROM TTEKHAR WHERE TEKHARTEKFISID=@p0 ORDER BY TEKHARSIRANO", id).Rows.Cast(Of DataRow).Select(Function(r) r(0)), sat.Rows.Cast(Of DataRow).Select(Function(r) r(0)))
+                   Assert.Equal("Satınalma Fiyat Bekliyor", Deger("SELECT TOP 1 TEKAKTDURUMU FROM TEKAKT WHERE TEKAKTREFNO=@p0 AND TEKAKTMODUL=101 ORDER BY TEKAKTTAR DESC", id))
+
+                   frm.btnDisTicaret.PerformClick()
+                   Assert.Equal("Bu Teklif Üzerinde Daha Önce Araştırma Yapılmış ...", Messages.Gecmis.Last)
+                   Assert.Equal(2, FrmTeklifTests.Sayi("SELECT COUNT(*) FROM TTEKSAT WHERE TEKSATTEKFISID=@p0", id))
+                   frm.txtNot.Text = "Değişiklik"
+                   frm.btnKaydet.PerformClick()
+                   Assert.Equal("Teklif Üzerinde Değişiklik Yapılamaz..." & vbCrLf & "Teklif Durumu:Satınalma Fiyat Bekliyor.", Messages.Gecmis.Last)
+               Finally
+                   Islemler.Config(0).MdlDisTicaret = False
+               End Try
+           End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub AlisFiyatiTedarikciTeklifindenKalemeSecilir()
+        Ui(Sub()
+               Islemler.Config(0).MdlDisTicaret = True
+               Try
+                   Dim id = CInt(FrmTeklifTests.Kaydedilen(Moduller.Teklif, FrmTeklifTests.CariKart("Alış Müşterisi")).txtrefno.Text)
+                   Dim harId = CInt(Deger("SELECT TEKHARID FROM TTEKHAR WHERE TEKHARTEKFISID=@p0", id))
+                   Sql("INSERT INTO TTEKSAT (TEKSATHARID, TEKSATTEKFISID, TEKSATFIYAT, TEKSATDOVKOD, TEKSATFIYAT2, TEKSATDOVKOD2, TEKSATCARKOD2, TEKSATTERMINTAR2) VALUES (@p0, @p1, 5, 'USD', 4.5, 'USD', 'T2', '20310401')", harId, id)
+                   Dim frm = FrmTeklifTests.EskiForm(id)
+                   Dim v = frm.TeklifGridView1
+                   Dim dugme = Sub()
+                                   v.FocusedColumn = frm.colAlisFiyno
+                                   v.ShowEditor()
+                                   Dim editor = CType(v.ActiveEditor, ButtonEdit)
+                                   editor.PerformClick(editor.Properties.Buttons(0))
+                               End Sub
+                   v.FocusedRowHandle = 0
+                   Modal(Of FrmListSatFiyat)(Sub(f)
+                                                 f.GridView1.FocusedRowHandle = 1
+                                                 Olay(f.GridControl1, "DoubleClick", EventArgs.Empty)
+                                             End Sub)
+                   dugme()
+                   Assert.Equal((2, 4.5D, "USD", New Date(2031, 4, 1)), (CInt(v.GetRowCellValue(0, "TEKHARALISFIYNO")), CDec(v.GetRowCellValue(0, "TEKHARALISFIYAT")), v.GetRowCellValue(0, "TEKHARALISDOVKOD").ToString, CDate(v.GetRowCellValue(0, "TEKHARTERMINTAR"))))
+
+                   v.FocusedRowHandle = 1
+                   dugme()
+                   Assert.Equal("Lütfen Önce Stok Seçimi Yapınız ...", Messages.Gecmis.Last)
+               Finally
+                   Islemler.Config(0).MdlDisTicaret = False
+               End Try
+           End Sub)
+    End Sub
+
 End Class
