@@ -226,6 +226,7 @@ Partial Public Class FrmTeklif
                 ' Rows are addressed by position, so calculated installment n goes to plan grid
                 ' row handle n.
                 For idx = 0 To frm.Result.Count - 1
+                    UserOdemePlan1.GridViewOdemePlan.AddNewRow()
                     UserOdemePlan1.GridViewOdemePlan.SetRowCellValue(idx, "ODETIP", frm.Result(idx).OdemeSekli)
                     UserOdemePlan1.GridViewOdemePlan.SetRowCellValue(idx, "ODEDOVKOD", frm.Result(idx).DovKod)
                     UserOdemePlan1.GridViewOdemePlan.SetRowCellValue(idx, "ODEVADETAR", frm.Result(idx).OdemeTarihi)

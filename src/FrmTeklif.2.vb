@@ -179,6 +179,9 @@ Partial Public Class FrmTeklif
                 komutx.CommandText = "select BASITEMNO,cast(BASITEMNO as varchar) + '-' + BASKOD as BASKOD from  " & Islemler.SirketName & "..BASLIKTAN WITH(NOLOCK) " & vbCrLf & "WHERE BASMODUL=2 AND BASKONU=41 ORDER BY BASITEMNO"
                 Dim DT As New DataTable
                 AdaptorX.Fill(DT)
+                txtAdresNoFat.Properties.DataSource = DT
+                txtAdresNoFat.Properties.ValueMember = "BASITEMNO"
+                txtAdresNoFat.Properties.DisplayMember = "BASKOD"
 
                 Dim Z As Integer
                 For Z = 0 To STKBIRIM2.Rows.Count - 1

@@ -1,23 +1,24 @@
-' Stand-in for the maker's library (ObredexForms): FrmHizmetKarti, the service card.
+' Stand-in for the maker's library (ObredexForms): FrmHizmetKarti, the service card (HIZMET) on
+' KartFormu: code, name, unit, VAT number, unit price and its currency.
 
 Namespace ObredexForms
 
     Public Class FrmHizmetKarti
-        Inherits DevExpress.XtraEditors.XtraForm
+        Inherits KartFormu
 
         ''' <summary>Opens the card.</summary>
         Public Sub New()
-            Throw New NotImplementedException()
+            MyBase.New("Hizmet Kartı", "HIZMET", "HIZKOD|Hizmet Kodu", "HIZADI|Hizmet Adı", "HIZBIRIM|Birim", "HIZGENKDVNO|KDV No", "HIZBRMFIYAT|Birim Fiyat", "HIZFIYDOVKOD|Döviz Kodu")
         End Sub
 
         ''' <summary>Loads service card kod.</summary>
         Public Sub eski_hizmet(kod As String)
-            Throw New NotImplementedException()
+            Yukle(kod)
         End Sub
 
         ''' <summary>Starts a new service card.</summary>
         Public Sub yeni()
-            Throw New NotImplementedException()
+            Bosalt()
         End Sub
 
     End Class
