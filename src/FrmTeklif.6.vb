@@ -289,6 +289,15 @@ order by a.CARKOD,a.[Tipi]"
             If Islemler.Uygulama = Enums.Uygulama.OneWare Then
                 Komut.Parameters.Clear() : Komut.Parameters.AddWithValue("@Kod", Kod)
                 Komut.CommandText = ("SELECT top 1 STOK_KODU AS STKKOD, dbo.TRK(STOK_ADI) AS STKCINSI, dbo.TRK(OLCU_BR1) STKBIRIM, dbo.TRK(KDV_ORANI) as STKKDV    FROM TBLSTSABIT WITH (NOLOCK) WHERE STOK_KODU=@Kod")
+                Dr = Komut.ExecuteReader
+                If Dr.Read Then
+                    YanBekle = True
+                    View.SetFocusedRowCellValue("TEKHARSTKKOD", Dr.Item("STKKOD").ToString)
+                    TeklifGridView1.SetFocusedRowCellValue("TEKHARSTKCINS", Dr.Item("STKCINSI").ToString)
+                    TeklifGridView1.SetFocusedRowCellValue("TEKHARSTKBRM", Dr.Item("STKBIRIM").ToString)
+                    TeklifGridView1.SetFocusedRowCellValue("TEKHARKDVYUZ", Dr.Item("STKKDV"))
+                    YanBekle = False
+                End If
             Else
 
                 If tip = Eta.KodTipi.Stok Then

@@ -412,6 +412,11 @@ Public Class FrmTeklifBaslikTests
                          frm.txtCarKod.Text = kod
                          Olay(frm.txtCarKod, "KeyDown", New KeyEventArgs(Keys.Enter))
                          Assert.Equal(kod, aranan)
+                         ' A line's stock found by its code takes name, unit and VAT from the host's stock card.
+                         Dim stk = FT.StokKart("Rondela")
+                         Sql("INSERT INTO TBLSTSABIT (STOK_KODU, STOK_ADI, OLCU_BR1, KDV_ORANI) VALUES (@p0, 'Host Rondela', 'KG', 8)", stk)
+                         FT.Satir(frm, 0, stk, 2, 10)
+                         Assert.Equal({"Host Rondela", "KG", "8"}, {"TEKHARSTKCINS", "TEKHARSTKBRM", "TEKHARKDVYUZ"}.Select(Function(a) FT.Yaz(frm.TeklifGridView1.GetRowCellValue(0, a))))
                      End Sub)
            End Sub)
     End Sub
