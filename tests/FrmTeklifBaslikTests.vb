@@ -168,7 +168,8 @@ Public Class FrmTeklifBaslikTests
                ' Currency: the code's list, then today's selling rate on leaving; the rate history brings date, code, type and rate.
                Sec(Of FrmListDovizKod)("USD") : Dugme(frm.txtDovKod)
                Olay(frm.txtDovKod, "Leave", EventArgs.Empty)
-               Assert.Equal({"USD", "32.25"}, {frm.txtDovKod.Text, FT.Yaz(frm.txtDovKur.EditValue)})
+               Dim bugunku = Sql("SELECT TOP 1 DOVKUR FROM DOVKUR WHERE DOVKURKOD='USD' AND DOVKURTUR='Döviz Satış' AND DOVKURTAR>=@p0 AND DOVKURTAR<@p1 ORDER BY DOVKURTAR DESC, DOVKURID DESC", Today, Today.AddDays(1))
+               Assert.Equal({"USD", FT.Yaz(bugunku.Rows(0)(0))}, {frm.txtDovKod.Text, FT.Yaz(frm.txtDovKur.EditValue)})
                Sec(Of FrmListDovKurGecmis)(k) : Dugme(frm.txtDovKur)
                Assert.Equal({k, "Döviz Satış", "31.5", Today.AddDays(-400).ToString("yyyyMMdd")},
                             {frm.txtDovKod.Text, frm.txtDovTur.Text, FT.Yaz(frm.txtDovKur.EditValue), CDate(frm.txtDovTar.EditValue).ToString("yyyyMMdd")})
