@@ -949,6 +949,9 @@ Namespace DevExpress.XtraGrid.Views.Grid
             grid.RowHeadersVisible = OptionsView.ShowIndicator
             If IndicatorWidth > 0 Then grid.RowHeadersWidth = Math.Max(IndicatorWidth, 20)
             grid.AutoSizeColumnsMode = If(OptionsView.ColumnAutoWidth, DataGridViewAutoSizeColumnsMode.Fill, DataGridViewAutoSizeColumnsMode.None)
+            ' Columns that fill the width never scroll sideways (as in the real grid); with a
+            ' horizontal bar as well, Mono's grid can show and hide its bars on every paint.
+            grid.ScrollBars = If(OptionsView.ColumnAutoWidth, ScrollBars.Vertical, ScrollBars.Both)
             If ColumnPanelRowHeight > 0 Then
                 grid.ColumnHeadersHeightSizeMode = DataGridViewColumnHeadersHeightSizeMode.EnableResizing
                 grid.ColumnHeadersHeight = ColumnPanelRowHeight
@@ -976,7 +979,8 @@ Namespace DevExpress.XtraGrid.Views.Grid
         Public Sub BestFitColumns()
             If Not IsShown Then Return
             Dim grid = GridControl
-            If grid.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill Then grid.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.None
+            grid.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.None
+            grid.ScrollBars = ScrollBars.Both
             grid.AutoResizeColumns(DataGridViewAutoSizeColumnsMode.AllCells)
         End Sub
 
