@@ -87,6 +87,8 @@ Public Class FrmOzellik
             Baglan.Open()
             Dim Komut As New SqlClient.SqlCommand
             Komut.Connection = Baglan
+            Komut.CommandText = "SELECT STKDEGER FROM " & SirketName & "..STKOZELLIKLER WITH(NOLOCK) WHERE STKOZELLIK=@Ozellik GROUP BY STKDEGER"
+            Komut.Parameters.AddWithValue("@Ozellik", StokOzellikGridView.GetFocusedRowCellValue("STKHAROZELLIK").ToString.Trim)
             Dim Tablo_Adaptor As New SqlClient.SqlDataAdapter(Komut)
             Dim Tablo As New DataTable
             Tablo_Adaptor.Fill(Tablo)

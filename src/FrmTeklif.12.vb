@@ -28,10 +28,10 @@ Partial Public Class FrmTeklif
                 Dim secstokKart As New ObredexStokForms.FrmStkSonFiyat(2, carkod, stkkod)
                 If secstokKart.ShowDialog = Windows.Forms.DialogResult.OK Then
 
-                    ' Only the first result is used. It sets the local price and the currency
-                    ' code, but not the currency price.
+                    ' Only the first result is used. It sets the local price, the currency price
+                    ' of a movement in currency, and the currency code.
                     TeklifGridView1.SetFocusedRowCellValue("TEKHARFIYAT", secstokKart.IResult.Item(0).STKHARFIYAT)
-                    TeklifGridView1.SetFocusedRowCellValue("TEKHARFIYAT", secstokKart.IResult.Item(0).STKHARFIYAT)
+                    If secstokKart.IResult.Item(0).STKHARDOVKOD <> "" Then TeklifGridView1.SetFocusedRowCellValue("TEKHARDOVFIYAT", secstokKart.IResult.Item(0).STKHARDOVFIYAT)
                     TeklifGridView1.SetFocusedRowCellValue("TEKHARDOVKOD", secstokKart.IResult.Item(0).STKHARDOVKOD)
 
                 End If
@@ -42,7 +42,7 @@ Partial Public Class FrmTeklif
         End Try
     End Sub
 
-    Private Sub GroupControl5_CustomButtonClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.Docking2010.BaseButtonEventArgs) Handles GroupControl5.CustomButtonClick
+    Private Sub GroupControl5_CustomButtonClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.Docking2010.BaseButtonEventArgs) Handles GroupControl6.CustomButtonClick
         Try
 
             ' The export form is shown modeless, so the quote form stays usable while it is open.

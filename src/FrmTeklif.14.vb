@@ -41,9 +41,8 @@ Partial Public Class FrmTeklif
         Try
             Dim frmimp As New FrmImports(TeklifGridView1, txtKaynak.EditValue)
 
-            ' Show returns at once and does not wait for the import window. The loop below
-            ' starts immediately, over the rows the grid holds right now.
-            frmimp.Show()
+            ' The loop below runs after the import window has filled the rows.
+            If frmimp.ShowDialog <> DialogResult.OK Then Exit Sub
 
             ' YanBekle stays True for the whole matching pass and is set back to False only
             ' after the last row.

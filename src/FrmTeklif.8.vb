@@ -12,12 +12,12 @@ Partial Public Class FrmTeklif
             ' A negative handle means no data row has focus, for example a group row or the
             ' new-item row, so there is no line to pick a lot for.
             If TeklifGridView1.FocusedRowHandle < 0 Then Exit Sub
-            ' An empty code type is read as 1. Only lines whose code type is Istek get the lot
-            ' list; the others ignore the button.
+            ' An empty code type is read as 1. Only stock lines get the lot list; the others
+            ' ignore the button.
             Dim txhkodtip As ObredexCommon.Obredex.Enums.Eta.KodTipi = If(TeklifGridView1.GetFocusedRowCellValue("TEKHARKODTIP").ToString().Trim() = "", 1, CInt(TeklifGridView1.GetFocusedRowCellValue("TEKHARKODTIP")))
             Dim stkkod As String = TeklifGridView1.GetFocusedRowCellValue("TEKHARSTKKOD").ToString().Trim()
 
-            If txhkodtip = Enums.Eta.KodTipi.Istek Then
+            If txhkodtip = Enums.Eta.KodTipi.Stok Then
                 Dim formParti As New ObredexStokForms.FrmListParti(stkkod, True)
                 If formParti.ShowDialog = DialogResult.OK Then
                     ' Only the first selected lot is written to the line.

@@ -200,9 +200,9 @@ Partial Public Class FrmTeklif
                             End If
                         Else
                             If Baglan.State = ConnectionState.Open Then Baglan.Close()
-                            Dim frmHizmet As New FrmListStk(True)
+                            Dim frmHizmet As New ObredexForms.FrmListHizmet(True)
                             If frmHizmet.ShowDialog = Windows.Forms.DialogResult.OK Then
-                                UrunGetir(val, TeklifGridView1)
+                                UrunGetir(frmHizmet.Result(0).HizKod, TeklifGridView1)
                             End If
                         End If
                     End If
@@ -245,6 +245,7 @@ Partial Public Class FrmTeklif
                         Dim Hsb As New Calculate.Hesapla
                         Dim cVrm As New Calculate.Hesapla.Miktars
                         cVrm = Hsb.MiktarConvert(Calculate.Hesapla.MiktarType.KareMetre, TEKHARMIKTAR2, TEKHARSTKKOD, Islemler.Command)
+                        TEKHARMIKTAR = cVrm.Miktar
                         YanBekle = True
                         TeklifGridView1.SetRowCellValue(e.RowHandle, "TEKHARMIKTAR", cVrm.Miktar)
                         TeklifGridView1.SetRowCellValue(e.RowHandle, "TEKHARMIKTAR2", cVrm.Miktar2)

@@ -1,5 +1,5 @@
 ' Stand-in for the maker's library (ObredexCommon.Obredex.Calculate): Hesapla, the conversion of a
-' line's quantity between the stock's three units.
+' line's quantity between the stock's three units (factors in STKKARTBIRIM).
 Namespace ObredexCommon.Obredex.Calculate
 
     Public Class Hesapla
@@ -12,13 +12,18 @@ Namespace ObredexCommon.Obredex.Calculate
         End Enum
 
         ''' <summary>
-        ''' The quantity in all three units, from the stock card's conversion factors. The stock
-        ''' cards here (STKKART) have one unit and no factors: a quantity in the main unit stays as
-        ''' it is and has none in the other two. (From square metres: the line entry's issue.)
+        ''' The quantity in all three units, from the stock's unit factors (STKKARTBIRIM: how many
+        ''' of the second and third unit one main unit makes; 0 = no such unit, its quantity is 0).
+        ''' From the main unit each other unit is quantity × its factor; from square metres the main
+        ''' quantity is m² / the second factor (one for one when the stock has no second unit) and
+        ''' the third follows from it.
         ''' </summary>
         Public Function MiktarConvert(tip As MiktarType, miktar As Decimal, stkKod As String, command As SqlCommand) As Miktars
-            If tip = MiktarType.Mal Then Return New Miktars With {.Miktar = miktar}
-            Throw New NotImplementedException()
+            Dim carpan = Vt.Tablo(command, "SELECT STKBRMCARPAN2, STKBRMCARPAN3 FROM " & Islemler.SirketName & "..STKKARTBIRIM WHERE STKBRMSTKKOD=@p0", If(stkKod, "").Trim)
+            Dim carpan2 As Decimal = If(carpan.Rows.Count = 0, 0D, CDec(carpan.Rows(0)(0)))
+            Dim carpan3 As Decimal = If(carpan.Rows.Count = 0, 0D, CDec(carpan.Rows(0)(1)))
+            Dim ana = If(tip = MiktarType.Mal OrElse carpan2 = 0, miktar, miktar / carpan2)
+            Return New Miktars With {.Miktar = ana, .Miktar2 = If(tip = MiktarType.KareMetre, miktar, ana * carpan2), .Miktar3 = ana * carpan3}
         End Function
 
         Public Class Miktars
