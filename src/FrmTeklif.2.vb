@@ -162,6 +162,7 @@ Partial Public Class FrmTeklif
             colTEKHARPARTINO.FieldName = "TEKHARPARTINO" : colTEKHARPARTINO.Caption = "Parti No" : colTEKHARPARTINO.ColumnEdit = secPartiNo
             COLTEKHAROZKOD.FieldName = "TEKHAROZKOD" : COLTEKHAROZKOD.Caption = "Özel Kod" : COLTEKHAROZKOD.ColumnEdit = secOzkod
             colTEKHARSTKOZELLIK.FieldName = "TEKHARSTKOZELLIK" : colTEKHARSTKOZELLIK.Caption = "Özellikler" : colTEKHARSTKOZELLIK.ColumnEdit = secOzellikler
+            GridColumn1.FieldName = "TEKHARAMBALAJ" : GridColumn1.Caption = "Ambalaj" : GridColumn1.ColumnEdit = secAmbalaj
             Editors.HaneBoy.Column(secFiyTip, Islemler.HaneBoy.Fiyat)
 
 

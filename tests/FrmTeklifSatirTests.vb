@@ -156,9 +156,9 @@ Public Class FrmTeklifSatirTests
     End Sub
 
     <Fact>
-    Public Sub SatirSecicileriDepoDovizPartiOzelKodBarkodDetayVeOzellikYazar()
+    Public Sub SatirSecicileriDepoDovizPartiOzelKodBarkodDetayAmbalajVeOzellikYazar()
         Ui(Sub()
-               Dim stk = Stok("Boya Beyaz"), depo = YeniKod("DP"), parti = YeniKod("P"), ozkod = YeniKod("OK"), barkod = YeniKod("868"), ozdes = YeniKod("OZ"), benzer = YeniKod("BZ")
+               Dim stk = Stok("Boya Beyaz"), depo = YeniKod("DP"), parti = YeniKod("P"), ozkod = YeniKod("OK"), barkod = YeniKod("868"), ozdes = YeniKod("OZ"), benzer = YeniKod("BZ"), koli = Stok("Koli 40x60")
                Sql("INSERT INTO DEPO (DEPKOD, DEPADI) VALUES (@p0, 'Yan Depo')", depo)
                Sql("INSERT INTO PARTI (PARTIKAYPROG, PARTIKAYKOD, PARTIKOD) VALUES (1, @p0, @p1)", stk, parti)
                Sql("INSERT INTO TOZELKOD (OZKMODUL, OZKSAHA, OZKKOD, OZKACIKLAMA) VALUES (@p0, 9, @p1, 'Satır kodu')", CInt(Moduller.Teklif), ozkod)
@@ -173,7 +173,8 @@ Public Class FrmTeklifSatirTests
                    ("TEKHARPARTINO", Sub() Sec(Of FrmListParti)(parti), parti),
                    ("TEKHARBARKOD", Sub() Sec(Of FrmListStkBarkod)(barkod), barkod),
                    ("TEKHAROZDESKOD", Sub() Sec(Of FrmListStkDet)(ozdes), ozdes),
-                   ("TEKHARBENZERKOD", Sub() Sec(Of FrmListStkDet)(benzer), benzer)}
+                   ("TEKHARBENZERKOD", Sub() Sec(Of FrmListStkDet)(benzer), benzer),
+                   ("TEKHARAMBALAJ", Sub() Sec(Of FrmListStk)(koli), koli)}
                For Each s In secimler
                    s.Sec()
                    Dugme(frm, 0, s.Alan)
