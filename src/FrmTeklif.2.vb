@@ -157,12 +157,6 @@ Partial Public Class FrmTeklif
             Editors.HaneBoy.Column(colTEKHARYUKSEKLIK, Islemler.HaneBoy.Fiyat, Editors.HaneBoy.ButtonType.None)
             colTEKHARFIYAT.ColumnEdit = secFiyTip
             colAlisFiyat.ColumnEdit = CalcEditN2
-            ' The designer declares these line columns but never binds them; the column chooser shows them.
-            colTEKHARDEPOKOD.FieldName = "TEKHARDEPOKOD" : colTEKHARDEPOKOD.Caption = "Depo" : colTEKHARDEPOKOD.ColumnEdit = secDepo
-            colTEKHARPARTINO.FieldName = "TEKHARPARTINO" : colTEKHARPARTINO.Caption = "Parti No" : colTEKHARPARTINO.ColumnEdit = secPartiNo
-            COLTEKHAROZKOD.FieldName = "TEKHAROZKOD" : COLTEKHAROZKOD.Caption = "Özel Kod" : COLTEKHAROZKOD.ColumnEdit = secOzkod
-            colTEKHARSTKOZELLIK.FieldName = "TEKHARSTKOZELLIK" : colTEKHARSTKOZELLIK.Caption = "Özellikler" : colTEKHARSTKOZELLIK.ColumnEdit = secOzellikler
-            GridColumn1.FieldName = "TEKHARAMBALAJ" : GridColumn1.Caption = "Ambalaj" : GridColumn1.ColumnEdit = secAmbalaj
             Editors.HaneBoy.Column(secFiyTip, Islemler.HaneBoy.Fiyat)
 
 
