@@ -21,7 +21,9 @@ Public Class Executor
     Public Shared LogSql As Boolean
 
     Public Sub Open(connectionString As String, database As String)
-        Pg = New NpgsqlConnection(connectionString)
+        ' A session keeps its connection for its life, so Npgsql's pool (100 at most) would make
+        ' the 101st client wait: each session gets a connection of its own.
+        Pg = New NpgsqlConnection(New NpgsqlConnectionStringBuilder(connectionString) With {.Pooling = False}.ConnectionString)
         Pg.Open()
         UseDatabase(database)
     End Sub
