@@ -632,7 +632,7 @@ Public Class FrmTeklifTests
                    Assert.Equal("Bekliyor", kart.cmbDurum.Text)
                    kart.cmbDurum.Text = "Kazanıldı"
                    kart.btnKaydet.PerformClick()
-                   Assert.Equal("Kazanıldı", Sql("SELECT TOP 1 TEKAKTDURUMU FROM TEKAKT WHERE TEKAKTMODUL=101 AND TEKAKTREFNO=@p0 ORDER BY TEKAKTTAR DESC", CInt(frm.txtrefno.Text)).Rows(0)(0))
+                   Assert.Equal("Kazanıldı", Sql("SELECT TOP 1 TEKAKTDURUMU FROM TEKAKT WHERE TEKAKTMODUL=101 AND TEKAKTREFNO=@p0 ORDER BY TEKAKTID DESC", CInt(frm.txtrefno.Text)).Rows(0)(0))
                Finally
                    Islemler.Config(0).MdlCrm = False
                End Try
