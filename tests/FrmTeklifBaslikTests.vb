@@ -24,14 +24,6 @@ Public Class FrmTeklifBaslikTests
             "VALUES (@p0, 1, 1, @p1, @p2, @p3, 'Kat 2', @p4, 'Merkez', 'TÜRKİYE', '0212', '34000', 'a@b.c', @p5)", CInt(modul), kod, no, adres, il, yetkili)
     End Sub
 
-    ''' <summary>When the list T opens, looks for ara and picks the first row found.</summary>
-    Private Shared Sub Sec(Of T As ListeFormu)(ara As String)
-        Modal(Of T)(Sub(l)
-                        l.txtAra.Text = ara
-                        Olay(l.txtAra, "KeyDown", New KeyEventArgs(Keys.Enter))
-                    End Sub)
-    End Sub
-
     Private Shared Sub Dugme(kutu As ButtonEdit, Optional sira As Integer = 0)
         kutu.PerformClick(kutu.Properties.Buttons(sira))
     End Sub

@@ -30,24 +30,12 @@ Public Class FrmTeklifSatirTests
         frm.TeklifGridView1.SetRowCellValue(satir, alan, deger)
     End Sub
 
-    ''' <summary>When the list of type T opens: searches for ara and picks the first row.</summary>
-    Private Shared Sub Sec(Of T As ListeFormu)(ara As String, Optional gorulen As Action(Of T) = Nothing)
-        Modal(Of T)(Sub(f)
-                        gorulen?.Invoke(f)
-                        f.txtAra.Text = ara
-                        Olay(f.txtAra, "KeyDown", New KeyEventArgs(Keys.Enter))
-                    End Sub)
-    End Sub
-
     ''' <summary>Presses a button of the cell editor of a line's column.</summary>
     Private Shared Sub Dugme(frm As FrmTeklif, satir As Integer, alan As String, Optional dugme As Integer = 0)
         Dim v = frm.TeklifGridView1
         v.Columns(alan).Visible = True
         v.FocusedRowHandle = satir
-        v.FocusedColumn = v.Columns(alan)
-        v.ShowEditor()
-        Dim editor = CType(v.ActiveEditor, ButtonEdit)
-        editor.PerformClick(editor.Properties.Buttons(dugme))
+        HucreDugmesi(v, alan, dugme)
     End Sub
 
     Private Shared Function Stok(cinsi As String, Optional cikisFiyati As String = "", Optional kdvNo As Integer = 4) As String

@@ -95,4 +95,21 @@ Public Module Ortam
         End Using
     End Function
 
+    ''' <summary>When the list of type T opens: runs gorulen on it, searches for ara and picks the first row.</summary>
+    Public Sub Sec(Of T As ObredexForms.ListeFormu)(ara As String, Optional gorulen As Action(Of T) = Nothing)
+        Modal(Of T)(Sub(f)
+                        gorulen?.Invoke(f)
+                        f.txtAra.Text = ara
+                        Olay(f.txtAra, "KeyDown", New KeyEventArgs(Keys.Enter))
+                    End Sub)
+    End Sub
+
+    ''' <summary>Presses a button of the in-place editor of column alan in the focused row.</summary>
+    Public Sub HucreDugmesi(view As DevExpress.XtraGrid.Views.Grid.GridView, alan As String, Optional dugme As Integer = 0)
+        view.FocusedColumn = view.Columns.ColumnByFieldName(alan)
+        view.ShowEditor()
+        Dim editor = CType(view.ActiveEditor, DevExpress.XtraEditors.ButtonEdit)
+        editor.PerformClick(editor.Properties.Buttons(dugme))
+    End Sub
+
 End Module

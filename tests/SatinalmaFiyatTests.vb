@@ -73,11 +73,7 @@ Public Class SatinalmaFiyatTests
 
     ''' <summary>Presses the button of the cell editor in a column of the focused offer row.</summary>
     Private Shared Sub Dugme(frm As FrmTekSatFiyat, alan As String)
-        Dim v = frm.BandedGridViewSatinAlma
-        v.FocusedColumn = v.Columns.ColumnByFieldName(alan)
-        v.ShowEditor()
-        Dim editor = CType(v.ActiveEditor, ButtonEdit)
-        editor.PerformClick(editor.Properties.Buttons(0))
+        HucreDugmesi(frm.BandedGridViewSatinAlma, alan)
     End Sub
 
     ''' <summary>In a picker, searches the text and takes the row found.</summary>
@@ -550,22 +546,16 @@ TEKSATFIYAT3=80, TEKSATDOVKOD3='EURO', TEKSATCARKOD3='T3', TEKSATCARUNVAN3='Üç
                    Sql("INSERT INTO TTEKSAT (TEKSATHARID, TEKSATTEKFISID, TEKSATFIYAT, TEKSATDOVKOD, TEKSATFIYAT2, TEKSATDOVKOD2, TEKSATCARKOD2, TEKSATTERMINTAR2) VALUES (@p0, @p1, 5, 'USD', 4.5, 'USD', 'T2', '20310401')", harId, id)
                    Dim frm = FrmTeklifTests.EskiForm(id)
                    Dim v = frm.TeklifGridView1
-                   Dim dugme = Sub()
-                                   v.FocusedColumn = frm.colAlisFiyno
-                                   v.ShowEditor()
-                                   Dim editor = CType(v.ActiveEditor, ButtonEdit)
-                                   editor.PerformClick(editor.Properties.Buttons(0))
-                               End Sub
                    v.FocusedRowHandle = 0
                    Modal(Of FrmListSatFiyat)(Sub(f)
                                                  f.GridView1.FocusedRowHandle = 1
                                                  Olay(f.GridControl1, "DoubleClick", EventArgs.Empty)
                                              End Sub)
-                   dugme()
+                   HucreDugmesi(v, "TEKHARALISFIYNO")
                    Assert.Equal((2, 4.5D, "USD", New Date(2031, 4, 1)), (CInt(v.GetRowCellValue(0, "TEKHARALISFIYNO")), CDec(v.GetRowCellValue(0, "TEKHARALISFIYAT")), v.GetRowCellValue(0, "TEKHARALISDOVKOD").ToString, CDate(v.GetRowCellValue(0, "TEKHARTERMINTAR"))))
 
                    v.FocusedRowHandle = 1
-                   dugme()
+                   HucreDugmesi(v, "TEKHARALISFIYNO")
                    Assert.Equal("Lütfen Önce Stok Seçimi Yapınız ...", Messages.Gecmis.Last)
                Finally
                    Islemler.Config(0).MdlDisTicaret = False

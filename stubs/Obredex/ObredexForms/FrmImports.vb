@@ -11,7 +11,7 @@ Namespace ObredexForms
         Inherits DevExpress.XtraEditors.XtraForm
 
         Private ReadOnly _view As GridView
-        Private ReadOnly _kodAlani, _miktarAlani As String
+        Private Const KodAlani As String = "TEKHARSTKKOD", MiktarAlani As String = "TEKHARMIKTAR"
         Public ReadOnly txtDosya As New TextBox With {.Location = New Point(12, 30), .Width = 360}
         Public ReadOnly btnSec As New Button With {.Text = "...", .Location = New Point(378, 29), .Width = 30}
         Public ReadOnly btnAktar As New Button With {.Text = "Aktar", .Location = New Point(252, 64), .Width = 75}
@@ -20,8 +20,6 @@ Namespace ObredexForms
         ''' <summary>Imports lines into view for the module's document (a quotation's TEKHAR lines).</summary>
         Public Sub New(view As GridView, modul As Moduller)
             _view = view
-            _kodAlani = "TEKHARSTKKOD"
-            _miktarAlani = "TEKHARMIKTAR"
             Text = "Dışarıdan Al"
             ClientSize = New Size(420, 100)
             FormBorderStyle = FormBorderStyle.FixedDialog
@@ -48,12 +46,12 @@ Namespace ObredexForms
                 For Each metin In IO.File.ReadAllLines(txtDosya.Text)
                     Dim alan = metin.Split({ControlChars.Tab, ";"c})
                     If alan(0).Trim = "" Then Continue For
-                    While satir < _view.DataRowCount AndAlso _view.GetRowCellValue(satir, _kodAlani).ToString.Trim <> ""
+                    While satir < _view.DataRowCount AndAlso _view.GetRowCellValue(satir, KodAlani).ToString.Trim <> ""
                         satir += 1
                     End While
                     Dim hedef = If(satir < _view.DataRowCount, _view.GetDataRow(satir), tablo.Rows.Add())
-                    hedef(_kodAlani) = alan(0).Trim
-                    hedef(_miktarAlani) = If(alan.Length > 1 AndAlso alan(1).Trim <> "", CDec(alan(1).Trim), 1D)
+                    hedef(KodAlani) = alan(0).Trim
+                    hedef(MiktarAlani) = If(alan.Length > 1 AndAlso alan(1).Trim <> "", CDec(alan(1).Trim), 1D)
                     sayi += 1
                 Next
                 msg.Mesaj(sayi & " Satır Aktarıldı ...", False)
