@@ -93,7 +93,8 @@ Public Class FrmTanAmbar
             Dim adp As SqlDataAdapter
             Dim dt As New DataTable
             komut.Connection = Baglan
-            komut.CommandText = "select * from TAMBARKART  WITH(NOLOCK)"
+            komut.CommandText = "select * from TAMBARKART  WITH(NOLOCK) WHERE AMBARKODU LIKE @ara OR AMBARUNVANI LIKE @ara"
+            komut.Parameters.AddWithValue("@ara", "%" & txtara.Text.Trim & "%")
             adp = New SqlDataAdapter(komut)
             adp.Fill(dt)
             GridControl1.DataSource = dt
@@ -111,7 +112,7 @@ Public Class FrmTanAmbar
                 txtara.Properties.Buttons(0).Kind = ButtonPredefines.Delete
 
             End If
-            ' The search text is not passed to the query, so this always reloads the whole table.
+            ' The list shows the cards whose code or title holds the search text.
             liste()
         Catch ex As Exception
             Msg.Hata(ex)

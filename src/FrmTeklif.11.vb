@@ -463,6 +463,7 @@ Partial Public Class FrmTeklif
                 txtIl.Enabled = True
                 txtIlce.Enabled = True
                 txtUlke.Enabled = True
+                txtPostaKodu.Enabled = True
 
                 SevkAdresGetir(txtCarKod.Text.Trim)
 
@@ -474,6 +475,7 @@ Partial Public Class FrmTeklif
                 txtIl.Enabled = True
                 txtIlce.Enabled = True
                 txtUlke.Enabled = True
+                txtPostaKodu.Enabled = True
 
                 Dim frm As New FrmListAmbar(True)
 
@@ -521,6 +523,7 @@ Partial Public Class FrmTeklif
                         txtIl.Enabled = True
                         txtIlce.Enabled = True
                         txtUlke.Enabled = True
+                        txtPostaKodu.Enabled = True
                         txtadres.Text = frm.IResult(0).SIPFISADRES1
                         txtAdres2.Text = frm.IResult(0).SIPFISADRES2
                         txtAdres3.Text = frm.IResult(0).SIPFISADRES3

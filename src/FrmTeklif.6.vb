@@ -436,7 +436,6 @@ FROM  " + SirketName + "..STKKART WITH (NOLOCK) WHERE STKKOD=@Kod")
                         TeklifGridView1.SetFocusedRowCellValue("TEKHARSTKKOD", Kod)
                         TeklifGridView1.SetFocusedRowCellValue("TEKHARSTKCINS", Dr.Item("HIZADI").ToString)
                         TeklifGridView1.SetFocusedRowCellValue("TEKHARSTKBRM", Dr.Item("HIZBIRIM").ToString)
-                        TeklifGridView1.SetFocusedRowCellValue("TEKHARDOVKOD", DovKod)
                         TeklifGridView1.SetFocusedRowCellValue("TEKHARDOVTUR", DovTur)
                         TeklifGridView1.SetFocusedRowCellValue("TEKHARISKYUZ1", Dr.Item("HIZGENISK1"))
                         TeklifGridView1.SetFocusedRowCellValue("TEKHARISKYUZ2", Dr.Item("HIZGENISK2"))
@@ -453,6 +452,8 @@ FROM  " + SirketName + "..STKKART WITH (NOLOCK) WHERE STKKOD=@Kod")
                         YanBekle = False
                         Dr.Close()
                         If Baglan.State = ConnectionState.Open Then Baglan.Close()
+                        ' Written after YanBekle is cleared, so that the line takes the currency's rate.
+                        TeklifGridView1.SetFocusedRowCellValue("TEKHARDOVKOD", DovKod)
                         ' A zero HIZKATSAYI leaves the quantity the user entered.
                         If HizKatSayi <> 0 Then TeklifGridView1.SetFocusedRowCellValue("TEKHARMIKTAR", HizKatSayi)
                         ' The prices go to the local-currency columns only when the service has no

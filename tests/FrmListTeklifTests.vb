@@ -366,10 +366,14 @@ Public Class FrmListTeklifTests
                Kalem(id, "STK-1", 1)
                Dim frm = Ac(New FrmListTeklif(False, Moduller.Teklif))
                Assert.Equal("TEKFISONAYMESAJ", frm.ListTeklifGridView1.PreviewFieldName)
+               ' The message line under each row shows and goes at once, without a refresh.
+               Dim yukseklik = frm.GridControl1.Rows(0).Height
                Oge(frm, "Açıklama Göster").PerformClick()
                Assert.True(frm.ListTeklifGridView1.OptionsView.ShowPreview)
+               Assert.True(frm.GridControl1.Rows(0).Height > yukseklik)
                Oge(frm, "Açıklama Göster").PerformClick()
                Assert.False(frm.ListTeklifGridView1.OptionsView.ShowPreview)
+               Assert.Equal(yukseklik, frm.GridControl1.Rows(0).Height)
 
                Dim liste = frm.ListTeklifGridView1
                liste.FocusedRowHandle = liste.RowCount - 1

@@ -21,13 +21,20 @@ Public Class FrmTanAmbarTests
     <Fact>
     Public Sub KartlariListeler()
         Ui(Sub()
-               Dim a = YeniKod("L"), b = YeniKod("L")
+               Dim a = YeniKod("L"), b = YeniKod("L"), il = YeniKod("Izmir")
                KartEkle(a, "Birinci Ambar")
-               KartEkle(b, "İkinci Ambar")
+               KartEkle(b, il & " Ambarı")
                Dim frm = Ac(New FrmTanAmbar)
-               Dim kodlar = Enumerable.Range(0, frm.GridView1.RowCount).Select(Function(i) frm.GridView1.GetRowCellValue(i, "AMBARKODU").ToString.Trim).ToList
-               Assert.Contains(a, kodlar)
-               Assert.Contains(b, kodlar)
+               Dim kodlar = Function() Enumerable.Range(0, frm.GridView1.RowCount).Select(Function(i) frm.GridView1.GetRowCellValue(i, "AMBARKODU").ToString.Trim).ToList
+               Assert.Contains(a, kodlar())
+               Assert.Contains(b, kodlar())
+               ' The search box keeps the cards whose code or title holds the text; emptied, it shows all.
+               frm.txtara.Text = il
+               Assert.Equal({b}, kodlar())
+               frm.txtara.Text = a
+               Assert.Equal({a}, kodlar())
+               frm.txtara.Text = ""
+               Assert.Contains(b, kodlar())
            End Sub)
     End Sub
 

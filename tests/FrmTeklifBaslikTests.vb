@@ -323,6 +323,11 @@ Public Class FrmTeklifBaslikTests
                Dugme(frm.txtSevkCarKod, 1)
                Assert.Equal({ambar, "Yurtiçi Ambar", "0216", "Hasan", ""}, {frm.txtSevkCarKod.Text, frm.txtSevkCarUnvan.Text, frm.txtTel.Text, frm.txtadresyetkili.Text, frm.txtadres.Text})
                Assert.False(frm.txtadres.Enabled)
+               Assert.False(frm.txtPostaKodu.Enabled)
+               ' Kendisi: the customer again, with every address field open, the postal code too.
+               Dugme(frm.txtSevkCarKod, 0)
+               Assert.Equal({cari, "Marmara Ltd"}, {frm.txtSevkCarKod.Text, frm.txtSevkCarUnvan.Text})
+               Assert.True(frm.txtadres.Enabled AndAlso frm.txtPostaKodu.Enabled)
 
                ' An earlier order's address: the delivery party and type of the quotation the order was made from.
                Sql("INSERT INTO SIPFIS (SIPFISCARKOD, SIPFISCARUNVAN, SIPFISKESINFLAG, SIPFISADRES1, SIPFISIL, SIPFISILCE) VALUES (@p0, 'Marmara Ltd', 1, 'Sanayi 1', 'Kocaeli', 'Gebze'), (@p0, 'Marmara Ltd', 1, 'Liman 2', 'Yalova', 'Merkez')", cari)
@@ -336,7 +341,7 @@ Public Class FrmTeklifBaslikTests
                Dugme(frm.txtSevkCarKod, 2)
                Assert.Equal({"SVK1", "Şantiye", "Mehmet", "3", "Sanayi 1", "Kocaeli", "Gebze", "TÜRKİYE"},
                             {frm.txtSevkCarKod.Text, frm.txtSevkCarUnvan.Text, frm.txtadresyetkili.Text, frm.txtteslimatsekli.EditValue.ToString, frm.txtadres.Text, frm.txtIl.Text, frm.txtIlce.Text, frm.txtUlke.Text})
-               Assert.True(frm.txtadres.Enabled)
+               Assert.True(frm.txtadres.Enabled AndAlso frm.txtPostaKodu.Enabled)
                ' An order made without a quotation gives its own customer.
                secilen("Liman 2")
                Dugme(frm.txtSevkCarKod, 2)

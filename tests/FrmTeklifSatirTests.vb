@@ -98,6 +98,13 @@ Public Class FrmTeklifSatirTests
                Yaz(frm, 5, "TEKHARKODTIP", CInt(Eta.KodTipi.Hizmet))
                Yaz(frm, 5, "TEKHARSTKKOD", hiz.Substring(1, 6))
                Assert.Equal({hiz, "Montaj İşçiliği", "SAAT", "10", "150", "5", "7.5"}, {"TEKHARSTKKOD", "TEKHARSTKCINS", "TEKHARSTKBRM", "TEKHARKDVYUZ", "TEKHARFIYAT", "TEKHARISKYUZ1", "TEKHARISKYTUT1"}.Select(Function(a) Hucre(frm, 5, a)))
+               ' A service priced in USD takes today's rate, and its TL price and amount follow from it.
+               Sql("INSERT INTO DOVKUR (DOVKURTAR, DOVKURKOD, DOVKURTUR, DOVKUR) VALUES (@p0, 'USD', 'Döviz Satış', 32.5)", Now)
+               Yaz(frm, 6, "TEKHARKODTIP", CInt(Eta.KodTipi.Hizmet))
+               Yaz(frm, 6, "TEKHARSTKKOD", Hizmet("Uzaktan Destek", 20, "USD"))
+               Dim kur = CDec(frm.TeklifGridView1.GetRowCellValue(6, "TEKHARDOVKUR"))
+               Assert.NotEqual(0D, kur)
+               Assert.Equal({"USD", "20", FrmTeklifTests.Yaz(20 * kur), FrmTeklifTests.Yaz(20 * kur)}, {"TEKHARDOVKOD", "TEKHARDOVFIYAT", "TEKHARFIYAT", "TEKHARTUTAR"}.Select(Function(a) Hucre(frm, 6, a)))
                Hatasiz()
            End Sub)
     End Sub

@@ -729,7 +729,21 @@ Namespace DevExpress.XtraGrid.Views.Grid
         Public Property ShowGroupPanel As Boolean = True
         Public Property ShowIndicator As Boolean = True
         Public Property ShowAutoFilterRow As Boolean
+        Private _showPreview As Boolean
+        ''' <summary>Raised when a setting that changes the rows' layout changes.</summary>
+        Friend Event LayoutChanged As Action
+
+        ''' <summary>Changing it lays the rows out again at once.</summary>
         Public Property ShowPreview As Boolean
+            Get
+                Return _showPreview
+            End Get
+            Set(value As Boolean)
+                If value = _showPreview Then Return
+                _showPreview = value
+                RaiseEvent LayoutChanged()
+            End Set
+        End Property
         Public Property ShowPreviewRowLines As DefaultBoolean = DefaultBoolean.Default
         Public Property ShowHorizontalLines As DefaultBoolean = DefaultBoolean.Default
         Public Property ShowVerticalLines As DefaultBoolean = DefaultBoolean.Default
@@ -843,6 +857,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
 
         Public Sub New()
             _appearance = CreateAppearances()
+            AddHandler OptionsView.LayoutChanged, AddressOf ColumnsChanged
         End Sub
 
         Friend Overridable Function CreateAppearances() As GridViewAppearances
