@@ -462,7 +462,7 @@ WHERE TEKFISKAYNAK ='" & CType(Modul, Obredex.Enums.Moduller) & "') AS SatınAlm
                 End If
             End If
         Catch ex As Exception
-
+            Msg.Hata(ex)
         End Try
     End Sub
 
