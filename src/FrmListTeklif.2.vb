@@ -68,7 +68,7 @@ Partial Public Class FrmListTeklif
                 If TekFisKaynak = 101 Then ModulNo = 10101 Else If TekFisKaynak = 125 Then ModulNo = 12501
 
                 ' The cell text is converted to Boolean, so it must read as "True" or "False";
-                ' other text throws and the handler ends without a message.
+                ' other text throws and the handler ends with an error message.
                 Dim BasFlag As Boolean = ListTeklifGridView1.GetFocusedRowCellValue("TEKFISBASFLAG2").ToString
                 Dim ReferansId As String = CInt(ListTeklifGridView1.GetFocusedRowCellValue("TEKFISID").ToString)
 
@@ -94,7 +94,7 @@ Partial Public Class FrmListTeklif
             End If
 
         Catch ex As Exception
-
+            Msg.Hata(ex)
         End Try
     End Sub
 
