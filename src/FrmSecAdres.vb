@@ -63,6 +63,8 @@ LEFT JOIN  " & SirketName & "..TTEKFIS ON TEKFISSIPREFNO=SIPFISREFNO
 
         Catch ex As Exception
             Msg.Hata(ex)
+        Finally
+            Baglan.Close()
         End Try
     End Sub
 
@@ -110,8 +112,8 @@ LEFT JOIN  " & SirketName & "..TTEKFIS ON TEKFISSIPREFNO=SIPFISREFNO
 
     Private Sub GridControl1_EditorKeyDown(sender As Object, e As KeyEventArgs) Handles GridControl1.EditorKeyDown
         Try
-            If e.KeyCode = Keys.Enter Then
-                ' Enter takes the same path as a double-click.
+            If e.KeyCode = Keys.Enter AndAlso GridView1.FocusedRowHandle >= 0 Then
+                ' Enter on a data row takes the same path as a double-click.
                 GridControl1_DoubleClick(sender, e)
             End If
 
