@@ -81,8 +81,10 @@ Public Class FrmTanAmbar
             Else
                 rd.Close()
             End If
+            If Baglan.State = 1 Then Baglan.Close()
         Catch ex As Exception
-
+            If Baglan.State = 1 Then Baglan.Close()
+            Msg.Hata(ex)
         End Try
     End Sub
     Sub liste()
@@ -97,6 +99,7 @@ Public Class FrmTanAmbar
             komut.Parameters.AddWithValue("@ara", "%" & txtara.Text.Trim & "%")
             adp = New SqlDataAdapter(komut)
             adp.Fill(dt)
+            If Baglan.State = 1 Then Baglan.Close()
             GridControl1.DataSource = dt
         Catch ex As Exception
             Msg.Hata(ex)
@@ -173,8 +176,9 @@ Public Class FrmTanAmbar
 
     Private Sub GroupControl1_CustomButtonClick(sender As Object, e As Docking2010.BaseButtonEventArgs) Handles GroupControl1.CustomButtonClick
         Try
-            Dim yeni As New FrmExport(GridView1, "Ambar Listesi")
-            yeni.ShowDialog()
+            Using yeni As New FrmExport(GridView1, "Ambar Listesi")
+                yeni.ShowDialog()
+            End Using
         Catch
 
         End Try
