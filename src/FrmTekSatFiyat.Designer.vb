@@ -432,7 +432,7 @@ Partial Class FrmTekSatFiyat
         Me.GridColumn10.FieldName = "TEKSATMIKTAR"
         Me.GridColumn10.Name = "GridColumn10"
         Me.GridColumn10.OptionsColumn.AllowEdit = False
-        Me.GridColumn10.Summary.AddRange(New DevExpress.XtraGrid.GridSummaryItem() {New DevExpress.XtraGrid.GridColumnSummaryItem(DevExpress.Data.SummaryItemType.Sum, "TEKHARMIKTAR", "{0:n2}")})
+        Me.GridColumn10.Summary.AddRange(New DevExpress.XtraGrid.GridSummaryItem() {New DevExpress.XtraGrid.GridColumnSummaryItem(DevExpress.Data.SummaryItemType.Sum, "TEKSATMIKTAR", "{0:n2}")})
         Me.GridColumn10.Visible = True
         Me.GridColumn10.Width = 70
         '
