@@ -327,6 +327,8 @@ Public Class FrmTekSatFiyat
                 End If
             End If
         Catch ex As Exception
+            YanBekle = False
+            Msg.Hata(ex)
         End Try
     End Sub
 
@@ -416,6 +418,9 @@ Public Class FrmTekSatFiyat
             End If
 
         Catch ex As Exception
+            If Baglan.State = ConnectionState.Open Then
+                Baglan.Close()
+            End If
         End Try
     End Sub
 
@@ -495,6 +500,8 @@ Public Class FrmTekSatFiyat
             Msg.Mesaj("Araştırma Başarıyla Tamamlandı ...", False)
         Catch ex As Exception
             Msg.Hata(ex)
+        Finally
+            If Baglan.State = ConnectionState.Open Then Baglan.Close()
         End Try
     End Sub
 
