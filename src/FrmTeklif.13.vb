@@ -316,7 +316,8 @@ Partial Public Class FrmTeklif
     End Sub
     Private Sub GridView1_RowDeleted(ByVal sender As Object, ByVal e As DevExpress.Data.RowDeletedEventArgs) Handles TeklifGridView1.RowDeleted
         Try
-            ' A deleted row marks the grid changed but does not set Bekle.
+            ' A deleted row marks the grid changed and the form unsaved.
+            Bekle = True
             GridDegisim = True
         Catch ex As Exception
         End Try
