@@ -255,7 +255,7 @@ from  " & ObredexCommon.Islemler.SirketName & "..TTEKHAR WITH(NOLOCK)
             Dim kmt As SqlClient.SqlCommand = New SqlClient.SqlCommand
             kmt.Connection = Baglan
 
-            kmt.CommandText = "select top 1 * from  " & ObredexCommon.Islemler.SirketName & "..TEKAKT WITH(NOLOCK) WHERE TEKAKTREFNO=@REFNO 
+            kmt.CommandText = "select top 1 1 from  " & ObredexCommon.Islemler.SirketName & "..TEKAKT WITH(NOLOCK) WHERE TEKAKTREFNO=@REFNO 
 and TEKAKTMODUL=@MODUL AND TEKAKTDURUMU IN ('Kazanıldı','Kaybedildi')"
             kmt.Parameters.AddWithValue("@REFNO", txtrefno.Text.Trim)
             ' Concatenating with an empty string turns a Nothing EditValue into an empty string
@@ -264,10 +264,11 @@ and TEKAKTMODUL=@MODUL AND TEKAKTDURUMU IN ('Kazanıldı','Kaybedildi')"
 
 
             ' With no matching activity row the scalar is Nothing and deletion continues. Any
-            ' matching row, whatever its first column holds, stops it here.
+            ' matching row stops it here.
             Dim IKICI As Integer = If(kmt.ExecuteScalar Is Nothing, 0, 1)
 
             If IKICI = 1 Then
+                If Baglan.State = ConnectionState.Open Then Baglan.Close()
                 Msg.Mesaj("Kazanılan veya Kaybedilen Teklif Silinemez ...", True)
                 Exit Sub
             End If
@@ -349,6 +350,7 @@ and TEKAKTMODUL=@MODUL AND TEKAKTDURUMU IN ('Kazanıldı','Kaybedildi')"
                     Msg.Hata(ex)
                 End Try
             Else
+                If Baglan.State = ConnectionState.Open Then Baglan.Close()
                 Exit Sub
             End If
         Catch ex As Exception
