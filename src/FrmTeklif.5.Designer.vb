@@ -532,7 +532,7 @@ Partial Class FrmTeklif
         txtIskontoYuzde.Properties.MaskSettings.Set("MaskManagerType", GetType(DevExpress.Data.Mask.NumericMaskManager))
         txtIskontoYuzde.Properties.MaskSettings.Set("MaskManagerSignature", "allowNull=False")
         txtIskontoYuzde.Properties.MaskSettings.Set("mask", "P")
-        txtIskontoYuzde.Properties.NullText = "%20"
+        txtIskontoYuzde.Properties.NullText = "%0,00"
         txtIskontoYuzde.Size = New Size(167, 20)
         txtIskontoYuzde.TabIndex = 0
         ' 
