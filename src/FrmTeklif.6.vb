@@ -358,7 +358,8 @@ FROM  " + SirketName + "..STKKART WITH (NOLOCK) WHERE STKKOD=@Kod")
                                 Dim BarSTKKod As String = Dr.Item("STKBARSTKKOD").ToString.Trim
                                 View.SetFocusedRowCellValue("TEKHARBARKOD", Kod)
                                 Dr.Close()
-                                UrunGetir(BarSTKKod, TeklifGridView1)
+                                Kod = BarSTKKod
+                                UrunGetir(Kod, TeklifGridView1)
                             Else
                                 Dr.Close()
                                 'Otomotik
@@ -369,7 +370,8 @@ FROM  " + SirketName + "..STKKART WITH (NOLOCK) WHERE STKKOD=@Kod")
                                     Dim OzDeseKodu As String = Dr.Item("STKDETSKOD").ToString.Trim
                                     Dr.Close()
                                     View.SetFocusedRowCellValue("TEKHAROZDESKOD", Kod)
-                                    UrunGetir(OzDeseKodu, TeklifGridView1)
+                                    Kod = OzDeseKodu
+                                    UrunGetir(Kod, TeklifGridView1)
                                 Else
                                     Dr.Close()
                                     'BENZER ÜRÜNE BAKIYOR ise
@@ -380,12 +382,14 @@ FROM  " + SirketName + "..STKKART WITH (NOLOCK) WHERE STKKOD=@Kod")
                                         Dim BenzerKod As String = Dr.Item("STKDETSKOD").ToString.Trim
                                         Dr.Close()
                                         View.SetFocusedRowCellValue("TEKHARBENZERKOD", Kod)
-                                        UrunGetir(BenzerKod, TeklifGridView1)
+                                        Kod = BenzerKod
+                                        UrunGetir(Kod, TeklifGridView1)
                                     Else
                                         Dim Frm As New ObredexStokForms.FrmListStk(True)
                                         Frm.txtAra.Text = Kod
                                         If Frm.ShowDialog = Windows.Forms.DialogResult.OK Then
-                                            UrunGetir(Frm.Result(0).StkKod, TeklifGridView1)
+                                            Kod = Frm.Result(0).StkKod
+                                            UrunGetir(Kod, TeklifGridView1)
                                         End If
                                     End If
                                 End If
