@@ -21,6 +21,8 @@ Partial Public Class FrmTeklif
                 ' YanBekle is True only while the cell is written.
                 YanBekle = True
                 AmbalajKod = dr("STKKOD").ToString.Trim
+                dr.Close()
+                If (Baglan.State = ConnectionState.Open) Then Baglan.Close()
                 TeklifGridView1.SetFocusedRowCellValue("TEKHARAMBALAJ", AmbalajKod)
                 YanBekle = False
             Else
@@ -36,7 +38,7 @@ Partial Public Class FrmTeklif
                 End If
             End If
         Catch ex As Exception
-
+            Msg.Hata(ex)
         End Try
     End Sub
 
