@@ -18,11 +18,12 @@ Partial Public Class FrmTeklif
             Dim stkkod As String = TeklifGridView1.GetFocusedRowCellValue("TEKHARSTKKOD").ToString().Trim()
 
             If txhkodtip = Enums.Eta.KodTipi.Stok Then
-                Dim formParti As New ObredexStokForms.FrmListParti(stkkod, True)
-                If formParti.ShowDialog = DialogResult.OK Then
-                    ' Only the first selected lot is written to the line.
-                    TeklifGridView1.SetFocusedRowCellValue("TEKHARPARTINO", formParti.Result(0).PartiKod)
-                End If
+                Using formParti As New ObredexStokForms.FrmListParti(stkkod, True)
+                    If formParti.ShowDialog = DialogResult.OK Then
+                        ' Only the first selected lot is written to the line.
+                        TeklifGridView1.SetFocusedRowCellValue("TEKHARPARTINO", formParti.Result(0).PartiKod)
+                    End If
+                End Using
             End If
 
 
@@ -106,6 +107,7 @@ Partial Public Class FrmTeklif
                 Next
             End If
         Catch ex As Exception
+            Msg.Hata(ex)
         End Try
     End Sub
 
