@@ -68,6 +68,7 @@ WHERE TEKHARTEKFISID='" & TeklifId & "'"
             Adp.Fill(Tbl_Oz)
 
             Dim MizanEta As New Mizan(Command)
+            Dim EklenenStkKod As New HashSet(Of String)
 
             For i As Integer = 0 To Tbl.Rows.Count - 1
                 ' Each value goes through ToString before CDec, so a NULL TEKHARKDVTUTAR or
@@ -132,8 +133,8 @@ WHERE TEKHARTEKFISID='" & TeklifId & "'"
                 })
 
                 ' Attributes are matched to a line by stock code alone. When the same stock code
-                ' appears on two lines, its attributes are added once for each line.
-                For k As Integer = 0 To Tbl_Oz.Rows.Count - 1
+                ' appears on two lines, its attributes are added only for the first of them.
+                For k As Integer = 0 To If(EklenenStkKod.Add(Tbl.Rows(i).Item("TEKHARSTKKOD").ToString().Trim()), Tbl_Oz.Rows.Count - 1, -1)
                     If Tbl.Rows(i).Item("TEKHARSTKKOD").ToString().Trim() = Tbl_Oz(k).Item("STKHAROZSTKKOD").ToString.Trim() Then
                         ' STKFISID stays 0 because the order does not exist yet at this point.
                         SipHarOz.Add(New ModelSiparisGrup.TSTKHAROZELLIK() With {
@@ -195,6 +196,7 @@ WHERE TEKHARTEKFISID='" & TeklifId & "'"
                         CarUnvan = SipReader("CARUNVAN").ToString().Trim()
                         CarTip = "Kayıtlı"
                     Else
+                        SipReader.Close()
                         Throw New Exception("Lütfen Potansiyel Kartı Cari Karta Dönüştürünüz ...")
                     End If
                     SipReader.Close()
@@ -267,6 +269,7 @@ WHERE TEKHARTEKFISID='" & TeklifId & "'"
             Command.CommandText =
                 "SELECT TOP 1 * FROM " & SirketName & "..TTEKFIS WITH(NOLOCK) WHERE TEKFISID='" & TeklifId & "'"
             Dim LrdReader As SqlClient.SqlDataReader = Command.ExecuteReader()
+            Try
             If LrdReader.Read Then
                 If Config(0).MdlTeklifSolvavia Then
                     SevkCariUnvan = LrdReader("TEKFISSEVKCARUNVAN").ToString.Trim()
@@ -472,7 +475,9 @@ WHERE TEKHARTEKFISID='" & TeklifId & "'"
                 Return SipRes(0).RefNo
             End If
 
-            LrdReader.Close()
+            Finally
+                LrdReader.Close()
+            End Try
 
             ' 0 means no order was created.
             Return 0
