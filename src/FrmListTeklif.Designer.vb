@@ -465,7 +465,7 @@ Partial Class FrmListTeklif
         Me.GridColumn1.Caption = "Tarih"
         Me.GridColumn1.FieldName = "TEKFISTAR"
         Me.GridColumn1.Name = "GridColumn1"
-        Me.GridColumn1.Summary.AddRange(New DevExpress.XtraGrid.GridSummaryItem() {New DevExpress.XtraGrid.GridColumnSummaryItem(DevExpress.Data.SummaryItemType.Count, "SIPFISTAR", "{0:n0} Adet")})
+        Me.GridColumn1.Summary.AddRange(New DevExpress.XtraGrid.GridSummaryItem() {New DevExpress.XtraGrid.GridColumnSummaryItem(DevExpress.Data.SummaryItemType.Count, "TEKFISTAR", "{0:n0} Adet")})
         Me.GridColumn1.ToolTip = "Teklif Tarihi"
         Me.GridColumn1.Visible = True
         Me.GridColumn1.VisibleIndex = 2
