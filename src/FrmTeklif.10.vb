@@ -949,6 +949,7 @@ TEKFISKONTTAR,TEKFISHAZTAR,TEKFISONAYTAR,TEKFISTALEPNO,TEKFISBASFLAG,TEKFISSIPRE
                 ' Holds the identity of the line just inserted. It is reset for every row, so a
                 ' failed insert never leaves the previous row's id behind.
                 Dim TEKHARID As Integer = 0
+                Dim EklenenStkKod As New HashSet(Of String)
                 'Teklif Kalemleri Kaydediliyor.
                 If GridDegisim = True Then
                     ' Every grid row is visited. Rows with an empty stock code are skipped, but
@@ -1048,9 +1049,9 @@ TEKFISKONTTAR,TEKFISHAZTAR,TEKFISONAYTAR,TEKFISTALEPNO,TEKFISBASFLAG,TEKFISSIPRE
                         End If
 
                         ' Property rows are matched to the line by stock code only. If the same
-                        ' code appears on two lines, its properties are inserted once for each of
-                        ' those lines.
-                        For iii = 0 To DtOzellik.Rows.Count - 1
+                        ' code appears on two lines, its properties are inserted only for the first
+                        ' of them.
+                        For iii = 0 To If(EklenenStkKod.Add(TEKHARSTKKOD), DtOzellik.Rows.Count - 1, -1)
                             Dim STKHAROZSTKKOD As String = DtOzellik(iii)("STKHAROZSTKKOD").ToString.Trim
                             If STKHAROZSTKKOD = TEKHARSTKKOD Then
                                 Komut.CommandText = "INSERT INTO " & SirketName & "..TSTKHAROZELLIK(STKFISID,STKHAROZSTKKOD,STKHAROZELLIK,STKHARDEGER,STKHARDEGER2,STKHARDEGER3,STKHARDEGER4,STKHARDEGER5,STKMODUL)
