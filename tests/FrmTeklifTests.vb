@@ -355,6 +355,10 @@ Public Class FrmTeklifTests
                Assert.Equal(toplamlar, Sayi("SELECT COUNT(*) FROM TTEKFISTOPLAM WHERE TFTREFNO=@p0", id))
                Assert.Equal(2, Sayi("SELECT COUNT(*) FROM TTEKHAR WHERE TEKHARTEKFISID=@p0", id))
                Assert.Equal("Son hali", Teklifler(cari).Rows(0)("TEKFISACIKLAMA"))
+               ' A stock on two lines keeps one set of attributes.
+               Satir(tekrar, 2, stk, 1, 40)
+               tekrar.btnKaydet.PerformClick()
+               Assert.Equal(1, Sayi("SELECT COUNT(*) FROM TSTKHAROZELLIK WHERE STKFISID=@p0 AND STKMODUL=101", id))
            End Sub)
     End Sub
 
