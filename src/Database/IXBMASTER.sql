@@ -7,7 +7,7 @@
 -- KDVKISIM: VAT rate sections. KDVKISNO is what STKKART.STKGENKDVNO, HIZMET.HIZGENKDVNO and
 -- STKFIYAT.STKFIYKDVNO hold. It is read as
 --   ISNULL((SELECT KDVKISORAN FROM MasterName..KDVKISIM WHERE KDVKISNO=STKGENKDVNO),0)
--- (FrmTeklif.6.vb, FrmTeklif.12.vb) and by Genel.GetKdvOran. The subquery has no TOP, so
+-- (FrmTeklif.Metodlar.vb, FrmTeklif.FiyatGetir.vb) and by Genel.GetKdvOran. The subquery has no TOP, so
 -- KDVKISNO is the primary key. KDVKISORAN is a percentage (20 = 20 percent).
 CREATE TABLE KDVKISIM (
     KDVKISNO int NOT NULL PRIMARY KEY,
@@ -15,7 +15,7 @@ CREATE TABLE KDVKISIM (
 )
 GO
 
--- TKULDEPARTMAN: departments. The salesperson filter (FrmTeklif.13.vb, FrmTeklifKalList.vb)
+-- TKULDEPARTMAN: departments. The salesperson filter (FrmTeklif.Olay.vb, FrmTeklifKalList.vb)
 -- joins it by name: WHERE DEPADI = T1.KULDEPARTMAN, so DEPADI is the key.
 -- DEPESSEVGORFLAG is an int flag: 1 = users of the same level in this department see each
 -- other (compared with ISNULL(..,0) = 1).

@@ -28,7 +28,7 @@ GO
 -- 1.1 Quotation tables
 -- =============================================================================================
 
--- TTEKFIS: quotation header. TEKFISID + the 77 columns of the INSERT in FrmTeklif.10.vb
+-- TTEKFIS: quotation header. TEKFISID + the 77 columns of the INSERT in FrmTeklif.Kaydet.vb
 -- (same order). TEKFISID comes back through SELECT SCOPE_IDENTITY().
 -- TEKFISKAYNAK: 101 sales quotation, 125 service quotation.
 -- TEKFISTESLIMATSEKLI: delivery type lookup id (-1 = none, int).
@@ -121,7 +121,7 @@ CREATE TABLE TTEKFIS (
 )
 GO
 
--- TTEKHAR: quotation lines. TEKHARID + the 54 columns of the INSERT in FrmTeklif.10.vb (same
+-- TTEKHAR: quotation lines. TEKHARID + the 54 columns of the INSERT in FrmTeklif.Kaydet.vb (same
 -- order). TEKHARID comes back through SELECT SCOPE_IDENTITY(). The lines are deleted and
 -- inserted again on a save that changed them. SELECT * of this table is the data source of
 -- the line grid, so every grid FieldName that is not an alias (TEKHARAMBALAJ,
@@ -190,7 +190,7 @@ CREATE TABLE TTEKHAR (
 GO
 
 -- TTEKSAT: purchase offers for a quotation line (foreign trade module), three supplier slots.
--- TEKSATID + the 28 columns of the INSERT in FrmTeklif.10.vb (same order). FrmTeklif.13.vb
+-- TEKSATID + the 28 columns of the INSERT in FrmTeklif.Kaydet.vb (same order). FrmTeklif.Olay.vb
 -- inserts only TEKSATHARID, TEKSATHARSIRANO, TEKSATTEKFISID, TEKSATSTKKOD, TEKSATMIKTAR,
 -- TEKSATSTKCINS and TEKSATSTKBRM, the rest take their defaults.
 -- TEKSATCARTIP/2/3: Cari, Aday or a blank. TEKSATHARID = TTEKHAR.TEKHARID.
@@ -231,7 +231,7 @@ CREATE TABLE TTEKSAT (
 GO
 
 -- TEKAKT: activity / status log of a quotation, written by ManageAktivite from the Aktivite
--- model (its 17 properties, same order). The first column is an int id: FrmTeklif.3.vb runs
+-- model (its 17 properties, same order). The first column is an int id: FrmTeklif.YeniSil.vb runs
 -- select top 1 * through ExecuteScalar and converts the first column to Integer.
 -- TEKAKTREFNO = TTEKFIS.TEKFISID, TEKAKTMODUL = 101 or 125 (TEKFISKAYNAK).
 -- TEKAKTDURUMU: Oluşturuldu, Güncellendi, Kazanıldı, Kaybedildi, Satınalma Bekliyor,
@@ -310,7 +310,7 @@ GO
 
 -- TSTKHAROZELLIK: attributes of the stock on a document line. STKFISID = the document id
 -- (TEKFISID for quotations, SIPFISREFNO for orders), STKMODUL = its module (101, 125, 17).
--- Columns in the order of the INSERT in FrmTeklif.10.vb.
+-- Columns in the order of the INSERT in FrmTeklif.Kaydet.vb.
 CREATE TABLE TSTKHAROZELLIK (
     STKFISID int NOT NULL DEFAULT 0,
     STKHAROZSTKKOD varchar(40) NOT NULL DEFAULT '',
@@ -778,7 +778,7 @@ CREATE TABLE STKBIRIM (
 GO
 
 -- STKOZELLIKLER: attributes defined on a stock card. STKBASLIK is the attribute heading
--- listed by FrmTeklif.2.vb, STKOZELLIK the attribute name used by FrmOzellik.vb, both exist.
+-- listed by FrmTeklif.Kurulum.vb, STKOZELLIK the attribute name used by FrmOzellik.vb, both exist.
 CREATE TABLE STKOZELLIKLER (
     STKOZSTKKOD varchar(40) NOT NULL DEFAULT '',
     STKOZSIRANO int NOT NULL DEFAULT 0,
@@ -880,7 +880,7 @@ CREATE TABLE TTANODEME (
 )
 GO
 
--- TSERVISHARPAR: parts used on a service, turned into quotation lines (FrmTeklif.2.vb).
+-- TSERVISHARPAR: parts used on a service, turned into quotation lines (FrmTeklif.Kurulum.vb).
 -- SERHARPARID is the part row id. Quantity, price and amount are converted with CDec and
 -- no null guard. SERHARPARDOVKOD and SERHARPARDOVKUR are nullable: the reader turns NULL into
 -- an empty string and 0.
