@@ -58,7 +58,7 @@ Namespace DevExpress.XtraBars.Ribbon
         Public Property ShowCustomizeItem As Boolean = True
     End Class
 
-    Public Class RibbonItems
+    Public Class RibbonBarItems
         Inherits List(Of BarItem)
     End Class
 
@@ -114,7 +114,7 @@ Namespace DevExpress.XtraBars.Ribbon
         ''' <summary>Keeps the items, raises their ItemClick and works their shortcuts.</summary>
         Friend ReadOnly Manager As New BarManager
 
-        Public ReadOnly Property Items As New RibbonItems
+        Public ReadOnly Property Items As New RibbonBarItems
         Public ReadOnly Property Pages As New RibbonPageCollection
         Public ReadOnly Property ExpandCollapseItem As New BarButtonItem With {.Caption = "", .Visibility = BarItemVisibility.Never}
         Public ReadOnly Property OptionsPageCategories As New RibbonPageCategoryOptions

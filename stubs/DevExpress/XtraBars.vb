@@ -291,7 +291,7 @@ Namespace DevExpress.XtraBars
         Inherits List(Of Bar)
     End Class
 
-    Public Class BarManagerItems
+    Public Class BarItems
         Inherits List(Of BarItem)
     End Class
 
@@ -321,7 +321,7 @@ Namespace DevExpress.XtraBars
         Public Property DockManager As Docking.DockManager
         Public ReadOnly Property RepositoryItems As New RepositoryItemCollection
         Public ReadOnly Property Bars As New Bars
-        Public ReadOnly Property Items As New BarManagerItems
+        Public ReadOnly Property Items As New BarItems
         Public ReadOnly Property DockControls As New BarDockControls
         Private _form As Control
         Private _built As Boolean

@@ -14,7 +14,7 @@ Namespace DevExpress.XtraTab
         Public Property Image As Image
     End Class
 
-    Public Class XtraTabPageAppearance
+    Public Class PageAppearance
         Public ReadOnly Property PageClient As New DevExpress.Utils.AppearanceObject
     End Class
 
@@ -25,7 +25,7 @@ Namespace DevExpress.XtraTab
         Friend Owner As XtraTabControl
 
         Public ReadOnly Property ImageOptions As New XtraTabPageImageOptions
-        Public ReadOnly Property Appearance As New XtraTabPageAppearance
+        Public ReadOnly Property Appearance As New PageAppearance
 
         Public Property PageVisible As Boolean
             Get
