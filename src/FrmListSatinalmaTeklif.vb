@@ -286,7 +286,7 @@ WHERE TEKFISKAYNAK ='" & CType(Modul, Obredex.Enums.Moduller) & "') AS SatınAlm
     ''' A negative handle means no header row is focused. In that case activity and print are
     ''' disabled, and the lines grid is not reloaded.
     ''' </summary>
-    Private Sub GridView1_FocusedRowObjectChanged(sender As Object, e As DevExpress.XtraGrid.Views.Base.FocusedRowObjectChangedEventArgs) Handles ListTeklifSatGridView1.FocusedRowObjectChanged
+    Private Sub ListTeklifSatGridView1_FocusedRowObjectChanged(sender As Object, e As DevExpress.XtraGrid.Views.Base.FocusedRowObjectChangedEventArgs) Handles ListTeklifSatGridView1.FocusedRowObjectChanged
         Try
             If ListTeklifSatGridView1.FocusedRowHandle >= 0 Then
 
@@ -325,7 +325,7 @@ WHERE TEKFISKAYNAK ='" & CType(Modul, Obredex.Enums.Moduller) & "') AS SatınAlm
     End Sub
 
 
-    Private Sub BarButtonItem3_ItemClick(sender As Object, e As ItemClickEventArgs) Handles btnAktivite.ItemClick
+    Private Sub btnAktivite_ItemClick(sender As Object, e As ItemClickEventArgs) Handles btnAktivite.ItemClick
         Try
             If ListTeklifSatGridView1.FocusedRowHandle >= 0 Then
                 Dim ID As Integer
@@ -356,7 +356,7 @@ WHERE TEKFISKAYNAK ='" & CType(Modul, Obredex.Enums.Moduller) & "') AS SatınAlm
         End Try
     End Sub
 
-    Private Sub FrmListTeklif_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub FrmListSatinalmaTeklif_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Try
             ' In dialog mode the toolbar is hidden. Esc still closes the form through
             ' GridControl1_KeyDown.
@@ -404,7 +404,7 @@ WHERE TEKFISKAYNAK ='" & CType(Modul, Obredex.Enums.Moduller) & "') AS SatınAlm
         End Try
     End Sub
 
-    Private Sub GridView1_CustomColumnDisplayText(sender As Object, e As DevExpress.XtraGrid.Views.Base.CustomColumnDisplayTextEventArgs) Handles ListTeklifSatGridView1.CustomColumnDisplayText
+    Private Sub ListTeklifSatGridView1_CustomColumnDisplayText(sender As Object, e As DevExpress.XtraGrid.Views.Base.CustomColumnDisplayTextEventArgs) Handles ListTeklifSatGridView1.CustomColumnDisplayText
         Try
             If e.Column.FieldName = "TEKFISVADETAR" Then
                 ' Nulls and dates in year 1900 are shown blank, not as a date.
@@ -421,7 +421,7 @@ WHERE TEKFISKAYNAK ='" & CType(Modul, Obredex.Enums.Moduller) & "') AS SatınAlm
         End Try
     End Sub
 
-    Private Sub BarButtonItem6_ItemClick(sender As Object, e As ItemClickEventArgs) Handles btnYazdir.ItemClick
+    Private Sub btnYazdir_ItemClick(sender As Object, e As ItemClickEventArgs) Handles btnYazdir.ItemClick
         Try
             If Yetki.Teklif(Obredex.Yetki.Teklif.Yazdir, True) Then
 
@@ -483,7 +483,7 @@ WHERE TEKFISKAYNAK ='" & CType(Modul, Obredex.Enums.Moduller) & "') AS SatınAlm
             Msg.Hata(ex)
         End Try
     End Sub
-    Private Sub GridView2_CustomColumnDisplayText(sender As Object, e As DevExpress.XtraGrid.Views.Base.CustomColumnDisplayTextEventArgs) Handles HarTeklifSatGridView1.CustomColumnDisplayText
+    Private Sub HarTeklifSatGridView1_CustomColumnDisplayText(sender As Object, e As DevExpress.XtraGrid.Views.Base.CustomColumnDisplayTextEventArgs) Handles HarTeklifSatGridView1.CustomColumnDisplayText
         Try
             If e.Column.FieldName = "TEKHARTERMINTAR" Then
                 ' As in the header grid, a null or year-1900 delivery date is shown blank.
@@ -500,7 +500,7 @@ WHERE TEKFISKAYNAK ='" & CType(Modul, Obredex.Enums.Moduller) & "') AS SatınAlm
     ''' only shows a message. Any other status calls Frm.Gizle before opening the form. If there is
     ''' no activity row, nothing happens.
     ''' </summary>
-    Private Sub BarButtonItem2_ItemClick_1(sender As Object, e As ItemClickEventArgs) Handles btnSatinalmaFiyat.ItemClick
+    Private Sub btnSatinalmaFiyat_ItemClick(sender As Object, e As ItemClickEventArgs) Handles btnSatinalmaFiyat.ItemClick
         Try
             If ListTeklifSatGridView1.FocusedRowHandle >= 0 Then
                 If Baglan.State = ConnectionState.Open Then Baglan.Close()

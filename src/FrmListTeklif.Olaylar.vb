@@ -30,7 +30,7 @@ Partial Public Class FrmListTeklif
     End Sub
 
 
-    Private Sub GridView1_CustomColumnDisplayText(sender As Object, e As CustomColumnDisplayTextEventArgs) Handles ListTeklifGridView1.CustomColumnDisplayText
+    Private Sub ListTeklifGridView1_CustomColumnDisplayText(sender As Object, e As CustomColumnDisplayTextEventArgs) Handles ListTeklifGridView1.CustomColumnDisplayText
         Try
             ' Null dates and dates in year 1900 both show as blank. Conversion errors are
             ' swallowed, so a bad value keeps its default text.
@@ -46,7 +46,7 @@ Partial Public Class FrmListTeklif
     ''' Only the Teklif and SERVIS_FORMU modules check a print permission; any other module value
     ''' goes straight to printing.
     ''' </summary>
-    Private Sub BarButtonItem6_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnYazdir.ItemClick
+    Private Sub btnYazdir_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnYazdir.ItemClick
         Try
             If Modul = ObredexCommon.Obredex.Enums.Moduller.Teklif Then If Yetki.Teklif(Obredex.Yetki.Teklif.Yazdir, True) = False Then Exit Sub
             If Modul = ObredexCommon.Obredex.Enums.Moduller.SERVIS_FORMU Then If Yetki.Servis(Obredex.Yetki.Servis.Yazdir, True) = False Then Exit Sub
@@ -132,7 +132,7 @@ Partial Public Class FrmListTeklif
         End Try
     End Sub
 
-    Private Sub GridView2_CustomColumnDisplayText(sender As Object, e As CustomColumnDisplayTextEventArgs) Handles HarTeklifGridView1.CustomColumnDisplayText
+    Private Sub HarTeklifGridView1_CustomColumnDisplayText(sender As Object, e As CustomColumnDisplayTextEventArgs) Handles HarTeklifGridView1.CustomColumnDisplayText
         Try
             If e.Column.FieldName = "TEKHARTERMINTAR" Then e.DisplayText = If(IsDBNull(e.Value) Or e.Value Is Nothing, "", If(CDate(e.Value).Year = 1900, "", e.Value))
         Catch ex As Exception
@@ -140,7 +140,7 @@ Partial Public Class FrmListTeklif
         End Try
     End Sub
 
-    Private Sub BarButtonItem2_ItemClick_1(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnSatinalmaFiyat.ItemClick
+    Private Sub btnSatinalmaFiyat_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnSatinalmaFiyat.ItemClick
         Try
             If ListTeklifGridView1.FocusedRowHandle >= 0 Then
                 If Baglan.State = 1 Then Baglan.Close()

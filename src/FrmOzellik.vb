@@ -79,7 +79,7 @@ Public Class FrmOzellik
             Msg.Hata(ex)
         End Try
     End Sub
-    Private Sub UrunOzellikGridView_FocusedRowObjectChanged(sender As Object, e As DevExpress.XtraGrid.Views.Base.FocusedRowObjectChangedEventArgs) Handles StokOzellikGridView.FocusedRowObjectChanged
+    Private Sub StokOzellikGridView_FocusedRowObjectChanged(sender As Object, e As DevExpress.XtraGrid.Views.Base.FocusedRowObjectChangedEventArgs) Handles StokOzellikGridView.FocusedRowObjectChanged
         Try
             If StokOzellikGridView.FocusedRowHandle < 0 Then Exit Sub
             secDeger.Items.Clear()
@@ -148,7 +148,7 @@ Public Class FrmOzellik
     ''' being edited. Each value column has its own combo, so one column's list does not replace
     ''' another's.
     ''' </summary>
-    Private Sub StokOzellikGridView_FocusedColumnChanged(sender As Object, e As DevExpress.XtraGrid.Views.Grid.CustomRowCellEditEventArgs) Handles StokOzellikGridView.CustomRowCellEditForEditing
+    Private Sub StokOzellikGridView_CustomRowCellEditForEditing(sender As Object, e As DevExpress.XtraGrid.Views.Grid.CustomRowCellEditEventArgs) Handles StokOzellikGridView.CustomRowCellEditForEditing
         Try
             If StokOzellikGridView.FocusedColumn.FieldName = "STKHARDEGER" Then FillComboBoxItems("STKDEGER", "STKGENOZDEGER", "STKHARDEGER", secDeger, StokOzellikGridView.FocusedRowHandle)
             If StokOzellikGridView.FocusedColumn.FieldName = "STKHARDEGER2" Then FillComboBoxItems("STKDEGER2", "STKGENOZDEGER2", "STKHARDEGER2", secdeger2, StokOzellikGridView.FocusedRowHandle)

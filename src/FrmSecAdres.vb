@@ -31,7 +31,7 @@ Public Class FrmSecAdres
         FormDialog = _FormDialog
     End Sub
 
-    Private Sub frm_gorusme_adres_secim_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub FrmSecAdres_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Try
             If (Baglan.State = ConnectionState.Open) Then
                 Baglan.Close()

@@ -29,7 +29,7 @@ Public Class FrmTanAmbar
     Public Msg As New Messages(ApplicationName)
 
 
-    Private Sub frm_ambarkart_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub FrmTanAmbar_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Try
             liste()
         Catch ex As Exception
@@ -157,7 +157,7 @@ Public Class FrmTanAmbar
         End Try
     End Sub
 
-    Private Sub frm_ambarkart_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
+    Private Sub FrmTanAmbar_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
         Try
             If bekle Then
                 ' Only a reply of 1 lets the form close with unsaved changes.

@@ -332,7 +332,7 @@ Public Class FrmTekSatFiyat
         End Try
     End Sub
 
-    Private Sub BandedGridView1_CellValueChanged(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Base.CellValueChangedEventArgs) Handles BandedGridViewSatinAlma.CellValueChanged
+    Private Sub BandedGridViewSatinAlma_CellValueChanged(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Base.CellValueChangedEventArgs) Handles BandedGridViewSatinAlma.CellValueChanged
         Try
             If YanBekle Then
                 Exit Sub
@@ -513,7 +513,7 @@ Public Class FrmTekSatFiyat
         End Try
     End Sub
 
-    Private Sub BarButtonItem2_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnDisaVer.ItemClick
+    Private Sub btnDisaVer_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnDisaVer.ItemClick
         Try
             Dim frm As New ObredexForms.FrmExport(BandedGridViewSatinAlma, "Satınalma Fiyat Araştırma Listesi")
             frm.ShowDialog()

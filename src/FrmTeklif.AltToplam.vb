@@ -7,7 +7,7 @@ Imports ObredexCommon.Obredex
 Partial Public Class FrmTeklif
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm
 
-    Private Sub secParti_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles secPartiNo.ButtonClick
+    Private Sub secPartiNo_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles secPartiNo.ButtonClick
         Try
             ' A negative handle means no data row has focus, for example a group row or the
             ' new-item row, so there is no line to pick a lot for.
@@ -371,7 +371,7 @@ Partial Public Class FrmTeklif
         End Try
     End Sub
 
-    Private Sub BarButtonItem2_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnSutunSecimi.ItemClick
+    Private Sub btnSutunSecimi_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnSutunSecimi.ItemClick
         Try
             TeklifGridView1.ShowCustomization()
         Catch ex As Exception

@@ -36,7 +36,7 @@ Imports IxbeTix.FrmTeklif
 Partial Public Class FrmTeklif
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm
 
-    Private Sub BarButtonItem9_ItemClick(sender As Object, e As ItemClickEventArgs) Handles btnDisardanAl.ItemClick
+    Private Sub btnDisardanAl_ItemClick(sender As Object, e As ItemClickEventArgs) Handles btnDisardanAl.ItemClick
 
         Try
             Dim frmimp As New FrmImports(TeklifGridView1, txtKaynak.EditValue)

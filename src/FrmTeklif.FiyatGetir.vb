@@ -42,7 +42,7 @@ Partial Public Class FrmTeklif
         End Try
     End Sub
 
-    Private Sub GroupControl5_CustomButtonClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.Docking2010.BaseButtonEventArgs) Handles GroupControl6.CustomButtonClick
+    Private Sub GroupControl6_CustomButtonClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.Docking2010.BaseButtonEventArgs) Handles GroupControl6.CustomButtonClick
         Try
 
             ' The export form is shown modeless, so the quote form stays usable while it is open.

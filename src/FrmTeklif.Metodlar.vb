@@ -221,7 +221,7 @@ order by a.CARKOD,a.[Tipi]"
 #End Region
 #Region "Yeni Teklif Oluştur"
 
-    Private Sub BarButtonItem3_ItemClick(sender As Object, e As ItemClickEventArgs) Handles btnYeni.ItemClick
+    Private Sub btnYeni_ItemClick(sender As Object, e As ItemClickEventArgs) Handles btnYeni.ItemClick
         Try
             ' With Bekle True, the user must confirm before the current quote is replaced;
             ' cancelling keeps it.

@@ -233,7 +233,7 @@ Partial Public Class FrmTeklif
         Catch ex As Exception
         End Try
     End Sub
-    Private Sub txtAdresNo2_EditValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtAdresNoFat.EditValueChanged
+    Private Sub txtAdresNoFat_EditValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtAdresNoFat.EditValueChanged
         Try
             Dim CarKod As String = txtCarKod.Text.Trim
             Dim AdresNoFat As String = txtAdresNoFat.EditValue
@@ -244,7 +244,7 @@ Partial Public Class FrmTeklif
         Catch ex As Exception
         End Try
     End Sub
-    Private Sub GridView1_FocusedRowObjectChanged(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Base.FocusedRowObjectChangedEventArgs) Handles TeklifGridView1.FocusedRowObjectChanged
+    Private Sub TeklifGridView1_FocusedRowObjectChanged(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Base.FocusedRowObjectChangedEventArgs) Handles TeklifGridView1.FocusedRowObjectChanged
         Try
             ' Negative handles, such as the new-item row, clear the stock balance panel instead of
             ' reading a cell.
@@ -257,7 +257,7 @@ Partial Public Class FrmTeklif
             Msg.Hata(ex)
         End Try
     End Sub
-    Private Sub GridView1_RowDeleting(ByVal sender As Object, ByVal e As DevExpress.Data.RowDeletingEventArgs) Handles TeklifGridView1.RowDeleting
+    Private Sub TeklifGridView1_RowDeleting(ByVal sender As Object, ByVal e As DevExpress.Data.RowDeletingEventArgs) Handles TeklifGridView1.RowDeleting
         Try
             If TeklifGridView1.FocusedRowHandle >= 0 Then
                 UserStokBakiye1.Getir(TeklifGridView1.GetFocusedRowCellValue("TEKHARSTKKOD").ToString.Trim)
@@ -293,7 +293,7 @@ Partial Public Class FrmTeklif
             Msg.Mesaj(ex.Message, True)
         End Try
     End Sub
-    Private Sub GridView1_CellValueChanged(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Base.CellValueChangedEventArgs) Handles TeklifGridView1.CellValueChanged
+    Private Sub TeklifGridView1_CellValueChanged(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Base.CellValueChangedEventArgs) Handles TeklifGridView1.CellValueChanged
         Try
             ' Every edit marks the form unsaved and the grid changed, even while YanBekle skips
             ' the per-cell recalculation in YanTopla.
@@ -305,7 +305,7 @@ Partial Public Class FrmTeklif
             Msg.Hata(ex)
         End Try
     End Sub
-    Private Sub BarButtonItem3_ItemClick_2(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnGridFocus.ItemClick
+    Private Sub btnGridFocus_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnGridFocus.ItemClick
         Try
             TeklifGridView1.FocusedColumn = TeklifGridView1.VisibleColumns(0)
             TeklifGridView1.Focus()
@@ -314,7 +314,7 @@ Partial Public Class FrmTeklif
         End Try
 
     End Sub
-    Private Sub GridView1_RowDeleted(ByVal sender As Object, ByVal e As DevExpress.Data.RowDeletedEventArgs) Handles TeklifGridView1.RowDeleted
+    Private Sub TeklifGridView1_RowDeleted(ByVal sender As Object, ByVal e As DevExpress.Data.RowDeletedEventArgs) Handles TeklifGridView1.RowDeleted
         Try
             ' A deleted row marks the grid changed and the form unsaved.
             Bekle = True
@@ -426,7 +426,7 @@ Partial Public Class FrmTeklif
             Msg.Hata(ex)
         End Try
     End Sub
-    Private Sub BarButtonItem3_ItemClick_1(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnCopy.ItemClick
+    Private Sub btnCopy_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnCopy.ItemClick
         Try
             Views.Grid.CopyRow(TeklifGridView1)
         Catch ex As Exception

@@ -101,10 +101,10 @@ Partial Public Class FrmTeklif
                 YanBekle = False
             End If
 
-            Dim GridView1_CellValueChanged As String = e.Column.FieldName.ToString
+            Dim Alan As String = e.Column.FieldName
             Dim Hesapla As Calculate.Toplamlar
             Dim Sonuc As Calculate.Toplamlar.IResult
-            Select Case GridView1_CellValueChanged
+            Select Case Alan
                 Case "TEKHARSTKKOD"
 
                     ' Stock code text is matched as a substring of "code name", with * turned into

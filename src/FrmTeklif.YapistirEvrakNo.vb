@@ -9,7 +9,7 @@ Imports ObredexCommon.Obredex.Editors
 Partial Public Class FrmTeklif
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm
 
-    Private Sub BarButtonItem5_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnYapistir.ItemClick
+    Private Sub btnYapistir_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnYapistir.ItemClick
         Dim DT As New DataTable
 
         With DT.Columns

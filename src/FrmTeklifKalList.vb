@@ -224,14 +224,14 @@ WHERE TEKFISKAYNAK='{CInt(Modul)}' {filtre}  ORDER BY TEKFISTAR DESC"
             Msg.Hata(ex)
         End Try
     End Sub
-    Private Sub BarButtonItem2_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnKapat.ItemClick
+    Private Sub btnKapat_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnKapat.ItemClick
         Try
             Me.Close()
         Catch ex As Exception
             Msg.Hata(ex)
         End Try
     End Sub
-    Private Sub BarButtonItem4_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnDuzenle.ItemClick
+    Private Sub btnDuzenle_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnDuzenle.ItemClick
         Try
             ' The edit button reuses the double-click handler, so both paths open the same
             ' document.
@@ -256,14 +256,14 @@ WHERE TEKFISKAYNAK='{CInt(Modul)}' {filtre}  ORDER BY TEKFISTAR DESC"
 
         End Try
     End Sub
-    Private Sub BarButtonItem1_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnYenile.ItemClick
+    Private Sub btnYenile_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnYenile.ItemClick
         Try
             Liste()
         Catch ex As Exception
             Msg.Hata(ex)
         End Try
     End Sub
-    Private Sub BarButtonItem3_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnDisaVer.ItemClick
+    Private Sub btnDisaVer_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnDisaVer.ItemClick
         Try
             Dim DisaVer As New ObredexForms.FrmExport(HarKalTeklifGridView1, "Teklif Kalem Listesi")
             DisaVer.ShowDialog()
