@@ -434,13 +434,13 @@ WHERE TEKFISKAYNAK ='" & CType(Modul, Obredex.Enums.Moduller) & "') AS SatınAlm
             komut.Connection = Baglan
             Dim DesignTip As Integer = 0
             If ListTeklifSatGridView1.FocusedRowHandle >= 0 Then
-                Dim Kayan As Integer
-                Kayan = ListTeklifSatGridView1.GetFocusedRowCellValue("TEKFISKAYNAK").ToString.Trim
+                Dim Kaynak As Integer
+                Kaynak = ListTeklifSatGridView1.GetFocusedRowCellValue("TEKFISKAYNAK").ToString.Trim
                 ' Only source 101 and source 125 map to a print design. For any other source,
                 ' DesignTip stays 0.
-                If Kayan = 101 Then
+                If Kaynak = 101 Then
                     DesignTip = Obredex.Enums.Design.Moduller.SatiSTeklifi
-                ElseIf Kayan = 125 Then
+                ElseIf Kaynak = 125 Then
                     DesignTip = Obredex.Enums.Design.Moduller.SatinalmaTalebi
                 End If
                 Dim yazdirma As Boolean = ListTeklifSatGridView1.GetFocusedRowCellValue("TEKFISBASFLAG2").ToString

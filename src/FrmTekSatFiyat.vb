@@ -392,15 +392,15 @@ Public Class FrmTekSatFiyat
             Dim _Euro As Decimal = If(dt(0)("TEKSATEURUSD").ToString.Trim.Length = 0 Or dt(0)("TEKSATEURUSD") Is Nothing, 0, CDec(dt(0)("TEKSATEURUSD").ToString))
             Dim _Usd As Decimal = If(dt(0)("TEKSATTLUSD").ToString.Trim.Length = 0 Or dt(0)("TEKSATEURUSD") Is Nothing, 0, CDec(dt(0)("TEKSATTLUSD").ToString))
 
-            Dim pty As New ObredexCommon.Obredex.Views.DovizKurlari
+            Dim Kurlar As New ObredexCommon.Obredex.Views.DovizKurlari
             ' A zero rate means none was stored, so current rates are used. EUR/USD is the euro
             ' selling rate divided by the dollar selling rate, e.g. 35,20 / 32,00 = 1,10.
             If _Euro = 0 Then
-                _Euro = pty.Detay().EuroSatis / pty.Detay().UsdSatis
+                _Euro = Kurlar.Detay().EuroSatis / Kurlar.Detay().UsdSatis
             End If
             If _Usd = 0 Then
                 ' The TL/USD fallback is the dollar selling rate itself.
-                _Usd = pty.Detay().UsdSatis
+                _Usd = Kurlar.Detay().UsdSatis
             End If
 
             txteurusd.EditValue = _Euro

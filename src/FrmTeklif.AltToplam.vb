@@ -14,10 +14,10 @@ Partial Public Class FrmTeklif
             If TeklifGridView1.FocusedRowHandle < 0 Then Exit Sub
             ' An empty code type is read as 1. Only stock lines get the lot list; the others
             ' ignore the button.
-            Dim txhkodtip As ObredexCommon.Obredex.Enums.Eta.KodTipi = If(TeklifGridView1.GetFocusedRowCellValue("TEKHARKODTIP").ToString().Trim() = "", 1, CInt(TeklifGridView1.GetFocusedRowCellValue("TEKHARKODTIP")))
+            Dim KodTip As ObredexCommon.Obredex.Enums.Eta.KodTipi = If(TeklifGridView1.GetFocusedRowCellValue("TEKHARKODTIP").ToString().Trim() = "", 1, CInt(TeklifGridView1.GetFocusedRowCellValue("TEKHARKODTIP")))
             Dim stkkod As String = TeklifGridView1.GetFocusedRowCellValue("TEKHARSTKKOD").ToString().Trim()
 
-            If txhkodtip = Enums.Eta.KodTipi.Stok Then
+            If KodTip = Enums.Eta.KodTipi.Stok Then
                 Using formParti As New ObredexStokForms.FrmListParti(stkkod, True)
                     If formParti.ShowDialog = DialogResult.OK Then
                         ' Only the first selected lot is written to the line.

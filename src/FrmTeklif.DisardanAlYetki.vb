@@ -53,7 +53,7 @@ Partial Public Class FrmTeklif
             For c As Integer = 0 To TeklifGridView1.DataRowCount - 1
                 '******************Burada AYarlardaki ürün kodunda barkod ve eta kontrol edilmektedir....**********
 
-                Dim myktip As Obredex.Enums.Eta.KodTipi = Eta.KodTipi.Barkod
+                Dim KodTip As Obredex.Enums.Eta.KodTipi = Eta.KodTipi.Barkod
                 Dim urun_kod As String = TeklifGridView1.GetRowCellValue(c, "TEKHARSTKKOD")?.ToString().Trim()
                 ' SetFocusedRowCellValue writes to the focused row. Row c must be focused
                 ' before any of the writes below, or the matched code lands on another line.
@@ -68,7 +68,7 @@ Partial Public Class FrmTeklif
 
                 If urun_kod.ToString() <> "" Then
 
-                    If (myktip = Eta.KodTipi.Barkod) Then
+                    If (KodTip = Eta.KodTipi.Barkod) Then
 
 
                         ' Baglan is shared by the form. It is closed first because
@@ -187,7 +187,7 @@ Partial Public Class FrmTeklif
 
 
                         End If
-                    ElseIf (myktip = Eta.KodTipi.Eta) Then
+                    ElseIf (KodTip = Eta.KodTipi.Eta) Then
 
                         If Baglan.State = ConnectionState.Open Then Baglan.Close()
                         Baglan.Open()
@@ -239,8 +239,8 @@ Partial Public Class FrmTeklif
             ' The picker opens only when MdlDisTicaret is on; otherwise the click does
             ' nothing.
             If Islemler.Config(0).MdlDisTicaret = True Then
-                Dim TEXTM = CInt(TeklifGridView1.GetFocusedRowCellValue("TEKHARID").ToString.Trim)
-                Dim ali_fiyat_listesi As New FrmListSatFiyat(TEXTM, stkkod, True)
+                Dim SatirId = CInt(TeklifGridView1.GetFocusedRowCellValue("TEKHARID").ToString.Trim)
+                Dim ali_fiyat_listesi As New FrmListSatFiyat(SatirId, stkkod, True)
                 If ali_fiyat_listesi.ShowDialog = DialogResult.OK Then
                     ' Only the first selected price is used. Its type, price, currency and
                     ' delivery date are written together to the focused row.

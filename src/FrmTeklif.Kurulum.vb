@@ -218,7 +218,7 @@ Partial Public Class FrmTeklif
 
             End If
 
-            Dim odmt As New ObredexCommon.Obredex.Data.TTech.Repository.TeslimatTip(Islemler.Command, txtteslimatsekli)
+            Dim TeslimatTipleri As New ObredexCommon.Obredex.Data.TTech.Repository.TeslimatTip(Islemler.Command, txtteslimatsekli)
 
             ' KaynakGetir runs after the delivery options are set up and before the grid editors
             ' and saved layouts.

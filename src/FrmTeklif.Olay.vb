@@ -170,7 +170,7 @@ Partial Public Class FrmTeklif
 
             Dim STKFIYLST As String = TeklifGridView1.GetFocusedRowCellValue("TEKHARFIYTIP").ToString.Trim
             Dim STKKOD As String = TeklifGridView1.GetFocusedRowCellValue("TEKHARSTKKOD").ToString.Trim
-            Dim STKOCIN As String = TeklifGridView1.GetFocusedRowCellValue("TEKHARSTKCINS").ToString.Trim
+            Dim STKCINS As String = TeklifGridView1.GetFocusedRowCellValue("TEKHARSTKCINS").ToString.Trim
             If STKKOD = "" Then
                 Msg.Mesaj("Lütfen Önce Stok Seçimi Yapınız ...", True)
                 Exit Sub
@@ -363,7 +363,7 @@ Partial Public Class FrmTeklif
                         If STKKOD = "" Then Continue For
                         Dim HARID As String = TeklifGridView1.GetRowCellValue(i, "TEKHARID").ToString.Trim
                         Dim HARSIRANO As String = TeklifGridView1.GetRowCellValue(i, "TEKHARSIRANO").ToString.Trim
-                        Dim STKOCIN As String = TeklifGridView1.GetRowCellValue(i, "TEKHARSTKCINS").ToString.Trim
+                        Dim STKCINS As String = TeklifGridView1.GetRowCellValue(i, "TEKHARSTKCINS").ToString.Trim
                         Dim STKBRM As String = TeklifGridView1.GetRowCellValue(i, "TEKHARSTKBRM").ToString.Trim
                         ' An empty price or quantity cell is read as 0 instead of failing the
                         ' decimal conversion.
@@ -378,7 +378,7 @@ Partial Public Class FrmTeklif
                         Cmd.Parameters.AddWithValue("@TEKFISID", txtrefno.Text.Trim)
                         Cmd.Parameters.AddWithValue("@STKKOD", STKKOD)
                         Cmd.Parameters.AddWithValue("@MIKTAR", Con.DecimalToSting(STKMIKTAR))
-                        Cmd.Parameters.AddWithValue("@STKCINS", STKOCIN)
+                        Cmd.Parameters.AddWithValue("@STKCINS", STKCINS)
                         Cmd.Parameters.AddWithValue("@STKBRM", STKBRM)
                         Cmd.ExecuteNonQuery()
                     Next

@@ -110,7 +110,7 @@ Partial Public Class FrmTeklif
                     ' Stock code text is matched as a substring of "code name", with * turned into
                     ' %. For example, "vida*m8" becomes the pattern %VIDA%M8%. Only a single match
                     ' loads the product directly. Zero or several matches fall through to the
-                    ' barcode, depot code and similar code lookups, and finally to the stock list.
+                    ' barcode, identical code and similar code lookups, and finally to the stock list.
                     If val <> "" And TEKHARKODTIP = Eta.KodTipi.Stok Then
                         If Baglan.State = ConnectionState.Closed Then
                             Baglan.Open()
@@ -149,7 +149,7 @@ Partial Public Class FrmTeklif
                                 oku.Close()
                             Else
                                 oku.Close()
-                                komut.CommandText = "select TOP 1 STKDETSKOD from  " & SirketName & "..STKDETAY WITH(NOLOCK) WHERE STKDETTIP='" & Eta.StokDetayTip.Depo & "' and STKDETBKOD=@kod"
+                                komut.CommandText = "select TOP 1 STKDETSKOD from  " & SirketName & "..STKDETAY WITH(NOLOCK) WHERE STKDETTIP='" & Eta.StokDetayTip.OzdesKod & "' and STKDETBKOD=@kod"
                                 oku = komut.ExecuteReader
                                 If oku.Read Then
                                     oku.Close()
@@ -333,9 +333,9 @@ Partial Public Class FrmTeklif
                         End If
                     End If
                 Case "TEKHAROZDESKOD"
-                    Dim oonay As String = TeklifGridView1.GetRowCellValue(e.RowHandle, "TEKHARSTKKOD").ToString.Trim
-                    ' An empty code does nothing. A known depot code loads its stock. For an
-                    ' unknown one, the code picked from the depot code list is written into this
+                    Dim BulunanStkKod As String = TeklifGridView1.GetRowCellValue(e.RowHandle, "TEKHARSTKKOD").ToString.Trim
+                    ' An empty code does nothing. A known identical code loads its stock. For an
+                    ' unknown one, the code picked from the identical code list is written into this
                     ' cell, which runs this Case again.
                     If e.Value.ToString.Trim = "" Then
                         Exit Select
@@ -344,24 +344,24 @@ Partial Public Class FrmTeklif
                     Baglan.Open()
                     komut.Connection = Baglan
                     Dim oku As SqlClient.SqlDataReader = Nothing
-                    komut.CommandText = "select TOP 1 STKDETSKOD from  " & SirketName & "..STKDETAY WITH(NOLOCK) WHERE STKDETTIP='" & Eta.StokDetayTip.Depo & "' and STKDETBKOD=@kod"
+                    komut.CommandText = "select TOP 1 STKDETSKOD from  " & SirketName & "..STKDETAY WITH(NOLOCK) WHERE STKDETTIP='" & Eta.StokDetayTip.OzdesKod & "' and STKDETBKOD=@kod"
                     komut.Parameters.Clear()
                     komut.Parameters.AddWithValue("@kod", e.Value.ToString)
                     oku = komut.ExecuteReader
                     If oku.Read Then
-                        oonay = oku("STKDETSKOD").ToString.Trim
+                        BulunanStkKod = oku("STKDETSKOD").ToString.Trim
                         oku.Close()
-                        UrunGetir(oonay, TeklifGridView1)
+                        UrunGetir(BulunanStkKod, TeklifGridView1)
                     Else
                         oku.Close()
-                        Dim fr As New FrmListStkDet(Eta.StokDetayTip.Depo, True)
+                        Dim fr As New FrmListStkDet(Eta.StokDetayTip.OzdesKod, True)
                         If fr.ShowDialog = Windows.Forms.DialogResult.OK Then
                             TeklifGridView1.SetRowCellValue(e.RowHandle, e.Column, fr.Result(0).DetayKod)
                         End If
                     End If
                 Case "TEKHARBENZERKOD"
-                    Dim oonay As String = TeklifGridView1.GetRowCellValue(e.RowHandle, "TEKHARSTKKOD").ToString.Trim
-                    ' This works the same as the depot code Case, using the similar code detail
+                    Dim BulunanStkKod As String = TeklifGridView1.GetRowCellValue(e.RowHandle, "TEKHARSTKKOD").ToString.Trim
+                    ' This works the same as the identical code Case, using the similar code detail
                     ' type.
                     If e.Value.ToString.Trim = "" Then
                         Exit Select
@@ -375,9 +375,9 @@ Partial Public Class FrmTeklif
                     komut.Parameters.AddWithValue("@kod", e.Value.ToString)
                     oku = komut.ExecuteReader
                     If oku.Read Then
-                        oonay = oku("STKDETSKOD").ToString.Trim
+                        BulunanStkKod = oku("STKDETSKOD").ToString.Trim
                         oku.Close()
-                        UrunGetir(oonay, TeklifGridView1)
+                        UrunGetir(BulunanStkKod, TeklifGridView1)
                     Else
                         oku.Close()
                         Dim fr As New FrmListStkDet(Eta.StokDetayTip.Benzer, True)

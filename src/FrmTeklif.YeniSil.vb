@@ -265,9 +265,9 @@ and TEKAKTMODUL=@MODUL AND TEKAKTDURUMU IN ('Kazanıldı','Kaybedildi')"
 
             ' With no matching activity row the scalar is Nothing and deletion continues. Any
             ' matching row stops it here.
-            Dim IKICI As Integer = If(kmt.ExecuteScalar Is Nothing, 0, 1)
+            Dim KapaliAktiviteVar As Integer = If(kmt.ExecuteScalar Is Nothing, 0, 1)
 
-            If IKICI = 1 Then
+            If KapaliAktiviteVar = 1 Then
                 If Baglan.State = ConnectionState.Open Then Baglan.Close()
                 Msg.Mesaj("Kazanılan veya Kaybedilen Teklif Silinemez ...", True)
                 Exit Sub

@@ -54,16 +54,16 @@ Public Class FrmTeklifKalList
     Public Sub YetkiKontrol()
         Try
             Dim GenelYetki As Boolean = False
-            Dim FizikselYetki As Boolean = False
+            Dim SatirDovizYetki As Boolean = False
             '---------------------------------------------
             Select Case Modul
                 Case Enums.Moduller.TeklifArea
-                    FizikselYetki = Yetki.Teklif(ObredexCommon.Obredex.Yetki.Teklif.SatirDovizYetkisi, False)
+                    SatirDovizYetki = Yetki.Teklif(ObredexCommon.Obredex.Yetki.Teklif.SatirDovizYetkisi, False)
                 Case Enums.Moduller.ServisArea
-                    FizikselYetki = Yetki.Servis(ObredexCommon.Obredex.Yetki.Servis.SatirDovizYetkisi, False)
+                    SatirDovizYetki = Yetki.Servis(ObredexCommon.Obredex.Yetki.Servis.SatirDovizYetkisi, False)
             End Select
             '-----------------------------------------------------
-            If FizikselYetki = True Then
+            If SatirDovizYetki = True Then
                 colTEKHARDOVFIYAT.Visible = True
                 colTEKHARDOVKUR.Visible = True
                 colTEKHARDOVKOD.Visible = True
