@@ -269,8 +269,8 @@ ISNULL((SELECT top 1  TEKAKTDURUMU FROM TEKAKT WHERE TEKAKTMODUL=" & CType(Modul
 " & If(Islemler.Config(0).MdlTeklifOnay Or Islemler.Config(0).MdlSatisSonrasiDestekTeklifOnay, "ISNULL((select top 1 TEKFISONAYMESAJ  from TTEKFISONAY with(nolock) where TEKFISONAYREFNO=TEKFISID ORDER BY TEKFISONAYTAR DESC),' ')", "0") & " TEKFISONAYMESAJ,
 CAST(TTEKFIS.TEKFISBASFLAG As BIT) As TEKFISBASFLAG2
 From " & Islemler.SirketName & "..TTEKFIS WITH(NOLOCK) 
-LEFT JOIN  " & Islemler.SirketName & "..SIRKETLOG T2 WITH(NOLOCK) ON(TTEKFIS.TEKFISID=T2.SIRLOGKYTREFNO And T2.SIRLOGMODUL='" & CType(Modul, Obredex.Enums.Moduller) & "' AND T2.SIRLOGKONU='" & CType(2, Integer) & "' AND T2.SIRLOGKYTTIPI='" & CType(3, Integer) & "')
-WHERE TEKFISKAYNAK ='" & CType(Modul, Obredex.Enums.Moduller) & "') AS SatınAlma WHERE SONDURUM IN ('Satınalma Talep Oluşturuldu','Satınalma Fiyat Araştırıldı','Satınalma Fiyat Bekliyor')  ORDER BY TEKFISID DESC"
+LEFT JOIN  " & Islemler.SirketName & "..SIRKETLOG T2 WITH(NOLOCK) ON(TTEKFIS.TEKFISID=T2.SIRLOGKYTREFNO And T2.SIRLOGMODUL='" & Modul & "' AND T2.SIRLOGKONU='" & LogKonular.Fis & "' AND T2.SIRLOGKYTTIPI='" & LogKytTipleri.Loglar & "')
+WHERE TEKFISKAYNAK ='" & Modul & "') AS SatınAlma WHERE SONDURUM IN ('Satınalma Talep Oluşturuldu','Satınalma Fiyat Araştırıldı','Satınalma Fiyat Bekliyor')  ORDER BY TEKFISID DESC"
 
             ' Baglan is already open here, so Fill leaves it open after loading. The next handler
             ' that uses the connection closes it before reopening.
@@ -301,10 +301,10 @@ WHERE TEKFISKAYNAK ='" & CType(Modul, Obredex.Enums.Moduller) & "') AS SatınAlm
                 Baglan.Open()
                 komut.Connection = Baglan
                 ' Each TTEKHARTOPLAM subquery must return at most one row per line, or SQL Server
-                ' raises an error. THTKONU 1 supplies the text and THTKONU 2 supplies the number
+                ' raises an error. THTKONU Ambalaj supplies the text and AmbalajMiktari the number
                 ' shown in the two Ambalaj columns.
-                komut.CommandText = "select *,(SELECT THTACIKLAMA1 FROM TTEKHARTOPLAM WHERE THTREFNO=TEKHARID AND THTKONU='" & CType(1, Integer) & "') AS TEKHARAMBALAJ,
-(SELECT THTSAYI1 FROM TTEKHARTOPLAM WHERE THTREFNO=TEKHARID AND THTKONU='" & CType(2, Integer) & "') AS TEKHARAMBALAJMIK from  " & Islemler.SirketName & "..TTEKHAR WITH(NOLOCK) WHERE TEKHARTEKFISID='" & ID & "' ORDER BY TEKHARID"
+                komut.CommandText = "select *,(SELECT THTACIKLAMA1 FROM TTEKHARTOPLAM WHERE THTREFNO=TEKHARID AND THTKONU='" & TekHarTopKonu.Ambalaj & "') AS TEKHARAMBALAJ,
+(SELECT THTSAYI1 FROM TTEKHARTOPLAM WHERE THTREFNO=TEKHARID AND THTKONU='" & TekHarTopKonu.AmbalajMiktari & "') AS TEKHARAMBALAJMIK from  " & Islemler.SirketName & "..TTEKHAR WITH(NOLOCK) WHERE TEKHARTEKFISID='" & ID & "' ORDER BY TEKHARID"
 
                 Dim Dt As New SqlClient.SqlDataAdapter(komut)
                 Dim Tdt As New DataTable
@@ -438,9 +438,9 @@ WHERE TEKFISKAYNAK ='" & CType(Modul, Obredex.Enums.Moduller) & "') AS SatınAlm
                 Kaynak = ListTeklifSatGridView1.GetFocusedRowCellValue("TEKFISKAYNAK").ToString.Trim
                 ' Only source 101 and source 125 map to a print design. For any other source,
                 ' DesignTip stays 0.
-                If Kaynak = 101 Then
+                If Kaynak = Moduller.Teklif Then
                     DesignTip = Obredex.Enums.Design.Moduller.SatiSTeklifi
-                ElseIf Kaynak = 125 Then
+                ElseIf Kaynak = Moduller.Servis Then
                     DesignTip = Obredex.Enums.Design.Moduller.SatinalmaTalebi
                 End If
                 Dim yazdirma As Boolean = ListTeklifSatGridView1.GetFocusedRowCellValue("TEKFISBASFLAG2").ToString

@@ -51,9 +51,9 @@ Partial Public Class FrmListTeklif
             If Modul = ObredexCommon.Obredex.Enums.Moduller.Teklif Then If Yetki.Teklif(Obredex.Yetki.Teklif.Yazdir, True) = False Then Exit Sub
             If Modul = ObredexCommon.Obredex.Enums.Moduller.SERVIS_FORMU Then If Yetki.Servis(Obredex.Yetki.Servis.Yazdir, True) = False Then Exit Sub
 
-            ' A State of 1 is ConnectionState.Open, so the shared connection is closed first
-            ' because Open on an already open connection throws.
-            If Baglan.State = 1 Then Baglan.Close()
+            ' The shared connection is closed first because Open on an already open connection
+            ' throws.
+            If Baglan.State = ConnectionState.Open Then Baglan.Close()
             Baglan.Open()
             Dim Komut As New SqlClient.SqlCommand
             Komut.Connection = Baglan
@@ -65,7 +65,7 @@ Partial Public Class FrmListTeklif
 
                 ' Source 101 maps to template module 10101 and 125 to 12501; any other source
                 ' leaves ModulNo at 0.
-                If TekFisKaynak = 101 Then ModulNo = 10101 Else If TekFisKaynak = 125 Then ModulNo = 12501
+                If TekFisKaynak = Obredex.Enums.Moduller.Teklif Then ModulNo = Obredex.Enums.Design.Moduller.Teklif Else If TekFisKaynak = Obredex.Enums.Moduller.Servis Then ModulNo = Obredex.Enums.Design.Moduller.SatisSonrasiDestekTalebi
 
                 ' The cell text is converted to Boolean, so it must read as "True" or "False";
                 ' other text throws and the handler ends with an error message.
@@ -143,7 +143,7 @@ Partial Public Class FrmListTeklif
     Private Sub btnSatinalmaFiyat_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnSatinalmaFiyat.ItemClick
         Try
             If ListTeklifGridView1.FocusedRowHandle >= 0 Then
-                If Baglan.State = 1 Then Baglan.Close()
+                If Baglan.State = ConnectionState.Open Then Baglan.Close()
                 Baglan.Open()
                 Dim Komut As New SqlClient.SqlCommand
                 Komut.Connection = Baglan
@@ -174,7 +174,7 @@ Partial Public Class FrmListTeklif
                         FrmSatInal.Gizle()
                         FrmSatInal.ShowDialog()
 
-                        If Baglan.State = 1 Then Baglan.Close()
+                        If Baglan.State = ConnectionState.Open Then Baglan.Close()
 
                     End If
 

@@ -57,9 +57,8 @@ Public Class FrmTanAmbar
     End Sub
     Sub Eski(Kod As String)
         Try
-            ' State 1 is ConnectionState.Open. Closing first keeps Open from throwing when the
-            ' shared connection was left open.
-            If Baglan.State = 1 Then Baglan.Close()
+            ' Closing first keeps Open from throwing when the shared connection was left open.
+            If Baglan.State = ConnectionState.Open Then Baglan.Close()
             Baglan.Open()
             Dim komut As New SqlCommand
             komut.Connection = Baglan
@@ -81,15 +80,15 @@ Public Class FrmTanAmbar
             Else
                 rd.Close()
             End If
-            If Baglan.State = 1 Then Baglan.Close()
+            If Baglan.State = ConnectionState.Open Then Baglan.Close()
         Catch ex As Exception
-            If Baglan.State = 1 Then Baglan.Close()
+            If Baglan.State = ConnectionState.Open Then Baglan.Close()
             Msg.Hata(ex)
         End Try
     End Sub
     Sub liste()
         Try
-            If Baglan.State = 1 Then Baglan.Close()
+            If Baglan.State = ConnectionState.Open Then Baglan.Close()
             Baglan.Open()
             Dim komut As New SqlCommand
             Dim adp As SqlDataAdapter
@@ -99,7 +98,7 @@ Public Class FrmTanAmbar
             komut.Parameters.AddWithValue("@ara", "%" & txtara.Text.Trim & "%")
             adp = New SqlDataAdapter(komut)
             adp.Fill(dt)
-            If Baglan.State = 1 Then Baglan.Close()
+            If Baglan.State = ConnectionState.Open Then Baglan.Close()
             GridControl1.DataSource = dt
         Catch ex As Exception
             Msg.Hata(ex)
@@ -160,8 +159,8 @@ Public Class FrmTanAmbar
     Private Sub FrmTanAmbar_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
         Try
             If bekle Then
-                ' Only a reply of 1 lets the form close with unsaved changes.
-                If Msg.Sor(Msg.AskCloseSave, False) = 1 Then
+                ' Only OK lets the form close with unsaved changes.
+                If Msg.Sor(Msg.AskCloseSave, False) = DialogResult.OK Then
                     e.Cancel = False
                 Else
                     e.Cancel = True
@@ -187,7 +186,7 @@ Public Class FrmTanAmbar
     Private Sub GridControl1_DoubleClick(sender As Object, e As EventArgs) Handles GridControl1.DoubleClick
         Try
             If bekle Then
-                If Msg.Sor(Msg.AskNew, False) = 1 Then
+                If Msg.Sor(Msg.AskNew, False) = DialogResult.OK Then
                 Else
                     Exit Sub
                 End If
@@ -222,11 +221,11 @@ Public Class FrmTanAmbar
                 txtunvan.Focus()
                 Exit Sub
             End If
-            If Msg.Sor(Msg.AskSave, False) = 1 Then
+            If Msg.Sor(Msg.AskSave, False) = DialogResult.OK Then
             Else
                 Exit Sub
             End If
-            If Baglan.State = 1 Then Baglan.Close()
+            If Baglan.State = ConnectionState.Open Then Baglan.Close()
             Baglan.Open()
             Dim komut As New SqlCommand
             komut.Connection = Baglan
@@ -252,7 +251,7 @@ AMBARTEL=@tel WHERE AMBARKODU=@kod"
                 If sonuc >= 1 Then
                     ' This early return closes the connection itself, because the close further
                     ' down is skipped.
-                    If Baglan.State = 1 Then Baglan.Close()
+                    If Baglan.State = ConnectionState.Open Then Baglan.Close()
                     Msg.Mesaj("Belirtmiş Olduğunuz Ambar Kodu Daha Önce Tanımlanmış ...", True)
                     Exit Sub
                 Else
@@ -262,7 +261,7 @@ VALUES(@kod,@unvan,@yetkili,@tel)"
 
             End If
             komut.ExecuteNonQuery()
-            If Baglan.State = 1 Then Baglan.Close()
+            If Baglan.State = ConnectionState.Open Then Baglan.Close()
             ' After an insert the card becomes "Eski", so the code locks and the next save updates
             ' this row.
             txtdurum.Text = "Eski"
@@ -271,7 +270,7 @@ VALUES(@kod,@unvan,@yetkili,@tel)"
 
             liste()
         Catch ex As Exception
-            If Baglan.State = 1 Then Baglan.Close()
+            If Baglan.State = ConnectionState.Open Then Baglan.Close()
             Msg.Hata(ex)
         End Try
     End Sub
@@ -279,7 +278,7 @@ VALUES(@kod,@unvan,@yetkili,@tel)"
     Private Sub btnYeni_ItemClick(sender As Object, e As ItemClickEventArgs) Handles btnYeni.ItemClick
         Try
             If bekle Then
-                If Msg.Sor(Msg.AskNew, True) = 1 Then
+                If Msg.Sor(Msg.AskNew, True) = DialogResult.OK Then
                 Else
                     Exit Sub
                 End If
@@ -298,18 +297,18 @@ VALUES(@kod,@unvan,@yetkili,@tel)"
                 Msg.Mesaj("Kayıt Bulunamadı ...", True)
                 Exit Sub
             End If
-            If Msg.Sor(Msg.AskDelete, False) = 1 Then
+            If Msg.Sor(Msg.AskDelete, False) = DialogResult.OK Then
             Else
                 Exit Sub
             End If
-            If Baglan.State = 1 Then Baglan.Close()
+            If Baglan.State = ConnectionState.Open Then Baglan.Close()
             Baglan.Open()
             Dim komut As New SqlCommand
             komut.Connection = Baglan
             komut.CommandText = "DELETE FROM TAMBARKART WHERE AMBARKODU=@kod"
             komut.Parameters.AddWithValue("@kod", txtkod.Text.Trim)
             komut.ExecuteNonQuery()
-            If Baglan.State = 1 Then Baglan.Close()
+            If Baglan.State = ConnectionState.Open Then Baglan.Close()
             Msg.Mesaj("Ambar Kartı Başarıyla Silindi ...", False)
 
             yeni_ambar()

@@ -14,7 +14,7 @@ Partial Public Class FrmTeklif
             If TeklifGridView1.FocusedRowHandle < 0 Then Exit Sub
             ' An empty code type is read as 1. Only stock lines get the lot list; the others
             ' ignore the button.
-            Dim KodTip As ObredexCommon.Obredex.Enums.Eta.KodTipi = If(TeklifGridView1.GetFocusedRowCellValue("TEKHARKODTIP").ToString().Trim() = "", 1, CInt(TeklifGridView1.GetFocusedRowCellValue("TEKHARKODTIP")))
+            Dim KodTip As ObredexCommon.Obredex.Enums.Eta.KodTipi = If(TeklifGridView1.GetFocusedRowCellValue("TEKHARKODTIP").ToString().Trim() = "", Enums.Eta.KodTipi.Stok, CInt(TeklifGridView1.GetFocusedRowCellValue("TEKHARKODTIP")))
             Dim stkkod As String = TeklifGridView1.GetFocusedRowCellValue("TEKHARSTKKOD").ToString().Trim()
 
             If KodTip = Enums.Eta.KodTipi.Stok Then

@@ -24,7 +24,7 @@ from  " & Islemler.SirketName & "..TTEKFIS WITH(NOLOCK) WHERE TEKFISID='" & Id &
             Dim Data As SqlClient.SqlDataReader = Komut.ExecuteReader
             If Data.Read Then
 
-                txtrefno.Text = Id.ToString.ToString
+                txtrefno.Text = Id.ToString
                 txttarih.EditValue = CDate(Data("TEKFISTAR").ToString)
                 txtevrakno.Text = Data("TEKFISEVRAKNO").ToString
                 txtevrakno2.Text = Data("TEKFISEVRAKNO2").ToString
@@ -178,27 +178,27 @@ WHERE TEKHARTEKFISID ='" & Id & "' order by TEKHARID"
                     Dim Tutar As Decimal = If(DtFisTop(i).Item("TFTTUTAR").ToString = "", 0, CDec(DtFisTop(i).Item("TFTTUTAR").ToString))
                     Dim Oran As Decimal = If(DtFisTop(i).Item("TFTORAN").ToString = "", 0, CDec(DtFisTop(i).Item("TFTORAN").ToString))
                     Select Case TR
-                        Case 6757
+                        Case Obredex.Enums.TekFisTopKonu.TasiyiciKodu
                             txtTasiyiciKod.Text = Ack1
-                        Case 6417
+                        Case Obredex.Enums.TekFisTopKonu.TasiyiciUnvani
                             txtTasiyiciUnvan.Text = Ack1
-                        Case 6418
+                        Case Obredex.Enums.TekFisTopKonu.VergiKimlikTipi
                             txtVergiKimlikTipi.SelectedIndex = Sayi1
-                        Case 6419
+                        Case Obredex.Enums.TekFisTopKonu.VergiKimlikNo
                             txtVergiKimlikNo.Text = Ack1
-                        Case 6753
+                        Case Obredex.Enums.TekFisTopKonu.TeslimEden
                             txtTeslimEden.Text = Ack1
-                        Case 6758
+                        Case Obredex.Enums.TekFisTopKonu.SurucuKodu
                             txtSurucuKodu.Text = Ack1
-                        Case 6421
+                        Case Obredex.Enums.TekFisTopKonu.Surucuadi
                             txtSurucuAdi.Text = Ack1
-                        Case 6422
+                        Case Obredex.Enums.TekFisTopKonu.SurucuSoyad
                             txtSurucuSoyadı.Text = Ack1
-                        Case 6423
+                        Case Obredex.Enums.TekFisTopKonu.SurucuTcKimlikNo
                             txtSurucuTcNo.Text = Ack1
-                        Case 6424
+                        Case Obredex.Enums.TekFisTopKonu.AracPlaka
                             txtAracPlaka.Text = Ack1
-                        Case 6759
+                        Case Obredex.Enums.TekFisTopKonu.Kapora
                             txtKaporaDovizKodu.Text = Ack1
                             txtKaporaTutar.EditValue = Tutar
                     End Select

@@ -25,7 +25,7 @@ Partial Public Class FrmTeklif
             End If
             ' The price picker is never opened under the Logo application.
             If ObredexCommon.Islemler.Uygulama <> Obredex.Enums.Uygulama.Logo Then
-                Dim secstokKart As New ObredexStokForms.FrmStkSonFiyat(2, carkod, stkkod)
+                Dim secstokKart As New ObredexStokForms.FrmStkSonFiyat(FiyatTip.Satis, carkod, stkkod)
                 If secstokKart.ShowDialog = Windows.Forms.DialogResult.OK Then
 
                     ' Only the first result is used. It sets the local price, the currency price

@@ -386,7 +386,7 @@ Partial Public Class FrmTeklif
             ' row.
             For index = 0 To TeklifGridView1.DataRowCount - 1
                 'SATIR SATIR KONTROL DEVAM EDİYOR
-                TEKHARKODTIP = If(TeklifGridView1.GetRowCellValue(index, "TEKHARKODTIP").ToString.Trim = "", 1, CType(TeklifGridView1.GetRowCellValue(index, "TEKHARKODTIP").ToString.Trim, KodTipi))
+                TEKHARKODTIP = If(TeklifGridView1.GetRowCellValue(index, "TEKHARKODTIP").ToString.Trim = "", KodTipi.Stok, CType(TeklifGridView1.GetRowCellValue(index, "TEKHARKODTIP").ToString.Trim, KodTipi))
                 ' A missing code type counts as 1.
                 TEKHARSTKKOD = TeklifGridView1.GetRowCellValue(index, "TEKHARSTKKOD").ToString.Trim
                 TEKHARMIKTAR = If(TeklifGridView1.GetRowCellValue(index, "TEKHARMIKTAR").ToString.Trim = "", 0, TeklifGridView1.GetRowCellValue(index, "TEKHARMIKTAR").ToString.Trim)

@@ -27,7 +27,7 @@ Partial Public Class FrmTeklif
             If TeklifGridView1.FocusedRowHandle >= 0 Then
                 ' An empty TEKHARKODTIP on the focused row counts as code type 1. The special-code
                 ' picker opens only when the row's type is Ozel.
-                Dim khtip As Obredex.Enums.Eta.KodTipi = If(TeklifGridView1.GetFocusedRowCellValue("TEKHARKODTIP").ToString.Trim = "", 1, CInt(TeklifGridView1.GetFocusedRowCellValue("TEKHARKODTIP")))
+                Dim khtip As Obredex.Enums.Eta.KodTipi = If(TeklifGridView1.GetFocusedRowCellValue("TEKHARKODTIP").ToString.Trim = "", Obredex.Enums.Eta.KodTipi.Stok, CInt(TeklifGridView1.GetFocusedRowCellValue("TEKHARKODTIP")))
                 Dim stkkod As String = TeklifGridView1.GetFocusedRowCellValue("TEKHARSTKKOD").ToString.Trim
                 ' A row with no stock code is refused before any picker opens, because a special
                 ' code is only meaningful for a selected stock.
@@ -307,9 +307,9 @@ Partial Public Class FrmTeklif
             ' gives 10101 and ServisTeklif_125 gives 12501. Any other source leaves it at 0.
             Select Case CInt(txtKaynak.EditValue)
                 Case Obredex.Enums.Moduller.Teklif_101
-                    odmodul = 10101
+                    odmodul = Obredex.Enums.Design.Moduller.Teklif
                 Case Obredex.Enums.Moduller.ServisTeklif_125
-                    odmodul = 12501
+                    odmodul = Obredex.Enums.Design.Moduller.SatisSonrasiDestekTalebi
 
             End Select
 

@@ -247,7 +247,7 @@ order by a.CARKOD,a.[Tipi]"
         Try
             ' An empty TEKHARKODTIP falls back to 1. With no focused row the cell value is
             ' Nothing, and ToString throws into Msg.Hata.
-            Dim tip As Eta.KodTipi = If(TeklifGridView1.GetFocusedRowCellValue("TEKHARKODTIP").ToString.Trim = "", 1, TeklifGridView1.GetFocusedRowCellValue("TEKHARKODTIP"))
+            Dim tip As Eta.KodTipi = If(TeklifGridView1.GetFocusedRowCellValue("TEKHARKODTIP").ToString.Trim = "", Eta.KodTipi.Stok, TeklifGridView1.GetFocusedRowCellValue("TEKHARKODTIP"))
             If Islemler.Uygulama = Enums.Uygulama.OneWare Then
                 Exit Sub
             End If
@@ -285,7 +285,7 @@ order by a.CARKOD,a.[Tipi]"
             If Baglan.State = ConnectionState.Open Then Baglan.Close()
             Baglan.Open() : Dim Komut As New SqlCommand : Dim Dr As SqlDataReader = Nothing : Komut.Connection = Baglan
             FiltreLeri.BaglantiAc()
-            Dim tip As Eta.KodTipi = If(TeklifGridView1.GetFocusedRowCellValue("TEKHARKODTIP").ToString.Trim = "", 1, TeklifGridView1.GetFocusedRowCellValue("TEKHARKODTIP"))
+            Dim tip As Eta.KodTipi = If(TeklifGridView1.GetFocusedRowCellValue("TEKHARKODTIP").ToString.Trim = "", Eta.KodTipi.Stok, TeklifGridView1.GetFocusedRowCellValue("TEKHARKODTIP"))
             If Islemler.Uygulama = Enums.Uygulama.OneWare Then
                 Komut.Parameters.Clear() : Komut.Parameters.AddWithValue("@Kod", Kod)
                 Komut.CommandText = ("SELECT top 1 STOK_KODU AS STKKOD, dbo.TRK(STOK_ADI) AS STKCINSI, dbo.TRK(OLCU_BR1) STKBIRIM, dbo.TRK(KDV_ORANI) as STKKDV    FROM TBLSTSABIT WITH (NOLOCK) WHERE STOK_KODU=@Kod")
@@ -328,7 +328,7 @@ FROM  " + SirketName + "..STKKART WITH (NOLOCK) WHERE STKKOD=@Kod")
                         ' SqlConnection allows only one open reader at a time.
                         Dr.Close()
                         Dim KdvOran As Decimal = New Data.Eta.Genel(Komut).GetKdvOran(StkGenKdvNo, MasterName)
-                        TeklifGridView1.SetFocusedRowCellValue("TEKHARKDVYUZ", New Data.Eta.Genel(Komut).GetKdvOran(StkGenKdvNo, MasterName))
+                        TeklifGridView1.SetFocusedRowCellValue("TEKHARKDVYUZ", KdvOran)
 
                         YanBekle = False
                         ' A customer price type in txtCarOtoCikFiyNo overrides the item's own.

@@ -26,7 +26,7 @@ Partial Public Class FrmTeklif
             ' The snapshot is taken after the grid has stored the edited value, so it already
             ' holds the new value. A blank code type counts as 1 and every blank numeric cell
             ' counts as 0. Text that CDec cannot parse throws into the Catch.
-            TEKHARKODTIP = If(TeklifGridView1.GetRowCellValue(e.RowHandle, "TEKHARKODTIP").ToString().Trim = "", 1, CInt(TeklifGridView1.GetRowCellValue(e.RowHandle, "TEKHARKODTIP").ToString().Trim))
+            TEKHARKODTIP = If(TeklifGridView1.GetRowCellValue(e.RowHandle, "TEKHARKODTIP").ToString().Trim = "", Eta.KodTipi.Stok, CInt(TeklifGridView1.GetRowCellValue(e.RowHandle, "TEKHARKODTIP").ToString().Trim))
             TEKHARMIKTAR = If(TeklifGridView1.GetRowCellValue(e.RowHandle, "TEKHARMIKTAR").ToString().Trim = "", 0, CDec(TeklifGridView1.GetRowCellValue(e.RowHandle, "TEKHARMIKTAR").ToString().Trim))
             TEKHARMIKTAR2 = If(TeklifGridView1.GetRowCellValue(e.RowHandle, "TEKHARMIKTAR2").ToString().Trim = "", 0, CDec(TeklifGridView1.GetRowCellValue(e.RowHandle, "TEKHARMIKTAR2").ToString().Trim))
             TEKHARMIKTAR3 = If(TeklifGridView1.GetRowCellValue(e.RowHandle, "TEKHARMIKTAR3").ToString().Trim = "", 0, CDec(TeklifGridView1.GetRowCellValue(e.RowHandle, "TEKHARMIKTAR3").ToString().Trim))

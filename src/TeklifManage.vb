@@ -146,7 +146,7 @@ WHERE TEKHARTEKFISID='" & TeklifId & "'"
                                              .STKHARDEGER4 = Tbl_Oz(k).Item("STKHARDEGER4").ToString.Trim(),
                                              .STKHARDEGER5 = Tbl_Oz(k).Item("STKHARDEGER5").ToString.Trim(),
                                              .STKHAROZELLIK = Tbl_Oz(k).Item("STKHAROZELLIK").ToString.Trim(),
-                                             .STKMODUL = 17
+                                             .STKMODUL = Obredex.Enums.Moduller.Siparis
                                            })
                     End If
 
@@ -315,7 +315,7 @@ WHERE TEKHARTEKFISID='" & TeklifId & "'"
                                    .SIPFISDOVKUR = CDec(LrdReader("TEKFISDOVKUR").ToString()),
                                    .SIPFISDOVTAR = conv.StringToDate(LrdReader("TEKFISDOVTAR").ToString.Trim()),
                                    .SIPFISDOVTUR = LrdReader("TEKFISDOVTUR").ToString(),
-                                   .SIPFISKAYNAK = 17,
+                                   .SIPFISKAYNAK = Obredex.Enums.Moduller.Siparis,
                                    .SIPFISVERDAIRE = LrdReader("TEKFISVERDAIRE").ToString(),
                                    .SIPFISVERHESNO = LrdReader("TEKFISVERHESNO").ToString(),
                                    .SIPFISOZKOD1 = LrdReader("TEKFISOZKOD1").ToString(),
