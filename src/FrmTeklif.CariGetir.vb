@@ -248,32 +248,33 @@ Partial Public Class FrmTeklif
     ''' </summary>
     Public Sub ResimGetir(CarKod As String, tip As String, picture As PictureEdit)
         Try
-            Dim baglan1 As New SqlClient.SqlConnection(Baglan.ConnectionString)
-            If baglan1.State = ConnectionState.Open Then baglan1.Close()
-            baglan1.Open()
-            Dim cmd As New SqlClient.SqlCommand
-            Dim rd As SqlClient.SqlDataReader = Nothing
-            cmd.Connection = baglan1
-            If tip = "Kayıtlı" Then
-                ' Only image item 1 of the card is used. The module value depends on whether the
-                ' card is a registered customer or a prospect.
-                cmd.CommandText = "select TOP 1 RESIMDETAY from  " & SirketName & "..RESIMLER WITH(NOLOCK) WHERE RESIMKOD=@CarKod AND RESIMMODUL='" & Moduller.CariKart & "' AND RESIMITEMNO=1"
-            Else
-                cmd.CommandText = "select TOP 1 RESIMDETAY from  " & SirketName & "..RESIMLER WITH(NOLOCK) WHERE RESIMKOD=@CarKod AND RESIMMODUL='" & Moduller.POTANSIYEL & "' AND RESIMITEMNO=1"
-            End If
-            cmd.Parameters.AddWithValue("@CarKod", CarKod)
-            rd = cmd.ExecuteReader
-            If rd.Read Then
-                Dim img As Byte() = CType(rd("RESIMDETAY"), Byte())
-                Using x As New IO.MemoryStream(img)
-                    Dim photo As Image = Image.FromStream(x)
-                    picLogo.Image = photo
-                End Using
-                rd.Close()
-            Else
-                picLogo.Image = My.Resources.Resources.ResimYok
-                rd.Close()
-            End If
+            Using baglan1 As New SqlClient.SqlConnection(Baglan.ConnectionString)
+                If baglan1.State = ConnectionState.Open Then baglan1.Close()
+                baglan1.Open()
+                Dim cmd As New SqlClient.SqlCommand
+                Dim rd As SqlClient.SqlDataReader = Nothing
+                cmd.Connection = baglan1
+                If tip = "Kayıtlı" Then
+                    ' Only image item 1 of the card is used. The module value depends on whether the
+                    ' card is a registered customer or a prospect.
+                    cmd.CommandText = "select TOP 1 RESIMDETAY from  " & SirketName & "..RESIMLER WITH(NOLOCK) WHERE RESIMKOD=@CarKod AND RESIMMODUL='" & Moduller.CariKart & "' AND RESIMITEMNO=1"
+                Else
+                    cmd.CommandText = "select TOP 1 RESIMDETAY from  " & SirketName & "..RESIMLER WITH(NOLOCK) WHERE RESIMKOD=@CarKod AND RESIMMODUL='" & Moduller.POTANSIYEL & "' AND RESIMITEMNO=1"
+                End If
+                cmd.Parameters.AddWithValue("@CarKod", CarKod)
+                rd = cmd.ExecuteReader
+                If rd.Read Then
+                    Dim img As Byte() = CType(rd("RESIMDETAY"), Byte())
+                    Using x As New IO.MemoryStream(img)
+                        Dim photo As Image = Image.FromStream(x)
+                        picLogo.Image = photo
+                    End Using
+                    rd.Close()
+                Else
+                    picLogo.Image = My.Resources.Resources.ResimYok
+                    rd.Close()
+                End If
+            End Using
         Catch ex As Exception
             picLogo.Image = My.Resources.Resources.ResimYok
         End Try

@@ -44,8 +44,8 @@ Partial Public Class FrmTeklif
             ' The loop below runs after the import window has filled the rows.
             If frmimp.ShowDialog <> DialogResult.OK Then Exit Sub
 
-            ' YanBekle stays True for the whole matching pass and is set back to False only
-            ' after the last row.
+            ' YanBekle stays True for the whole matching pass and is set back to False after
+            ' the last row, or when the pass fails.
             YanBekle = True
 
 
@@ -223,6 +223,8 @@ Partial Public Class FrmTeklif
             Next
             YanBekle = False
         Catch ex As Exception
+            YanBekle = False
+            Msg.Hata(ex)
         End Try
 
     End Sub

@@ -90,11 +90,12 @@ WHERE TEKHARTEKFISID='" & TeklifId & "'"
 (SELECT CASE TEKHARALISFIYNO WHEN 1 THEN F.TEKSATCARKOD WHEN 2 THEN F.TEKSATCARKOD2 WHEN 3 THEN F.TEKSATCARKOD3 ELSE '' END FROM " & Islemler.SirketName & "..TTEKSAT F WHERE (TEKSATTEKFISID=TEKHARTEKFISID  AND TEKSATHARID=TEKHARID)) AS CARKOD,
 (SELECT CASE TEKHARALISFIYNO WHEN 1 THEN F.TEKSATCARTIP WHEN 2 THEN F.TEKSATCARTIP2 WHEN 3 THEN F.TEKSATCARTIP3 ELSE '' END FROM " & Islemler.SirketName & "..TTEKSAT F WHERE (TEKSATTEKFISID=TEKHARTEKFISID AND TEKSATHARID=TEKHARID)) AS CARTIP,
 (SELECT CASE TEKHARALISFIYNO WHEN 1 THEN F.TEKSATCARUNVAN WHEN 2 THEN F.TEKSATCARUNVAN2 WHEN 3 THEN F.TEKSATCARUNVAN3 ELSE '' END FROM " & Islemler.SirketName & "..TTEKSAT F WHERE (TEKSATTEKFISID=TEKHARTEKFISID  AND TEKSATHARID=TEKHARID)) AS CARUNVAN 
-from " & Islemler.SirketName & "..TTEKHAR, " & Islemler.SirketName & "..TTEKFIS WHERE TEKFISID=TEKHARTEKFISID AND TEKHARTEKFISID='" & (TeklifId) & "' AND TEKHARALISFIYNO=@AlisFiyNo AND TEKHARSTKKOD=@StkKod  "
+from " & Islemler.SirketName & "..TTEKHAR, " & Islemler.SirketName & "..TTEKFIS WHERE TEKFISID=TEKHARTEKFISID AND TEKHARTEKFISID='" & (TeklifId) & "' AND TEKHARALISFIYNO=@AlisFiyNo AND TEKHARSTKKOD=@StkKod AND TEKHARID=@HarId"
                 ' These parameters are removed again after each line. The shared command would
                 ' otherwise hold the same names twice on the next pass.
                 Command.Parameters.AddWithValue("@AlisFiyNo", UrunFiyat)
                 Command.Parameters.AddWithValue("@StkKod", UrunKod)
+                Command.Parameters.AddWithValue("@HarId", HarRow.Item("TEKHARID"))
                 CrDr = Command.ExecuteReader
                 If CrDr.Read Then
                     UrunOnCarKod = CrDr("CARKOD").ToString.Trim
@@ -122,6 +123,7 @@ from " & Islemler.SirketName & "..TTEKHAR, " & Islemler.SirketName & "..TTEKFIS 
                 End If
                 Command.Parameters.RemoveAt("@AlisFiyNo")
                 Command.Parameters.RemoveAt("@StkKod")
+                Command.Parameters.RemoveAt("@HarId")
 
                 ItemTalep.Add(New TALEP With {.TALACIKLAMA = ACIKLAMA, .TALBIRIMAMIRI = Islemler.KulKod, .TALDEPO = DEPOKOD, .TALDOVTUR = ALSDOV, .TALFIYAT = ALSFIY, .TALKODTIP = KODTIP, .TALMIKTAR = MIKTAR, .TALSTKKOD = UrunStokKod, .TALSTKCINS = UrunStokCins, .TALSTKBRM = STKBRM, .TALTALEPEDEN = Islemler.KulKod, .TALTAR = Now, .TALTALEPTAR = CDate(TERMINTAR), .TALMIKTAR2 = MIKTAR2, .TALKAYNAK = Kaynak, .TALKAYNAKID = TeklifId, .TALONCARKOD = UrunOnCarKod, .TALONCARUNVAN = UrunOnCarUnvan, .TALONCARTIP = UrunCariTip})
 

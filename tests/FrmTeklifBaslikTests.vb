@@ -89,6 +89,12 @@ Public Class FrmTeklifBaslikTests
                Assert.Equal(Today.AddDays(30), CDate(frm.txtVadeTar.EditValue).Date)
                Assert.Equal({"F2", "L1"}, {frm.txtCarOtoCikFiyNo.Text, frm.txtCarFiyList.Text})
                Assert.Empty(Messages.Gecmis)
+               ' Loading the customer again leaves no connection of the picture lookup open.
+               Dim port = CInt(Islemler.Command.Connection.DataSource.Split(","c).Last)
+               Dim acik = Function() Net.NetworkInformation.IPGlobalProperties.GetIPGlobalProperties.GetActiveTcpConnections.Count(Function(c) c.RemoteEndPoint.Port = port)
+               Dim once = acik()
+               For i = 1 To 3 : FT.Musteri(frm, cari) : Next
+               Assert.InRange(acik(), 0, once)
            End Sub)
     End Sub
 

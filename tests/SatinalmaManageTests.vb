@@ -45,12 +45,13 @@ VALUES (@p0, @p1, 9, 'TL', 'T1', 'Birinci Tedarikçi', 'Cari', 8, 'USD', 'T2', '
                Teklifler(id, Kalem(id, a, 2, "20310201"))
                Teklifler(id, Kalem(id, YeniKod("STK"), 0, "20310201"))
                Teklifler(id, Kalem(id, c, 3, "19000101"))
+               Teklifler(id, Kalem(id, a, 2, "20310415"))
                Aktivite(id, "Satınalma Fiyat Araştırıldı", Now.AddMinutes(-1))
 
                Dim talId = TalepOlustur(id)
 
                Dim satirlar = Talepler(id)
-               Assert.Equal(2, satirlar.Length)
+               Assert.Equal(3, satirlar.Length)
                Assert.Equal(talId, CInt(satirlar(0)("TALID")))
                Assert.Equal(satirlar(0)("TALNO"), satirlar(1)("TALNO"))
                Assert.Equal(New Object() {a, "Vida", "ADET", "MERKEZ", "Acil", 4D, 8D, 1, "T2", "İkinci Tedarikçi", "Aday", 8D, "USD", New Date(2031, 2, 1)},
@@ -58,6 +59,8 @@ VALUES (@p0, @p1, 9, 'TL', 'T1', 'Birinci Tedarikçi', 'Cari', 8, 'USD', 'T2', '
                ' A line with no due date is requested for the quotation's delivery date.
                Assert.Equal(New Object() {c, "T3", 7D, "EUR", New Date(2031, 3, 1)},
                             {"TALSTKKOD", "TALONCARKOD", "TALFIYAT", "TALDOVTUR", "TALTALEPTAR"}.Select(Function(k) satirlar(1)(k)).ToArray)
+               ' A second line of the same stock and offer slot is requested with its own due date.
+               Assert.Equal(New Object() {a, "T2", New Date(2031, 4, 15)}, {"TALSTKKOD", "TALONCARKOD", "TALTALEPTAR"}.Select(Function(k) satirlar(2)(k)).ToArray)
                Assert.Equal("Satınalma Talep Oluşturuldu", Sql("SELECT TOP 1 TEKAKTDURUMU FROM TEKAKT WHERE TEKAKTREFNO=@p0 AND TEKAKTMODUL=101 ORDER BY TEKAKTTAR DESC", id).Rows(0)(0))
                Assert.Contains("Satınalma Talebi Başarıyla Oluşturuldu", Messages.Gecmis)
            End Sub)
